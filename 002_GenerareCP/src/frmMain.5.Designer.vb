@@ -1,0 +1,67 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents clmDestCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LEVELSNO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IUNO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TAXVALUE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column17 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NOTES As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmSalvareTemporara As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmDeschideSalvareTemporara As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column15 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colSupConst As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colSupUtila As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cboLANDDIVISIONTYPE As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cboCommonPartsType As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InformatiiToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFilter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tlbCleanFilter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents VIEWMAP As MapControl
+    Friend WithEvents cNr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cX As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cY As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ActualizareVersiuneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmbdeedtype As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents Column33 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents RealizeazaActualizareLaPornireaAplicatieiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tlbchkTopology As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ExportPolilinieInDXFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tableLayoutApproval As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents grpTechWork As System.Windows.Forms.GroupBox
+    Friend WithEvents txtTechArea As System.Windows.Forms.TextBox
+    Friend WithEvents lblTechArea As System.Windows.Forms.Label
+    Friend WithEvents txtTechBeneficiary As System.Windows.Forms.TextBox
+    Friend WithEvents lblTechBeneficiary As System.Windows.Forms.Label
+    Friend WithEvents txtTechExecutant As System.Windows.Forms.TextBox
+    Friend WithEvents lblTechExecutant As System.Windows.Forms.Label
+    Friend WithEvents cmdEditApproval As System.Windows.Forms.Button
+    Friend WithEvents txtTechName As System.Windows.Forms.TextBox
+    Friend WithEvents lblTechName As System.Windows.Forms.Label
+    Friend WithEvents txtTechPurpose As System.Windows.Forms.TextBox
+    Friend WithEvents lblTechPurpose As System.Windows.Forms.Label
+    Friend WithEvents txtTechApprovalDate As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtTechApprovalNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtTechIssuedBy As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Stereo30BucurestiStereo1970RomaniaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImmovables As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuExportDXF As System.Windows.Forms.ToolStripMenuItem
+
+End Class

@@ -1,0 +1,143 @@
+Imports System
+Module modAutoUpdate
+    
+    Public Sub CautaActualizari(ByVal CuActualizare As Boolean, Optional ByVal CuMesaj As Boolean = False)
+        Try
+            If _setari.VersionsFileFTPLocation.ToString = "" Then Throw New Exception("Nu este configurata locatia de update")
+            Dim Path As String = Application.StartupPath & "\Update\"
+
+            If Not CheckInternetConnection(_setari.VersionsFileFTPLocation) Then
+                Throw New Exception("Nu s-a putut realiza conexiunea cu serverul de actualizari!")
+            End If
+            Dim myDownload As New FileDownloadControl
+            Dim Actualizat As Boolean = False
+            If Not IO.Directory.Exists(Path) Then IO.Directory.CreateDirectory(Path)
+
+            Dim progForm As New Form
+            progForm.StartPosition = FormStartPosition.CenterScreen
+            progForm.Size = New Size(400, 100)
+            progForm.FormBorderStyle = FormBorderStyle.None
+
+            myDownload.Dock = DockStyle.Fill
+            progForm.Controls.Add(myDownload)
+            progForm.Show()
+            myDownload.Download(_setari.VersionsFileFTPLocation, Path & "Versions.xml", "", "")
+
+            Dim fVersions As New FileVersions
+            fVersions.ReadXml(Path & "Versions.xml")
+
+            If IO.File.Exists(Application.StartupPath & "\Versions.xml") Then
+
+                Dim fVersionsLocal As New FileVersions
+                fVersionsLocal.ReadXml(Application.StartupPath & "\Versions.xml")
+
+                For Each Version As DataRow In fVersionsLocal.Tables("Version").Rows
+                    If Version("Module").ToString <> "" Then
+
+                        For Each V2 As DataRow In fVersions.Tables("Version").Rows
+                            If UCase(V2("Module").ToString) = UCase(Version("Module").ToString) Then
+                                If CInt(V2("Version").ToString.Replace(".", "")) > CInt(Version("Version").ToString.Replace(".", "")) Then
+                                    Try
+                                        If CuActualizare Then
+                                            myDownload.Download(V2("FTP_LOCATION").ToString & V2("Module").ToString, CaleInDosar(Path, V2("Module").ToString), "", "")
+                                        End If
+                                        Actualizat = True
+                                    Catch ex As Exception
+                                        Throw New Exception("Eroare de update pentru fisierul " & V2("Module").ToString)
+                                    End Try
+                                End If
+                                Exit For
+                            End If
+                        Next
+
+                    End If
+                Next
+            Else
+                For Each Version As DataRow In fVersions.Tables("Version").Rows
+                    If Version("Module").ToString <> "" AndAlso Version("FTP_LOCATION").ToString <> "" Then
+                        Try
+                            If CuActualizare Then
+                                myDownload.Download(Version("FTP_LOCATION").ToString & "/" & Version("Module").ToString, CaleInDosar(Path, Version("Module").ToString), "", "")
+                            End If
+                            Actualizat = True
+                        Catch ex As Exception
+                            'la update se ignora fisierele care nu sunt pe ftp
+                            If InStr(ex.Message, "(550)") = 0 Then
+                                Throw New Exception("Eroare de update pentru fisierul " & Version("Module").ToString & vbNewLine & ex.Message.ToString)
+                            End If
+                        End Try
+                    End If
+                Next
+            End If
+            progForm.Close()
+            If Not Actualizat Then
+                If CuMesaj Then MsgBox("Aveti instalata ultima versiune.", MsgBoxStyle.Information)
+                Exit Sub
+            End If
+
+            If Not CuActualizare Then
+                Dim f As New frmUpdateTimer
+                f.ShowDialog()
+                f = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            Else
+
+                MsgBox("Aplicatia se va actualiza in urmatoarele momente!", MsgBoxStyle.Information)
+                Dim Autoupdate As String = Application.StartupPath & "\AUTOUPDATE.EXE"
+
+                If Not IO.File.Exists(Autoupdate) Then
+                    MsgBox("Nu se poate actualiza aplicatia. Modulul necesar actualizarii nu este instalat." & vbNewLine & "Va rugam reinstalati aplicatia Generare CP", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+
+                Dim start As New Diagnostics.ProcessStartInfo
+                start.FileName = Autoupdate
+                start.Arguments = """" & Path & """"
+                start.UseShellExecute = True
+                Dim p As Process = System.Diagnostics.Process.Start(start)
+                p.Close()
+                p.Dispose()
+
+                End 'necesar pentru inchiderea aplicatiei in caz de update -important
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
+
+    Private Function CaleInDosar(ByVal Dosar As String, ByVal Nume As String) As String
+        Dim baza As String = IO.Path.GetFullPath(Dosar)
+        If Not baza.EndsWith(IO.Path.DirectorySeparatorChar.ToString) Then baza &= IO.Path.DirectorySeparatorChar
+        Dim cale As String = IO.Path.GetFullPath(IO.Path.Combine(baza, Nume))
+        If Not cale.StartsWith(baza, StringComparison.OrdinalIgnoreCase) Then
+            Throw New Exception("Nume de fisier invalid: " & Nume)
+        End If
+        Return cale
+    End Function
+
+    Private Function CheckInternetConnection(ByVal NetAddress2Check As String) As Boolean
+        Try
+            Dim ReturnValue As Boolean = False
+
+            Dim ftp As System.Net.FtpWebRequest = DirectCast(System.Net.FtpWebRequest.Create(NetAddress2Check), System.Net.FtpWebRequest)
+            ftp.Method = "SIZE"
+            Dim response As System.Net.FtpWebResponse = DirectCast(ftp.GetResponse, System.Net.FtpWebResponse)
+            ftp.Abort()
+            If CInt(response.StatusCode = System.Net.FtpStatusCode.DataAlreadyOpen) Or System.Net.FtpStatusCode.OpeningData Then
+                ReturnValue = True
+            Else
+                System.Diagnostics.Debugger.Break()
+            End If
+            Return ReturnValue
+        Catch ex As System.Net.WebException
+            'the web exception is thrown because the ftp site doesn't respond.
+            CheckInternetConnection = False
+        Catch Ex As Exception
+            CheckInternetConnection = False
+        End Try
+    End Function
+
+End Module

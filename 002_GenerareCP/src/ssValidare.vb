@@ -1,0 +1,3 @@
+Public NotInheritable Class ssValidare
+
+End Class
