@@ -734,6 +734,603 @@ Partial Public Class CPXML
             End Set
         End Property
         
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property TAXVALUE() As Double
+            Get
+                Try 
+                    Return CType(Me(Me.tableParcel.TAXVALUEColumn),Double)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'TAXVALUE' in table 'Parcel' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableParcel.TAXVALUEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property TITLENO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableParcel.TITLENOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'TITLENO' in table 'Parcel' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableParcel.TITLENOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property LANDPLOTNO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableParcel.LANDPLOTNOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'LANDPLOTNO' in table 'Parcel' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableParcel.LANDPLOTNOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property PARCELNO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableParcel.PARCELNOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'PARCELNO' in table 'Parcel' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableParcel.PARCELNOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property NOTES() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableParcel.NOTESColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'NOTES' in table 'Parcel' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableParcel.NOTESColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property TOPONO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableParcel.TOPONOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'TOPONO' in table 'Parcel' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableParcel.TOPONOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property LandRow() As LandRow
+            Get
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("ImmovableParcel")),LandRow)
+            End Get
+            Set
+                Me.SetParentRow(value, Me.Table.ParentRelations("ImmovableParcel"))
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsLANDIDNull() As Boolean
+            Return Me.IsNull(Me.tableParcel.LANDIDColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetLANDIDNull()
+            Me(Me.tableParcel.LANDIDColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsNUMBERNull() As Boolean
+            Return Me.IsNull(Me.tableParcel.NUMBERColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetNUMBERNull()
+            Me(Me.tableParcel.NUMBERColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsMEASUREDAREANull() As Boolean
+            Return Me.IsNull(Me.tableParcel.MEASUREDAREAColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetMEASUREDAREANull()
+            Me(Me.tableParcel.MEASUREDAREAColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsUSECATEGORYNull() As Boolean
+            Return Me.IsNull(Me.tableParcel.USECATEGORYColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetUSECATEGORYNull()
+            Me(Me.tableParcel.USECATEGORYColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsINTRAVILANNull() As Boolean
+            Return Me.IsNull(Me.tableParcel.INTRAVILANColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetINTRAVILANNull()
+            Me(Me.tableParcel.INTRAVILANColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsTAXVALUENull() As Boolean
+            Return Me.IsNull(Me.tableParcel.TAXVALUEColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetTAXVALUENull()
+            Me(Me.tableParcel.TAXVALUEColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsTITLENONull() As Boolean
+            Return Me.IsNull(Me.tableParcel.TITLENOColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetTITLENONull()
+            Me(Me.tableParcel.TITLENOColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsLANDPLOTNONull() As Boolean
+            Return Me.IsNull(Me.tableParcel.LANDPLOTNOColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetLANDPLOTNONull()
+            Me(Me.tableParcel.LANDPLOTNOColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsPARCELNONull() As Boolean
+            Return Me.IsNull(Me.tableParcel.PARCELNOColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetPARCELNONull()
+            Me(Me.tableParcel.PARCELNOColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsNOTESNull() As Boolean
+            Return Me.IsNull(Me.tableParcel.NOTESColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetNOTESNull()
+            Me(Me.tableParcel.NOTESColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsTOPONONull() As Boolean
+            Return Me.IsNull(Me.tableParcel.TOPONOColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetTOPONONull()
+            Me(Me.tableParcel.TOPONOColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+    End Class
+    
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
+    Partial Public Class PersonRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tablePerson As PersonDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tablePerson = CType(Me.Table,PersonDataTable)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property PERSONID() As Integer
+            Get
+                Return CType(Me(Me.tablePerson.PERSONIDColumn),Integer)
+            End Get
+            Set
+                Me(Me.tablePerson.PERSONIDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property ADDRESSID() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.ADDRESSIDColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ADDRESSID' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.ADDRESSIDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property FILEID() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.FILEIDColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FILEID' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.FILEIDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property ISPHYSICAL() As Boolean
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.ISPHYSICALColumn),Boolean)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'ISPHYSICAL' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.ISPHYSICALColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property FIRSTNAME() As String
+            Get
+                Return CType(Me(Me.tablePerson.FIRSTNAMEColumn),String)
+            End Get
+            Set
+                Me(Me.tablePerson.FIRSTNAMEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property LASTNAME() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.LASTNAMEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'LASTNAME' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.LASTNAMEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property IDCODE() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.IDCODEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'IDCODE' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.IDCODEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property PREVIOUSLASTNAME() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.PREVIOUSLASTNAMEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'PREVIOUSLASTNAME' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.PREVIOUSLASTNAMEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property FATHERINITIAL() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.FATHERINITIALColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'FATHERINITIAL' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.FATHERINITIALColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property CITIZENSHIPCOUNTRY() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.CITIZENSHIPCOUNTRYColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'CITIZENSHIPCOUNTRY' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.CITIZENSHIPCOUNTRYColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property IDCARDTYPE() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.IDCARDTYPEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'IDCARDTYPE' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.IDCARDTYPEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property IDCARDSERIALNO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.IDCARDSERIALNOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'IDCARDSERIALNO' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.IDCARDSERIALNOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property IDCARDNUMBER() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.IDCARDNUMBERColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'IDCARDNUMBER' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.IDCARDNUMBERColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property NOTES() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.NOTESColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'NOTES' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.NOTESColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property PHONE() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.PHONEColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'PHONE' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.PHONEColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property EMAIL() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePerson.EMAILColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'EMAIL' in table 'Person' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePerson.EMAILColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property AddressRow() As AddressRow
+            Get
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("AddressPerson")),AddressRow)
+            End Get
+            Set
+                Me.SetParentRow(value, Me.Table.ParentRelations("AddressPerson"))
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property FileDescriptionRow() As FileDescriptionRow
+            Get
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("FK_Person_FileDescription")),FileDescriptionRow)
+            End Get
+            Set
+                Me.SetParentRow(value, Me.Table.ParentRelations("FK_Person_FileDescription"))
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsADDRESSIDNull() As Boolean
+            Return Me.IsNull(Me.tablePerson.ADDRESSIDColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetADDRESSIDNull()
+            Me(Me.tablePerson.ADDRESSIDColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsFILEIDNull() As Boolean
+            Return Me.IsNull(Me.tablePerson.FILEIDColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetFILEIDNull()
+            Me(Me.tablePerson.FILEIDColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsISPHYSICALNull() As Boolean
+            Return Me.IsNull(Me.tablePerson.ISPHYSICALColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetISPHYSICALNull()
+            Me(Me.tablePerson.ISPHYSICALColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsLASTNAMENull() As Boolean
+            Return Me.IsNull(Me.tablePerson.LASTNAMEColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetLASTNAMENull()
+            Me(Me.tablePerson.LASTNAMEColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsIDCODENull() As Boolean
+            Return Me.IsNull(Me.tablePerson.IDCODEColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetIDCODENull()
+            Me(Me.tablePerson.IDCODEColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsPREVIOUSLASTNAMENull() As Boolean
+            Return Me.IsNull(Me.tablePerson.PREVIOUSLASTNAMEColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetPREVIOUSLASTNAMENull()
+            Me(Me.tablePerson.PREVIOUSLASTNAMEColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsFATHERINITIALNull() As Boolean
+            Return Me.IsNull(Me.tablePerson.FATHERINITIALColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetFATHERINITIALNull()
+            Me(Me.tablePerson.FATHERINITIALColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsCITIZENSHIPCOUNTRYNull() As Boolean
+            Return Me.IsNull(Me.tablePerson.CITIZENSHIPCOUNTRYColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetCITIZENSHIPCOUNTRYNull()
+            Me(Me.tablePerson.CITIZENSHIPCOUNTRYColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsIDCARDTYPENull() As Boolean
+            Return Me.IsNull(Me.tablePerson.IDCARDTYPEColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetIDCARDTYPENull()
+            Me(Me.tablePerson.IDCARDTYPEColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsIDCARDSERIALNONull() As Boolean
+            Return Me.IsNull(Me.tablePerson.IDCARDSERIALNOColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetIDCARDSERIALNONull()
+            Me(Me.tablePerson.IDCARDSERIALNOColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsIDCARDNUMBERNull() As Boolean
+            Return Me.IsNull(Me.tablePerson.IDCARDNUMBERColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetIDCARDNUMBERNull()
+            Me(Me.tablePerson.IDCARDNUMBERColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsNOTESNull() As Boolean
+            Return Me.IsNull(Me.tablePerson.NOTESColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetNOTESNull()
+            Me(Me.tablePerson.NOTESColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsPHONENull() As Boolean
+            Return Me.IsNull(Me.tablePerson.PHONEColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetPHONENull()
+            Me(Me.tablePerson.PHONEColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsEMAILNull() As Boolean
+            Return Me.IsNull(Me.tablePerson.EMAILColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetEMAILNull()
+            Me(Me.tablePerson.EMAILColumn) = Global.System.Convert.DBNull
+        End Sub
+        
     End Class
     
 End Class

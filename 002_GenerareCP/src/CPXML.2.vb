@@ -48,6 +48,112 @@ Partial Public Class CPXML
         ''' </summary>
         Private tablePoints As PointsDataTable
         
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tablePoints = CType(Me.Table,PointsDataTable)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property POINTID() As Integer
+            Get
+                Return CType(Me(Me.tablePoints.POINTIDColumn),Integer)
+            End Get
+            Set
+                Me(Me.tablePoints.POINTIDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property IMMOVABLEID() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablePoints.IMMOVABLEIDColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'IMMOVABLEID' in table 'Points' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePoints.IMMOVABLEIDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property BUILDINGID() As Integer
+            Get
+                Try 
+                    Return CType(Me(Me.tablePoints.BUILDINGIDColumn),Integer)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'BUILDINGID' in table 'Points' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePoints.BUILDINGIDColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property NO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tablePoints.NOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'NO' in table 'Points' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePoints.NOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property X() As Double
+            Get
+                Try 
+                    Return CType(Me(Me.tablePoints.XColumn),Double)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'X' in table 'Points' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePoints.XColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Y() As Double
+            Get
+                Try 
+                    Return CType(Me(Me.tablePoints.YColumn),Double)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Y' in table 'Points' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tablePoints.YColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property LandRow() As LandRow
+            Get
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("ImmovablePoints")),LandRow)
+            End Get
+            Set
+                Me.SetParentRow(value, Me.Table.ParentRelations("ImmovablePoints"))
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property BuildingRow() As BuildingRow
+            Get
+                Return CType(Me.GetParentRow(Me.Table.ParentRelations("BuildingPoints")),BuildingRow)
+            End Get
+            Set
+                Me.SetParentRow(value, Me.Table.ParentRelations("BuildingPoints"))
+            End Set
+        End Property
+        
         ''' <summary>
         ''' IsNull tests the stored value for DBNull. Check this before reading a numeric
         ''' identifier, because DBNull cannot be converted to a number.

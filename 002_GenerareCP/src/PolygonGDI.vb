@@ -1,7 +1,7 @@
 Option Explicit On
-Imports GisSharpBlog.NetTopologySuite.Geometries
-Imports GisSharpBlog.NetTopologySuite.Algorithm
-Imports MapControl
+Imports NetTopologySuite.Geometries
+Imports NetTopologySuite.Algorithm
+Imports GenerareCP.MapControl
 ''' <summary>
 ''' Draws one parcel, builds its NTS geometry, measures it and gives its labels. The vertex order in
 ''' Points is the ring order, and the last vertex always joins back to the first.

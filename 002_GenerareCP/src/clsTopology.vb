@@ -1,41 +1,41 @@
-Imports GisSharpBlog.NetTopologySuite
-Imports GisSharpBlog.NetTopologySuite.Geometries
+Imports NetTopologySuite
+Imports NetTopologySuite.Geometries
 Imports System.Data.OleDb
 
 Public Class clsTopology 
-    Private Shared Function CheckDifferencePolygonsNTS(ByVal p1 As GisSharpBlog.NetTopologySuite.Geometries.Polygon, ByVal p2 As GisSharpBlog.NetTopologySuite.Geometries.Polygon) As GisSharpBlog.NetTopologySuite.Geometries.Geometry
-        Dim resultgeom As GisSharpBlog.NetTopologySuite.Geometries.Geometry
+    Private Shared Function CheckDifferencePolygonsNTS(ByVal p1 As NetTopologySuite.Geometries.Polygon, ByVal p2 As NetTopologySuite.Geometries.Polygon) As NetTopologySuite.Geometries.Geometry
+        Dim resultgeom As NetTopologySuite.Geometries.Geometry
         ' Returns the part of p1 not covered by p2, so the argument order matters.
-        resultgeom = GisSharpBlog.NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, GisSharpBlog.NetTopologySuite.Operation.Overlay.SpatialFunctions.Difference)
+        resultgeom = NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, NetTopologySuite.Operation.Overlay.SpatialFunctions.Difference)
         Return resultgeom
     End Function
 
-    Private Shared Function CheckIntersectPolygonsNTS(ByVal p1 As GisSharpBlog.NetTopologySuite.Geometries.Polygon, ByVal p2 As GisSharpBlog.NetTopologySuite.Geometries.Polygon) As GisSharpBlog.NetTopologySuite.Geometries.Geometry
-        Dim resultgeom As GisSharpBlog.NetTopologySuite.Geometries.Geometry
+    Private Shared Function CheckIntersectPolygonsNTS(ByVal p1 As NetTopologySuite.Geometries.Polygon, ByVal p2 As NetTopologySuite.Geometries.Polygon) As NetTopologySuite.Geometries.Geometry
+        Dim resultgeom As NetTopologySuite.Geometries.Geometry
         ' The result may be a single polygon, a multi-part geometry or an empty collection, so
         ' callers test its type before using it.
-        resultgeom = GisSharpBlog.NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, GisSharpBlog.NetTopologySuite.Operation.Overlay.SpatialFunctions.Intersection)
+        resultgeom = NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, NetTopologySuite.Operation.Overlay.SpatialFunctions.Intersection)
         Return resultgeom
     End Function
 
     ''' <summary> Verifica auto intersectia unui poligon.</summary>
-    Public Shared Function CheckSelfIntersectPolygonNTS(ByVal pGeometry As GisSharpBlog.NetTopologySuite.Geometries.Geometry, ByRef message As String, ByRef coord As GisSharpBlog.NetTopologySuite.Geometries.Coordinate) As Boolean
+    Public Shared Function CheckSelfIntersectPolygonNTS(ByVal pGeometry As NetTopologySuite.Geometries.Geometry, ByRef message As String, ByRef coord As NetTopologySuite.Geometries.Coordinate) As Boolean
         ' Any validity error found by IsValidOp gives False here, and the message always reports
         ' it as a self-intersection.
-        Dim validOp As New GisSharpBlog.NetTopologySuite.Operation.Valid.IsValidOp(pGeometry)
-        Dim err As GisSharpBlog.NetTopologySuite.Operation.Valid.TopologyValidationError = validOp.ValidationError
+        Dim validOp As New NetTopologySuite.Operation.Valid.IsValidOp(pGeometry)
+        Dim err As NetTopologySuite.Operation.Valid.TopologyValidationError = validOp.ValidationError
         If Not (err Is Nothing) Then
             ' Coordinates are rounded to 3 decimals, so 512.34567 is shown as 512.346. When the
             ' polygon is valid, message and coord are left as the caller passed them.
             message = " se intersecteaza cu el insusi in punctul " & Math.Round(validOp.ValidationError.Coordinate.X, 3) & " ," & Math.Round(validOp.ValidationError.Coordinate.Y, 3)
-            coord = New GisSharpBlog.NetTopologySuite.Geometries.Coordinate(Math.Round(validOp.ValidationError.Coordinate.X, 3), Math.Round(validOp.ValidationError.Coordinate.Y, 3), 0.0)
+            coord = New NetTopologySuite.Geometries.Coordinate(Math.Round(validOp.ValidationError.Coordinate.X, 3), Math.Round(validOp.ValidationError.Coordinate.Y, 3), 0.0)
             Return False
         End If
         Return True
     End Function
 
-    Public Shared Function createNTSGeometryfromXML(ByVal entityid As Integer, ByVal immtype As Integer) As GisSharpBlog.NetTopologySuite.Geometries.Polygon
-        Dim geomList As New GisSharpBlog.NetTopologySuite.Geometries.CoordinateList()
+    Public Shared Function createNTSGeometryfromXML(ByVal entityid As Integer, ByVal immtype As Integer) As NetTopologySuite.Geometries.Polygon
+        Dim geomList As New NetTopologySuite.Geometries.CoordinateList()
         Dim rows() As DataRow
         ' An immtype of 0 selects the points of a parcel, and any other value selects the points
         ' of a building.
@@ -49,26 +49,26 @@ Public Class clsTopology
         ' Returns Nothing when the entity has no points, so callers must check for Nothing.
         If rows.Length = 0 Then Return Nothing
         For i As Integer = 0 To rows.Length - 1
-            Dim coord As New GisSharpBlog.NetTopologySuite.Geometries.Coordinate(Math.Round(CType(rows(i), CPXML.PointsRow).X, 3), Math.Round(CType(rows(i), CPXML.PointsRow).Y, 3), 0.0)
+            Dim coord As New NetTopologySuite.Geometries.Coordinate(Math.Round(CType(rows(i), CPXML.PointsRow).X, 3), Math.Round(CType(rows(i), CPXML.PointsRow).Y, 3), 0.0)
             geomList.Add(coord, True)
         Next
         ' Repeats the first point at the end because a LinearRing must end where it starts.
-        CType(geomList, ArrayList).Add(New GisSharpBlog.NetTopologySuite.Geometries.Coordinate(Math.Round(CType(rows(0), CPXML.PointsRow).X, 3), Math.Round(CType(rows(0), CPXML.PointsRow).Y, 3), 0.0))
+        CType(geomList, ArrayList).Add(New NetTopologySuite.Geometries.Coordinate(Math.Round(CType(rows(0), CPXML.PointsRow).X, 3), Math.Round(CType(rows(0), CPXML.PointsRow).Y, 3), 0.0))
 
-        Dim LinearRingX As New GisSharpBlog.NetTopologySuite.Geometries.LinearRing(geomList.ToCoordinateArray)
-        Dim polygonx As New GisSharpBlog.NetTopologySuite.Geometries.Polygon(LinearRingX)
-        Dim simplifier As GisSharpBlog.NetTopologySuite.Simplify.DouglasPeuckerSimplifier = New GisSharpBlog.NetTopologySuite.Simplify.DouglasPeuckerSimplifier(polygonx)
+        Dim LinearRingX As New NetTopologySuite.Geometries.LinearRing(geomList.ToCoordinateArray)
+        Dim polygonx As New NetTopologySuite.Geometries.Polygon(LinearRingX)
+        Dim simplifier As NetTopologySuite.Simplify.DouglasPeuckerSimplifier = New NetTopologySuite.Simplify.DouglasPeuckerSimplifier(polygonx)
         simplifier.DistanceTolerance = 0
-        Dim newGeom As GisSharpBlog.NetTopologySuite.Geometries.Geometry = simplifier.GetResultGeometry()
+        Dim newGeom As NetTopologySuite.Geometries.Geometry = simplifier.GetResultGeometry()
         Return polygonx
     End Function
 
     ''' <summary>Verifica daca un poligon a intrat in autointersectie dupa simplificare </summary>
     ''' <param name="polygon">primul obiect de tip poligon</param>
     ''' <param name="p1text">nume obiect 1</param>
-    Public Shared Function IsSelfIntersectPolygon(ByVal polygon As GisSharpBlog.NetTopologySuite.Geometries.Polygon, ByVal p1text As String) As ErrorGDI
+    Public Shared Function IsSelfIntersectPolygon(ByVal polygon As NetTopologySuite.Geometries.Polygon, ByVal p1text As String) As ErrorGDI
         Dim message As String = ""
-        Dim coord As GisSharpBlog.NetTopologySuite.Geometries.Coordinate = Nothing
+        Dim coord As NetTopologySuite.Geometries.Coordinate = Nothing
         ' Returns Nothing when the polygon is valid, so a caller can treat Nothing as "no error".
         If CheckSelfIntersectPolygonNTS(polygon, message, coord) = False Then
             Dim e As New ErrorGDI
@@ -82,19 +82,19 @@ Public Class clsTopology
 
     End Function
 
-    Public Shared Function IsNotContainedBy(ByVal container As GisSharpBlog.NetTopologySuite.Geometries.Polygon, ByVal p1text As String, ByVal child As GisSharpBlog.NetTopologySuite.Geometries.Polygon, ByVal p2text As String) As ErrorGDI
+    Public Shared Function IsNotContainedBy(ByVal container As NetTopologySuite.Geometries.Polygon, ByVal p1text As String, ByVal child As NetTopologySuite.Geometries.Polygon, ByVal p2text As String) As ErrorGDI
         ' Returns Nothing if either outline is invalid, because such outlines are reported by the
         ' self-intersection check instead.
         If Not child.IsValid Or Not container.IsValid Then Exit Function
-        Dim result As GisSharpBlog.NetTopologySuite.Geometries.Geometry = CheckIntersectPolygonsNTS(child, container)
+        Dim result As NetTopologySuite.Geometries.Geometry = CheckIntersectPolygonsNTS(child, container)
         ' Only multi-part or empty intersection results are examined here. A single-polygon result
         ' is never reported.
-        If TypeOf (result) Is GisSharpBlog.NetTopologySuite.Geometries.GeometryCollection Then
+        If TypeOf (result) Is NetTopologySuite.Geometries.GeometryCollection Then
             'Din motive tehnice nu pot elimina aceste puncte in metoda de export 
-            Dim poly As GisSharpBlog.NetTopologySuite.Geometries.Polygon = child
+            Dim poly As NetTopologySuite.Geometries.Polygon = child
             ' poly refers to the caller's child polygon, so this rounding changes the caller's
             ' coordinates (for example 312.46 becomes 312.5).
-            For Each coord As GisSharpBlog.NetTopologySuite.Geometries.Coordinate In poly.Coordinates
+            For Each coord As NetTopologySuite.Geometries.Coordinate In poly.Coordinates
                 coord.X = Math.Round(coord.X, 1)
                 coord.Y = Math.Round(coord.Y, 1)
             Next
@@ -110,7 +110,7 @@ Public Class clsTopology
                 pgdi.LineColor = Color.Red
                 pgdi.LineWidth = 3
                 pgdi.PointDiameter = 5
-                For Each coord As GisSharpBlog.NetTopologySuite.Geometries.Coordinate In poly.Coordinates
+                For Each coord As NetTopologySuite.Geometries.Coordinate In poly.Coordinates
                     pointgdi1 = New PointGDI(i, Math.Round(coord.X, 3), Math.Round(coord.Y, 3))
                     pgdi.Points.Add(pointgdi1)
                     i = i + 1
@@ -124,15 +124,15 @@ Public Class clsTopology
         End If
     End Function
 
-    Public Shared Function Overlap(ByVal firstpolygon As GisSharpBlog.NetTopologySuite.Geometries.Polygon, ByVal p1text As String, ByVal secondpolygon As GisSharpBlog.NetTopologySuite.Geometries.Polygon, ByVal p2text As String) As ErrorGDI
+    Public Shared Function Overlap(ByVal firstpolygon As NetTopologySuite.Geometries.Polygon, ByVal p1text As String, ByVal secondpolygon As NetTopologySuite.Geometries.Polygon, ByVal p2text As String) As ErrorGDI
         If Not firstpolygon.IsValid Or Not secondpolygon.IsValid Then Exit Function
-        Dim result As GisSharpBlog.NetTopologySuite.Geometries.Geometry = CheckIntersectPolygonsNTS(firstpolygon, secondpolygon)
+        Dim result As NetTopologySuite.Geometries.Geometry = CheckIntersectPolygonsNTS(firstpolygon, secondpolygon)
         ' Only an overlap that forms a single polygon is reported. Multi-part overlaps are
         ' skipped.
-        If TypeOf (result) Is GisSharpBlog.NetTopologySuite.Geometries.Polygon Then
+        If TypeOf (result) Is NetTopologySuite.Geometries.Polygon Then
             'Din motive tehnice nu pot elimina aceste puncte in metoda de export 
-            Dim poly As GisSharpBlog.NetTopologySuite.Geometries.Polygon = result.Clone
-            For Each coord As GisSharpBlog.NetTopologySuite.Geometries.Coordinate In poly.Coordinates
+            Dim poly As NetTopologySuite.Geometries.Polygon = result.Clone
+            For Each coord As NetTopologySuite.Geometries.Coordinate In poly.Coordinates
                 coord.X = Math.Round(coord.X, 1)
                 coord.Y = Math.Round(coord.Y, 1)
             Next
@@ -146,7 +146,7 @@ Public Class clsTopology
                 pgdi.LineColor = Color.Red
                 pgdi.LineWidth = 3
                 pgdi.PointDiameter = 5
-                For Each geom As GisSharpBlog.NetTopologySuite.Geometries.Coordinate In result.Coordinates
+                For Each geom As NetTopologySuite.Geometries.Coordinate In result.Coordinates
                     pointgdi1 = New PointGDI(i, Math.Round(geom.X, 3), Math.Round(geom.Y, 3))
                     pgdi.Points.Add(pointgdi1)
                     i = i + 1

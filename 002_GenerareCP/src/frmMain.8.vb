@@ -17,7 +17,7 @@ Partial Public Class frmMain
         Dim buildingspoint() As DataRow
         Dim buildings() As DataRow
         Dim i, j, k As Integer
-        Dim tpoly, tpoly1, tpoly2 As GisSharpBlog.NetTopologySuite.Geometries.Polygon
+        Dim tpoly, tpoly1, tpoly2 As NetTopologySuite.Geometries.Polygon
         Dim err, err1 As ErrorGDI
 
         _errors = New ErrorsGDI
@@ -115,7 +115,7 @@ Partial Public Class frmMain
                     ' building row.
                     poly.IsNew = CType(_cpfile.Land.Rows(i), CPXML.LandRow).ISNEW
                     polys.Add(poly)
-                    Dim tpoly3 As GisSharpBlog.NetTopologySuite.Geometries.Polygon
+                    Dim tpoly3 As NetTopologySuite.Geometries.Polygon
                     ' The second argument is 0 for land ids and 1 for building ids, as in the
                     ' other calls here.
                     tpoly3 = clsTopology.createNTSGeometryfromXML(CType(buildings(j).Item("BUILDINGID"), Integer), 1)

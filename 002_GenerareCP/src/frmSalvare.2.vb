@@ -185,15 +185,15 @@ Partial Public Class frmSalvare
     ''' Returns True when the segments do not meet and False when they do. message and coord are set
     ''' only in the False case.
     ''' </summary>
-    Public Shared Function CheckIntersectLineNTS(ByVal l1x1 As Double, ByVal l1y1 As Double, ByVal l1x2 As Double, ByVal l1y2 As Double, ByVal l2x1 As Double, ByVal l2y1 As Double, ByVal l2x2 As Double, ByVal l2y2 As Double, ByRef message As String, ByRef coord As GisSharpBlog.NetTopologySuite.Geometries.Coordinate) As Boolean
-        Dim li As New GisSharpBlog.NetTopologySuite.Algorithm.NonRobustLineIntersector
+    Public Shared Function CheckIntersectLineNTS(ByVal l1x1 As Double, ByVal l1y1 As Double, ByVal l1x2 As Double, ByVal l1y2 As Double, ByVal l2x1 As Double, ByVal l2y1 As Double, ByVal l2x2 As Double, ByVal l2y2 As Double, ByRef message As String, ByRef coord As NetTopologySuite.Geometries.Coordinate) As Boolean
+        Dim li As New NetTopologySuite.Algorithm.NonRobustLineIntersector
 
         ' All endpoints are rounded to 3 decimals before intersecting, so points that differ by
         ' less than that step become the same coordinate.
-        Dim l1P1 As New GisSharpBlog.NetTopologySuite.Geometries.Coordinate(Math.Round(l1x1, 3), Math.Round(l1y1, 3), 0)
-        Dim l1P2 As New GisSharpBlog.NetTopologySuite.Geometries.Coordinate(Math.Round(l1x2, 3), Math.Round(l1y2, 3), 0)
-        Dim l2P1 As New GisSharpBlog.NetTopologySuite.Geometries.Coordinate(Math.Round(l2x1, 3), Math.Round(l2y1, 3), 0)
-        Dim l2P2 As New GisSharpBlog.NetTopologySuite.Geometries.Coordinate(Math.Round(l2x2, 3), Math.Round(l2y2, 3), 0)
+        Dim l1P1 As New NetTopologySuite.Geometries.Coordinate(Math.Round(l1x1, 3), Math.Round(l1y1, 3), 0)
+        Dim l1P2 As New NetTopologySuite.Geometries.Coordinate(Math.Round(l1x2, 3), Math.Round(l1y2, 3), 0)
+        Dim l2P1 As New NetTopologySuite.Geometries.Coordinate(Math.Round(l2x1, 3), Math.Round(l2y1, 3), 0)
+        Dim l2P2 As New NetTopologySuite.Geometries.Coordinate(Math.Round(l2x2, 3), Math.Round(l2y2, 3), 0)
 
         li.ComputeIntersection(l1P1, l1P2, l2P1, l2P2)
 
@@ -202,7 +202,7 @@ Partial Public Class frmSalvare
         If li.HasIntersection Then
             ' The text starts with a space so it can be appended directly after other text.
             message = " se intersecteaza in punctul " & Math.Round(li.GetIntersection(0).CoordinateValue.X, 3) & " ," & Math.Round(li.GetIntersection(0).CoordinateValue.Y, 3)
-            coord = New GisSharpBlog.NetTopologySuite.Geometries.Coordinate(Math.Round(li.GetIntersection(0).CoordinateValue.X, 3), Math.Round(li.GetIntersection(0).CoordinateValue.Y, 3), 0)
+            coord = New NetTopologySuite.Geometries.Coordinate(Math.Round(li.GetIntersection(0).CoordinateValue.X, 3), Math.Round(li.GetIntersection(0).CoordinateValue.Y, 3), 0)
             Return False
         Else
             Return True
@@ -220,8 +220,8 @@ Partial Public Class frmSalvare
             If _cpfile.Points.Select("IMMOVABLEID=" & _cpfile.Land(j).LANDID).Length >= 3 Then
                 Dim errmsg As String = ""
                 ' The second argument is 0 for land rows here and 1 for building rows below.
-                Dim geomTeren As GisSharpBlog.NetTopologySuite.Geometries.Polygon = clsTopology.createNTSGeometryfromXML(_cpfile.Land(j).LANDID, 0)
-                Dim intersectCoord As GisSharpBlog.NetTopologySuite.Geometries.Coordinate = Nothing
+                Dim geomTeren As NetTopologySuite.Geometries.Polygon = clsTopology.createNTSGeometryfromXML(_cpfile.Land(j).LANDID, 0)
+                Dim intersectCoord As NetTopologySuite.Geometries.Coordinate = Nothing
                 If Not clsTopology.CheckSelfIntersectPolygonNTS(geomTeren, errmsg, intersectCoord) Then
                     If DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).ISNEW Then
                         ' built holds the result of the latest adaugaEroare call, so it stays True
@@ -240,8 +240,8 @@ Partial Public Class frmSalvare
                 'daca exista constructia in shape
                 If _cpfile.Points.Select("BUILDINGID=" & builds(i)("BUILDINGID")).Length >= 3 Then
                     Dim errmsg As String = ""
-                    Dim geomTeren As GisSharpBlog.NetTopologySuite.Geometries.Polygon = clsTopology.createNTSGeometryfromXML(builds(i)("BUILDINGID"), 1)
-                    Dim intersectCoord As GisSharpBlog.NetTopologySuite.Geometries.Coordinate = Nothing
+                    Dim geomTeren As NetTopologySuite.Geometries.Polygon = clsTopology.createNTSGeometryfromXML(builds(i)("BUILDINGID"), 1)
+                    Dim intersectCoord As NetTopologySuite.Geometries.Coordinate = Nothing
                     If Not clsTopology.CheckSelfIntersectPolygonNTS(geomTeren, errmsg, intersectCoord) Then
                         ' The new/old label comes from the land row the building belongs to, not
                         ' from the building itself.

@@ -1,5 +1,5 @@
-Imports GisSharpBlog.NetTopologySuite.Algorithm
-Imports GisSharpBlog.NetTopologySuite.Geometries
+Imports NetTopologySuite.Algorithm
+Imports NetTopologySuite.Geometries
 Partial Public Class frmSalvare
     Inherits System.Windows.Forms.Form
 #Region "Validari geometrice"
@@ -44,7 +44,7 @@ Partial Public Class frmSalvare
                             ' Coordinates are rounded to three decimals before locating. Only
                             ' Exterior is reported, so a vertex lying exactly on the land boundary
                             ' passes.
-                            locationStatus = locator.Locate(New GisSharpBlog.NetTopologySuite.Geometries.Coordinate(Math.Round(pcpt.X, 3), Math.Round(pcpt.Y, 3), 0), landGeometry)
+                            locationStatus = locator.Locate(New NetTopologySuite.Geometries.Coordinate(Math.Round(pcpt.X, 3), Math.Round(pcpt.Y, 3), 0), landGeometry)
                             If locationStatus = Locations.Exterior Then
                                 If land.ISNEW Then
                                     ' (i + 1) is the 1-based position of the land in the Land
