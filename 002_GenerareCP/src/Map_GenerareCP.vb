@@ -595,7 +595,7 @@ Public Class ErrorGDI
         Else
 
             ' Symbol Polygon requires Polygon to be set.
-            If _polygon.Path(transform, topleft, bottomright).IsVisible(transform.TransformToScreen(p, topleft, bottomright)) Then
+            If _polygon.ReturnPath(transform, topleft, bottomright).IsVisible(transform.TransformToScreen(p, topleft, bottomright)) Then
                 Return True
             End If
             Return False
@@ -650,8 +650,8 @@ Public Class ErrorGDI
 
             Case ErrorSymbol.Polygon
                 ' The path is requested twice, once for the fill and once for the outline.
-                g.FillPath(ErrorBrushSolid, _polygon.Path(transform, topleft, bottomright))
-                g.DrawPath(ErrorPen, _polygon.Path(transform, topleft, bottomright))
+                g.FillPath(ErrorBrushSolid, _polygon.ReturnPath(transform, topleft, bottomright))
+                g.DrawPath(ErrorPen, _polygon.ReturnPath(transform, topleft, bottomright))
 
         End Select
 

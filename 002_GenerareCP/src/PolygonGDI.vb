@@ -78,7 +78,7 @@ Public Class PolygonGDI
             Dim r As LinearRing
             Dim cl As New CoordinateList()
             For i As Integer = 0 To Points.Count - 1
-                Dim c As New Coordinate( _
+                Dim c As New CoordinateZ( _
                    Math.Round(CType(Points.Item(i), PointGDI).X, 3), _
                    Math.Round(CType(Points.Item(i), PointGDI).Y, 3), _
                     0 _
@@ -91,7 +91,7 @@ Public Class PolygonGDI
             ' Repeats the first vertex because an NTS LinearRing must be closed, with its first
             ' and last coordinates equal.
             cl.Add( _
-                New Coordinate( _
+                New CoordinateZ( _
                     Math.Round(CType(Points.Item(0), PointGDI).X, 3), _
                     Math.Round(CType(Points.Item(0), PointGDI).Y, 3), _
                     0) _
@@ -739,9 +739,8 @@ Public Class PolygonGDI
     ''' </summary>
     Public Function CentroidArea() As PointGDI
         Dim p As Polygon = PolygonNTS
-        Dim c As New CentroidArea()
-        c.Add(p)
-        Dim rez As New PointGDI("1", c.Centroid.X, c.Centroid.Y)
+        Dim c As Coordinate = New Centroid(p).GetCentroid()
+        Dim rez As New PointGDI("1", c.X, c.Y)
         Return rez
 
     End Function

@@ -6,7 +6,7 @@ Public Class clsTopology
     Private Shared Function CheckDifferencePolygonsNTS(ByVal p1 As NetTopologySuite.Geometries.Polygon, ByVal p2 As NetTopologySuite.Geometries.Polygon) As NetTopologySuite.Geometries.Geometry
         Dim resultgeom As NetTopologySuite.Geometries.Geometry
         ' Returns the part of p1 not covered by p2, so the argument order matters.
-        resultgeom = NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, NetTopologySuite.Operation.Overlay.SpatialFunctions.Difference)
+        resultgeom = NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, NetTopologySuite.Operation.Overlay.SpatialFunction.Difference)
         Return resultgeom
     End Function
 
@@ -14,7 +14,7 @@ Public Class clsTopology
         Dim resultgeom As NetTopologySuite.Geometries.Geometry
         ' The result may be a single polygon, a multi-part geometry or an empty collection, so
         ' callers test its type before using it.
-        resultgeom = NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, NetTopologySuite.Operation.Overlay.SpatialFunctions.Intersection)
+        resultgeom = NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, NetTopologySuite.Operation.Overlay.SpatialFunction.Intersection)
         Return resultgeom
     End Function
 
@@ -28,7 +28,7 @@ Public Class clsTopology
             ' Coordinates are rounded to 3 decimals, so 512.34567 is shown as 512.346. When the
             ' polygon is valid, message and coord are left as the caller passed them.
             message = " se intersecteaza cu el insusi in punctul " & Math.Round(validOp.ValidationError.Coordinate.X, 3) & " ," & Math.Round(validOp.ValidationError.Coordinate.Y, 3)
-            coord = New NetTopologySuite.Geometries.Coordinate(Math.Round(validOp.ValidationError.Coordinate.X, 3), Math.Round(validOp.ValidationError.Coordinate.Y, 3), 0.0)
+            coord = New NetTopologySuite.Geometries.CoordinateZ(Math.Round(validOp.ValidationError.Coordinate.X, 3), Math.Round(validOp.ValidationError.Coordinate.Y, 3), 0.0)
             Return False
         End If
         Return True
@@ -49,11 +49,11 @@ Public Class clsTopology
         ' Returns Nothing when the entity has no points, so callers must check for Nothing.
         If rows.Length = 0 Then Return Nothing
         For i As Integer = 0 To rows.Length - 1
-            Dim coord As New NetTopologySuite.Geometries.Coordinate(Math.Round(CType(rows(i), CPXML.PointsRow).X, 3), Math.Round(CType(rows(i), CPXML.PointsRow).Y, 3), 0.0)
+            Dim coord As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(CType(rows(i), CPXML.PointsRow).X, 3), Math.Round(CType(rows(i), CPXML.PointsRow).Y, 3), 0.0)
             geomList.Add(coord, True)
         Next
         ' Repeats the first point at the end because a LinearRing must end where it starts.
-        CType(geomList, ArrayList).Add(New NetTopologySuite.Geometries.Coordinate(Math.Round(CType(rows(0), CPXML.PointsRow).X, 3), Math.Round(CType(rows(0), CPXML.PointsRow).Y, 3), 0.0))
+        geomList.Add(New NetTopologySuite.Geometries.CoordinateZ(Math.Round(CType(rows(0), CPXML.PointsRow).X, 3), Math.Round(CType(rows(0), CPXML.PointsRow).Y, 3), 0.0))
 
         Dim LinearRingX As New NetTopologySuite.Geometries.LinearRing(geomList.ToCoordinateArray)
         Dim polygonx As New NetTopologySuite.Geometries.Polygon(LinearRingX)
@@ -89,7 +89,7 @@ Public Class clsTopology
         Dim result As NetTopologySuite.Geometries.Geometry = CheckIntersectPolygonsNTS(child, container)
         ' Only multi-part or empty intersection results are examined here. A single-polygon result
         ' is never reported.
-        If TypeOf (result) Is NetTopologySuite.Geometries.GeometryCollection Then
+        If TypeOf (result) Is NetTopologySuite.Geometries.GeometryCollection OrElse result.IsEmpty Then
             'Din motive tehnice nu pot elimina aceste puncte in metoda de export 
             Dim poly As NetTopologySuite.Geometries.Polygon = child
             ' poly refers to the caller's child polygon, so this rounding changes the caller's
@@ -131,7 +131,7 @@ Public Class clsTopology
         ' skipped.
         If TypeOf (result) Is NetTopologySuite.Geometries.Polygon Then
             'Din motive tehnice nu pot elimina aceste puncte in metoda de export 
-            Dim poly As NetTopologySuite.Geometries.Polygon = result.Clone
+            Dim poly As NetTopologySuite.Geometries.Polygon = result.Copy
             For Each coord As NetTopologySuite.Geometries.Coordinate In poly.Coordinates
                 coord.X = Math.Round(coord.X, 1)
                 coord.Y = Math.Round(coord.Y, 1)

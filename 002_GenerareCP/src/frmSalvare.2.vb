@@ -186,14 +186,14 @@ Partial Public Class frmSalvare
     ''' only in the False case.
     ''' </summary>
     Public Shared Function CheckIntersectLineNTS(ByVal l1x1 As Double, ByVal l1y1 As Double, ByVal l1x2 As Double, ByVal l1y2 As Double, ByVal l2x1 As Double, ByVal l2y1 As Double, ByVal l2x2 As Double, ByVal l2y2 As Double, ByRef message As String, ByRef coord As NetTopologySuite.Geometries.Coordinate) As Boolean
-        Dim li As New NetTopologySuite.Algorithm.NonRobustLineIntersector
+        Dim li As New NetTopologySuite.Algorithm.RobustLineIntersector
 
         ' All endpoints are rounded to 3 decimals before intersecting, so points that differ by
         ' less than that step become the same coordinate.
-        Dim l1P1 As New NetTopologySuite.Geometries.Coordinate(Math.Round(l1x1, 3), Math.Round(l1y1, 3), 0)
-        Dim l1P2 As New NetTopologySuite.Geometries.Coordinate(Math.Round(l1x2, 3), Math.Round(l1y2, 3), 0)
-        Dim l2P1 As New NetTopologySuite.Geometries.Coordinate(Math.Round(l2x1, 3), Math.Round(l2y1, 3), 0)
-        Dim l2P2 As New NetTopologySuite.Geometries.Coordinate(Math.Round(l2x2, 3), Math.Round(l2y2, 3), 0)
+        Dim l1P1 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l1x1, 3), Math.Round(l1y1, 3), 0)
+        Dim l1P2 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l1x2, 3), Math.Round(l1y2, 3), 0)
+        Dim l2P1 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l2x1, 3), Math.Round(l2y1, 3), 0)
+        Dim l2P2 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l2x2, 3), Math.Round(l2y2, 3), 0)
 
         li.ComputeIntersection(l1P1, l1P2, l2P1, l2P2)
 
@@ -202,7 +202,7 @@ Partial Public Class frmSalvare
         If li.HasIntersection Then
             ' The text starts with a space so it can be appended directly after other text.
             message = " se intersecteaza in punctul " & Math.Round(li.GetIntersection(0).CoordinateValue.X, 3) & " ," & Math.Round(li.GetIntersection(0).CoordinateValue.Y, 3)
-            coord = New NetTopologySuite.Geometries.Coordinate(Math.Round(li.GetIntersection(0).CoordinateValue.X, 3), Math.Round(li.GetIntersection(0).CoordinateValue.Y, 3), 0)
+            coord = New NetTopologySuite.Geometries.CoordinateZ(Math.Round(li.GetIntersection(0).CoordinateValue.X, 3), Math.Round(li.GetIntersection(0).CoordinateValue.Y, 3), 0)
             Return False
         Else
             Return True

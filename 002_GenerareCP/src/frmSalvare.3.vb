@@ -11,7 +11,7 @@ Partial Public Class frmSalvare
     Private Function validareBuildingOutsideLand2() As Boolean
         Dim locator As PointLocator
         Dim landGeometry As Polygon
-        Dim locationStatus As Locations
+        Dim locationStatus As NetTopologySuite.Geometries.Location
         Dim pcpt As CPXML.PointsRow
         Dim building As CPXML.BuildingRow
         Dim booReturn As Boolean = True
@@ -44,8 +44,8 @@ Partial Public Class frmSalvare
                             ' Coordinates are rounded to three decimals before locating. Only
                             ' Exterior is reported, so a vertex lying exactly on the land boundary
                             ' passes.
-                            locationStatus = locator.Locate(New NetTopologySuite.Geometries.Coordinate(Math.Round(pcpt.X, 3), Math.Round(pcpt.Y, 3), 0), landGeometry)
-                            If locationStatus = Locations.Exterior Then
+                            locationStatus = locator.Locate(New NetTopologySuite.Geometries.CoordinateZ(Math.Round(pcpt.X, 3), Math.Round(pcpt.Y, 3), 0), landGeometry)
+                            If locationStatus = NetTopologySuite.Geometries.Location.Exterior Then
                                 If land.ISNEW Then
                                     ' (i + 1) is the 1-based position of the land in the Land
                                     ' table and serves as the property number in messages.
