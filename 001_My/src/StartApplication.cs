@@ -10,7 +10,7 @@ internal sealed class StartApplication
 {
 	private static string _location;
 	[STAThread]
-	public static void main(string[] args)
+	public static void Main(string[] args)
 	{
 		checked
 		{

@@ -523,7 +523,7 @@ Partial Public Class CPXML
                     If v = e.Row.LEGALAREA Then
                         _cpfile.Land.FindByLANDID(e.Row.LANDID).SetBUILDINGLEGALAREANull()
                     Else
-                        _cpfile.Land.FindByLANDID(e.Row.LANDID).BUILDINGLEGALAREA = e.Row.LEGALAREA
+                        _cpfile.Land.FindByLANDID(e.Row.LANDID).BUILDINGLEGALAREA = v - e.Row.LEGALAREA
                     End If
                 End If
             End If
