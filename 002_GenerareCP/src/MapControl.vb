@@ -324,6 +324,9 @@ Public Class MapControl
     End Property
     Private Sub Map_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         If _button = ButtonsType.Pan Then
+            movex = e.X
+            movey = e.Y
+            moving = True
         End If
         _oldmousex = e.X
         _oldmousey = e.Y
@@ -386,6 +389,35 @@ Public Class MapControl
                 End If
             Next
         End If
+    End Sub
+    ''' <summary>
+    ''' A Pan drag shifts the view by the pointer's travel. Every move repaints, because Paint draws
+    ''' the ruler and the focused vertices and segments at the last pointer position.
+    ''' </summary>
+    Private Sub Map_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If _elements.Count = 0 Then
+            Exit Sub
+        End If
+        If _button = ButtonsType.Pan And moving Then
+            _transform.PanPositionX = _transform.PanPositionX + e.X - movex
+            _transform.PanPositionY = _transform.PanPositionY + e.Y - movey
+            movex = e.X
+            movey = e.Y
+        End If
+        _oldmousex = e.X
+        _oldmousey = e.Y
+        ' ReturnPath is built without the pan, so the pointer is shifted back before the test.
+        _isfocused = False
+        For i As Integer = 0 To _elements.Count - 1
+            If CType(_elements.Item(i), PolygonGDI).ReturnPath(_transform, _elements.TopLeftPoint, _elements.BottomRightPoint).IsVisible(e.X - _transform.PanPositionX, e.Y - _transform.PanPositionY) Then
+                _isfocused = True
+                RaiseEvent ElementFocused(CType(_elements.Item(i), PolygonGDI).Name)
+            End If
+        Next
+        Dim pw As PointF = _transform.TransformToWorld(e.Location, _elements.TopLeftPoint, _elements.BottomRightPoint)
+        RaiseEvent ShowCoordinates("X: " & Format(pw.X, "0.00") & "  Y: " & Format(pw.Y, "0.00"))
+        RaiseEvent ShowScale(CalculateStringScale())
+        Me.Invalidate()
     End Sub
     ''' <summary>
     ''' Leaves exactly one polygon selected.
