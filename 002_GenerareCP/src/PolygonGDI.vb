@@ -740,6 +740,9 @@ Public Class PolygonGDI
     Public Function CentroidArea() As PointGDI
         Dim p As Polygon = PolygonNTS
         Dim c As Coordinate = New Centroid(p).GetCentroid()
+        ' A zero-area ring has no area centroid: NaN, as NTS 1.x CentroidArea gave. NTS 2.6 would
+        ' fall back to the centroid of the outline.
+        If p.Area = 0 Then c = New Coordinate(Double.NaN, Double.NaN)
         Dim rez As New PointGDI("1", c.X, c.Y)
         Return rez
 
