@@ -5,5 +5,5 @@ cd "$(dirname "$0")"
 dotnet build 002_GenerareCP/tests
 dotnet build 001_My/tests
 export MONO_IOMAP=all
-xvfb-run -a mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+xvfb-run -a mono 002_GenerareCP/tests/bin/Debug/net48/xunit.console.exe \
   002_GenerareCP/tests/bin/Debug/net48/GenerareCP.Tests.dll 001_My/tests/bin/Debug/net48/AUTOUPDATE.Tests.dll
