@@ -205,7 +205,7 @@ Public Class DXFImport
                                         m_Entities.Add(oDxfEntity)
                                         RaiseEvent Importing()
                                     Else
-                                        If polygon(0).X = polygon(polygon.Count - 1).X And polygon(0).Y = polygon(polygon.Count - 1).Y Then
+                                        If polygon(0).X = polygon(polygon.Count - 1).X And polygon(0).Y = polygon(polygon.Count - 1).Y And (polygon.Count > 2) Then
                                             poly2.Points = polygon
                                             oDxfEntity.Polygon = poly2
                                             m_Entities.Add(oDxfEntity)
