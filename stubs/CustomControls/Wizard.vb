@@ -139,13 +139,6 @@ Public Class Wizard
         End Set
     End Property
 
-    ''' <summary>The page shown now (-1 before the first is shown).</summary>
-    Public ReadOnly Property SelectedIndex As Integer
-        Get
-            Return _selected
-        End Get
-    End Property
-
     Friend Sub Attach(ByVal page As WizardPage)
         page.Visible = False
         If Not Controls.Contains(page) Then Controls.Add(page)
@@ -181,8 +174,7 @@ Public Class Wizard
         Next
         _selected = index
         Dim page As WizardPage = Pages(index)
-        Dim top As Integer = If(page.Style = WizardPageStyle.Standard, HeaderHeight, 0)
-        page.SetBounds(0, top, Width, Math.Max(0, Height - pnlButtons.Height - top))
+        page.SetBounds(0, HeaderHeight, Width, Math.Max(0, Height - pnlButtons.Height - HeaderHeight))
         btnBack.Enabled = index > 0 AndAlso page.Style <> WizardPageStyle.Finish
         btnNext.Visible = page.Style <> WizardPageStyle.Finish
         Invalidate()
@@ -197,7 +189,8 @@ Public Class Wizard
         Else
             Dim args As New System.ComponentModel.CancelEventArgs()
             RaiseEvent Cancel(Me, args)
-            If Not args.Cancel AndAlso form IsNot Nothing Then form.DialogResult = DialogResult.Cancel
+            If args.Cancel Then Return
+            If form IsNot Nothing Then form.DialogResult = DialogResult.Cancel
         End If
         If form IsNot Nothing AndAlso Not form.Modal Then form.Close()
     End Sub
@@ -207,15 +200,11 @@ Public Class Wizard
         If _selected < 0 Then Return
         Dim page As WizardPage = Pages(_selected)
         Dim image As Image = If(page.Style = WizardPageStyle.Standard, HeaderImage, WelcomeImage)
-        If page.Style = WizardPageStyle.Standard Then
-            e.Graphics.FillRectangle(Brushes.White, 0, 0, Width, HeaderHeight)
-            If image IsNot Nothing Then e.Graphics.DrawImage(image, Width - image.Width - 8, 8)
-            Using bold As New Font(Font, FontStyle.Bold)
-                e.Graphics.DrawString(page.Title, bold, Brushes.Black, 12, 10)
-            End Using
-            e.Graphics.DrawString(page.Description, Font, Brushes.Black, 24, 32)
-        ElseIf image IsNot Nothing Then
-            e.Graphics.DrawImage(image, 0, 0)
-        End If
+        e.Graphics.FillRectangle(Brushes.White, 0, 0, Width, HeaderHeight)
+        If image IsNot Nothing Then e.Graphics.DrawImage(image, Width - image.Width - 8, 8)
+        Using bold As New Font(Font, FontStyle.Bold)
+            e.Graphics.DrawString(page.Title, bold, Brushes.Black, 12, 10)
+        End Using
+        e.Graphics.DrawString(page.Description, Font, Brushes.Black, 24, 32)
     End Sub
 End Class
