@@ -39,7 +39,7 @@ Module modAutoUpdate
                                 If CInt(V2("Version").ToString.Replace(".", "")) > CInt(Version("Version").ToString.Replace(".", "")) Then
                                     Try
                                         If CuActualizare Then
-                                            myDownload.Download(V2("FTP_LOCATION").ToString & V2("Module").ToString, CaleInDosar(Path, V2("Module").ToString), "", "")
+                                            myDownload.Download(V2("FTP_LOCATION").ToString & "/" & V2("Module").ToString, CaleInDosar(Path, V2("Module").ToString), "", "")
                                         End If
                                         Actualizat = True
                                     Catch ex As Exception
@@ -93,7 +93,7 @@ Module modAutoUpdate
 
                 Dim start As New Diagnostics.ProcessStartInfo
                 start.FileName = Autoupdate
-                start.Arguments = """" & Path & """"
+                start.Arguments = """" & Path.TrimEnd("\"c) & """"
                 start.UseShellExecute = True
                 Dim p As Process = System.Diagnostics.Process.Start(start)
                 p.Close()
