@@ -1,6 +1,6 @@
 Public Class frmUpdateTimer
 
-    Private WithEvents timerActualizare As Timers.Timer
+    Private WithEvents timerActualizare As Windows.Forms.Timer
 
 
     Private Sub frmUpdateTimer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -12,8 +12,8 @@ Public Class frmUpdateTimer
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        timerActualizare = New Timers.Timer
-        AddHandler timerActualizare.Elapsed, AddressOf OnTimedEvent
+        timerActualizare = New Windows.Forms.Timer
+        AddHandler timerActualizare.Tick, AddressOf OnTimedEvent
         Select Case cmbPerioada.Text
             Case "Acum" : timerActualizare.Interval = 1
             Case "In 30 min" : timerActualizare.Interval = 30 * 60 * 1000
@@ -24,7 +24,7 @@ Public Class frmUpdateTimer
     End Sub
 
     'Runs the update when the chosen interval has elapsed
-    Private Sub OnTimedEvent(ByVal source As Object, ByVal e As System.Timers.ElapsedEventArgs)
+    Private Sub OnTimedEvent(ByVal source As Object, ByVal e As System.EventArgs)
         timerActualizare.Stop()
         CautaActualizari(True)
         Close()
