@@ -70,7 +70,7 @@ internal sealed class StartApplication
 
 	private static void RestartGenerareCP()
 	{
-		string fileName = Application.StartupPath + "\\Generare CP.exe";
+		string fileName = Path.Combine(Application.StartupPath, "Generare CP.exe");
 		ProcessStartInfo processStartInfo = new ProcessStartInfo();
 		processStartInfo.FileName = fileName;
 		processStartInfo.UseShellExecute = true;
