@@ -34,6 +34,7 @@ public class StartApplicationTests : IDisposable
         Assert.Equal("<FileVersions />", File.ReadAllText(Path.Combine(dir, "Versions.xml")));
         Assert.Equal("<County />", File.ReadAllText(Path.Combine(dir, "Data", "County.xml")));
         Assert.True(SpinWait.SpinUntil(() => File.Exists(Path.Combine(dir, "restarted")), 10000));
+        Assert.Equal(dir + "/", File.ReadAllText(Path.Combine(dir, "restarted")));
     }
 
     [Fact]
@@ -79,7 +80,8 @@ public class StartApplicationTests : IDisposable
 /// The child process of StartApplicationTests (host.exe, compiled by the test into the temporary
 /// folder). Given the updater's path and arguments it runs the updater in this process, writing
 /// each message box's text to standard output and closing it; with no argument it is the restarted
-/// "Generare CP.exe" and leaves a file "restarted" beside itself.
+/// "Generare CP.exe" and leaves beside itself a file "restarted" holding the folder Mono loads
+/// its assemblies from.
 /// </summary>
 public static class UpdaterHost
 {
@@ -87,7 +89,7 @@ public static class UpdaterHost
     {
         if (args.Length == 0)
         {
-            File.WriteAllText(Path.Combine(Application.StartupPath, "restarted"), "");
+            File.WriteAllText(Path.Combine(Application.StartupPath, "restarted"), AppDomain.CurrentDomain.BaseDirectory);
             return;
         }
         new Thread(CloseMessages) { IsBackground = true }.Start();
