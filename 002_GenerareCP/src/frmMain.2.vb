@@ -95,7 +95,7 @@ Partial Public Class frmMain
         Invalidate()
     End Sub
 
-    Private Sub SplitContainer2_SplitterMoved(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs)
+    Private Sub SplitContainer2_SplitterMoved(ByVal sender As Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles SplitContainer2.SplitterMoved
         Invalidate()
     End Sub
 

@@ -39,7 +39,7 @@ Partial Public Class frmMain
         Next
     End Sub
 
-    Private Sub btAddBuilding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAddBuilding.Click
+    Private Sub btAddBuilding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAddBuilding.Click, AdaugaConstructieToolStripMenuItem.Click
         Dim newCladire As New frmCladire()
         newCladire.ShowDialog(Me)
         If newCladire.DialogResult = Windows.Forms.DialogResult.OK Then
@@ -282,6 +282,13 @@ Partial Public Class frmMain
         PopulateIndUnits()
     End Sub
 
+    Private Sub lstBuildings_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstBuildings.SelectedIndexChanged
+        ' Rebinding the list passes through no selection, and then there is no building to show.
+        If lstBuildings.SelectedIndex < 0 Then Exit Sub
+        PopulateIndUnits()
+        PopulateCommonParts()
+    End Sub
+
     Private Sub btEditCommonParts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btEditCommonParts.Click
         If lstBuildings.Items.Count = 0 Then
             MsgBox("Adaugati o constructie pentru a putea edita partile comune aferente.", MsgBoxStyle.Information, "Editare parti comune")
@@ -395,6 +402,20 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub tlbchkTopology_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tlbchkTopology.CheckStateChanged
+        VIEWMAP.ShowErrors = tlbchkTopology.Checked
+    End Sub
+
+    Private Sub tlbCleanFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tlbCleanFilter.Click
+        VIEWMAP.CleanFilter()
+        tlbCleanFilter.Enabled = False
+    End Sub
+
+    Private Sub tlbCleanSelection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tlbCleanSelection.Click
+        VIEWMAP.CleanSelection()
+        tlbCleanSelection.Enabled = False
+    End Sub
+
     Private Sub tlbchkPoint_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tlbchkPoint.CheckedChanged
         If tlbchkPoint.Checked = True Then
             VIEWMAP.ShowPointNo = True
@@ -450,6 +471,14 @@ Partial Public Class frmMain
         btEditEntity.Visible = False
         btExitEntity.Visible = True
         btDelEntity.Text = "Salveaza"
+    End Sub
+
+    Private Sub EditeazaDenumireToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditeazaDenumireToolStripMenuItem.Click
+        ' btEditBuilding edits the one building selected in dgBuildings, whose rows read "C" plus
+        ' BUILDNO as the first word of the lstEntities item does.
+        dgBuildings.ClearSelection()
+        selecteazaRand(dgBuildings, Split(lstEntities.Text, " ")(0), 0)
+        btEditBuilding_Click(sender, e)
     End Sub
 
 End Class

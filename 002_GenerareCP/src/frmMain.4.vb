@@ -332,6 +332,37 @@ Partial Public Class frmMain
         e.Cancel = True
     End Sub
 
+    Private Sub dgDeeds_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgDeeds.DataError, dgIndividualUnit.DataError
+        ' A combo value missing from its list is shown without the grid's error dialog.
+        e.Cancel = True
+    End Sub
+
+    Private Sub dgCoords_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgCoords.MouseUp
+        If e.Button = Windows.Forms.MouseButtons.Right Then popupCoordonate.Show(dgCoords, e.Location)
+    End Sub
+
+    Private Sub mnuInserareCoord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuInserareCoord.Click
+        dgCoords_KeyUp(dgCoords, New KeyEventArgs(Keys.Control Or Keys.V))
+    End Sub
+
+    ''' <summary>
+    ''' One line per point, X and Y separated by a tab and lines ended by CRLF: the text that Ctrl+V
+    ''' in dgCoords reads back.
+    ''' </summary>
+    Private Sub mnuCopiazaCoor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCopiazaCoor.Click
+        Dim str As String = ""
+        For Each row As DataGridViewRow In dgCoords.Rows
+            If Not row.IsNewRow Then str = str & row.Cells(1).Value & vbTab & row.Cells(2).Value & vbCrLf
+        Next
+        ' The clipboard takes no empty text.
+        If str <> "" Then Clipboard.SetText(str)
+    End Sub
+
+    Private Sub mnuStergePctCoor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStergePctCoor.Click
+        ' RowsRemoved renumbers the points that remain.
+        If Not dgCoords.ReadOnly AndAlso Not dgCoords.CurrentRow.IsNewRow Then dgCoords.Rows.Remove(dgCoords.CurrentRow)
+    End Sub
+
     Private Sub dgCoords_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgCoords.KeyUp
         ' Any exception ends the handler silently. One raised after the grid was cleared leaves
         ' only the rows added so far.
@@ -519,6 +550,11 @@ Partial Public Class frmMain
             PopulateElementsList()
             lstEntities.SelectedIndex = lstEntities.FindString(entity)
         End If
+    End Sub
+
+    Private Sub tabOptions_Selecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles tabOptions.Selecting
+        ' While coordinates are being edited the user stays on Date Grafice.
+        If btDelEntity.Text = "Salveaza" Then e.Cancel = True
     End Sub
 
 #End Region

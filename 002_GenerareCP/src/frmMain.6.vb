@@ -173,6 +173,69 @@ Partial Public Class frmMain
     Private Sub ActualizareVersiuneToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualizareVersiuneToolStripMenuItem.Click
         CautaActualizari(False, True)
     End Sub
+
+    Private Sub RealizeazaActualizareLaPornireaAplicatieiToolStripMenuItem_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RealizeazaActualizareLaPornireaAplicatieiToolStripMenuItem.CheckStateChanged
+        _setari.AutoUpdate = IIf(RealizeazaActualizareLaPornireaAplicatieiToolStripMenuItem.Checked, "1", "0")
+        SaveOptions()
+    End Sub
+
+    Private Sub IesireToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IesireToolStripMenuItem.Click
+        ' FormClosing offers to save first.
+        Me.Close()
+    End Sub
+
+    Private Sub ValidareToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ValidareToolStripMenuItem.Click, ToolStripButton1.Click
+        ' frmSalvare validates in its Load and reads the map through its Owner; nothing is saved.
+        Dim saveform As New frmSalvare
+        saveform.Owner = Me
+        saveform.ShowDialog(Me)
+    End Sub
+
+    Private Sub AjutorToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AjutorToolStripMenuItem1.Click
+        Dim ajutor As New Form
+        Dim docView As New WebBrowser
+        docView.Dock = DockStyle.Fill
+        docView.Navigate(Application.StartupPath + "\Data\Ajutor.htm")
+        ajutor.Controls.Add(docView)
+        ajutor.Text = "Ajutor"
+        ajutor.Size = New System.Drawing.Size(640, 560)
+        ajutor.Show(Me)
+    End Sub
+
+    Private Sub InformatiiToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InformatiiToolStripMenuItem1.Click
+        Dim infoform As New frmInfo
+        infoform.Show(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Writes _cpfile as it is, without validation, in a SalvareTemporara through binary
+    ''' serialization.
+    ''' </summary>
+    Private Sub tsmSalvareTemporara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmSalvareTemporara.Click
+        Dim diag As New SaveFileDialog
+        diag.Filter = "Salvare temporara CP(*.cptmp)|*.cptmp"
+        If diag.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            Dim salvare As New SalvareTemporara
+            salvare.CPFile = _cpfile
+            Using fs As New System.IO.FileStream(diag.FileName, System.IO.FileMode.Create)
+                Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                bf.Serialize(fs, salvare)
+            End Using
+        End If
+    End Sub
+
+    Private Sub tsmDeschideSalvareTemporara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmDeschideSalvareTemporara.Click
+        Dim opDialog As New OpenFileDialog
+        opDialog.Filter = "Salvare temporara CP(*.cptmp)|*.cptmp"
+        If opDialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            Using fs As New System.IO.FileStream(opDialog.FileName, System.IO.FileMode.Open)
+                Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                _cpfile = CType(bf.Deserialize(fs), SalvareTemporara).CPFile
+            End Using
+            RefreshAll()
+        End If
+    End Sub
+
     Public Shared Function ShowAddress(ByVal address As CPXML.AddressRow) As String
         If address Is Nothing Then
             Return ""

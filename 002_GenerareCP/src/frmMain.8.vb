@@ -386,16 +386,18 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub mnuFilter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFilter.Click
+    ''' <summary>
+    ''' Filters (mnuFilter), selects (mnuSelect) or selects and zooms to (mnuSelectZoom) the map
+    ''' polygon of the entity chosen in lstEntities.
+    ''' </summary>
+    Private Sub mnuFilter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFilter.Click, mnuSelect.Click, mnuSelectZoom.Click
         If lstEntities.SelectedIndex < 0 Then
         ElseIf lstEntities.SelectedIndex = 0 Then
             For i As Integer = 0 To VIEWMAP.Elements.Count - 1
                 If CType(VIEWMAP.Elements(i), PolygonGDI).Type = PolygonType.Teren And _
                       CType(VIEWMAP.Elements(i), PolygonGDI).ID = currentlandid Then
-                    ' Only the first polygon matching type and ID is filtered, and the
-                    ' clear-filter button follows the map's Filtered state.
-                    VIEWMAP.Filter_Polygon(i)
-                    tlbCleanFilter.Enabled = VIEWMAP.Filtered
+                    ' Only the first polygon matching type and ID is used.
+                    arataElement(sender, i)
                     Exit For
                 End If
             Next
@@ -408,8 +410,7 @@ Partial Public Class frmMain
             For i As Integer = 0 To VIEWMAP.Elements.Count - 1
                 If CType(VIEWMAP.Elements(i), PolygonGDI).Type = PolygonType.Cladire And _
                 CType(VIEWMAP.Elements(i), PolygonGDI).ID = buildid Then
-                    VIEWMAP.Filter_Polygon(i)
-                    tlbCleanFilter.Enabled = VIEWMAP.Filtered
+                    arataElement(sender, i)
                     Exit For
                 End If
             Next
@@ -417,6 +418,22 @@ Partial Public Class frmMain
         End If
 
 
+    End Sub
+
+    ''' <summary>
+    ''' The clear-filter button follows the map's Filtered state; a selection enables the
+    ''' clear-selection button.
+    ''' </summary>
+    Private Sub arataElement(ByVal sender As Object, ByVal i As Integer)
+        If sender Is mnuFilter Then
+            VIEWMAP.Filter_Polygon(i)
+            tlbCleanFilter.Enabled = VIEWMAP.Filtered
+        Else
+            VIEWMAP.Select_Polygon(i)
+            If sender Is mnuSelectZoom Then VIEWMAP.Zoom_Polygon(i)
+            tlbCleanSelection.Enabled = True
+            VIEWMAP.Invalidate()
+        End If
     End Sub
 
 End Class

@@ -82,9 +82,18 @@ Partial Public Class frmMain
 
     'added Aug 2012
     'export to DXF
-    Private Sub mnuExportDXF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExportDXF.Click
+    ''' <summary>
+    ''' From mnuExportDXF the whole immovable is written; from ExportPolilinieInDXF only the entity
+    ''' chosen in lstEntities, named by the first word of its item: "Teren" or "C" plus BUILDNO.
+    ''' </summary>
+    Private Sub mnuExportDXF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExportDXF.Click, ExportPolilinieInDXFToolStripMenuItem.Click
         Dim dxfo As New DXFExport
+        Dim entitate As String = ""
         If lstImmovables.SelectedIndex < 0 Then Exit Sub
+        If sender Is ExportPolilinieInDXFToolStripMenuItem Then
+            If lstEntities.SelectedIndex < 0 Then Exit Sub
+            entitate = Split(lstEntities.Text, " ")(0)
+        End If
         Dim diag As New SaveFileDialog
         diag.Title = "Denumirea fisierului DXF"
         diag.OverwritePrompt = True
@@ -108,7 +117,7 @@ Partial Public Class frmMain
             Dim ycoords As New ArrayList
             'ATENTIE la noul mod de calcul al coordonatelor
             Me.CoordinatesPairsStereo(xcoords, ycoords, currentlandid, 0)
-            If xcoords.Count > 0 Then dxfo.WritePolylineDXF(xcoords, ycoords, True, "teren", 50)
+            If xcoords.Count > 0 And (entitate = "" Or entitate = "Teren") Then dxfo.WritePolylineDXF(xcoords, ycoords, True, "teren", 50)
 
             Dim rows() As DataRow
             rows = _cpfile.Building.Select("LANDID=" & currentlandid)
@@ -121,7 +130,7 @@ Partial Public Class frmMain
                 ycoords = New ArrayList
                 'ATENTIE la noul mod de calcul al coordonatelor
                 Me.CoordinatesPairsStereo(xcoords, ycoords, 0, nrcad)
-                If xcoords.Count > 0 Then dxfo.WritePolylineDXF(xcoords, ycoords, True, "constructii", 200)
+                If xcoords.Count > 0 And (entitate = "" Or entitate = "C" & buil.BUILDNO) Then dxfo.WritePolylineDXF(xcoords, ycoords, True, "constructii", 200)
             Next
 
 
@@ -129,6 +138,19 @@ Partial Public Class frmMain
             dxfo.EndSectionDXF()
             dxfo.EndDXF()
         End If
+    End Sub
+
+    Private Sub ImportPolilinieDinDXFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportPolilinieDinDXFToolStripMenuItem.Click
+        If lstEntities.SelectedIndex < 0 Then Exit Sub
+        Dim frmImport As New frmImportDXFPolyline
+        ' Item 0 is the land; any other item is a building, found by its label as mnuFilter does.
+        frmImport.island = (lstEntities.SelectedIndex = 0)
+        If frmImport.island Then
+            frmImport.id = currentlandid
+        Else
+            frmImport.id = CType(_cpfile.Building.Select("LANDID=" & currentlandid & " AND BUILDNO=" & Replace(UCase(Split(lstEntities.Text, " ")(0)), "C", ""))(0), CPXML.BuildingRow).BUILDINGID
+        End If
+        If frmImport.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then RefreshAll()
     End Sub
 
 End Class
