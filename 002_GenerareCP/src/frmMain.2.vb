@@ -73,6 +73,8 @@ Partial Public Class frmMain
             RefreshAll()
         Else
             NewFile()
+            ' As after Fisier nou: the file has no path yet, so Salveaza asks where to save it.
+            booFisierNou = True
             Me.Text = Replace(Me.Text, "{1}", Application.ProductVersion)
             strFrmText = Me.Text
             ' The tabs stay disabled until an immovable exists, which the add handler checks.

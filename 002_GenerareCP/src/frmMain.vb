@@ -23,8 +23,8 @@ Partial Public Class frmMain
     ''' </summary>
     Public intFisierCounter As Integer 'Contorul pentru fisierele noi
     ''' <summary>
-    ''' The default is False, so a newly constructed form reads as not new until code sets this
-    ''' flag.
+    ''' True for a file that was never opened or saved to a path (the start without a file, Fisier
+    ''' nou): Salveaza then asks where to save instead of writing to strFisierDeschis.
     ''' </summary>
     Public booFisierNou As Boolean 'Daca fisierul este nou sau a fost deschis
     ''' <summary>
