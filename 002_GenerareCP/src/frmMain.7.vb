@@ -63,8 +63,10 @@ Partial Public Class frmMain
 
         PopulateParcels()
 
-        ' With no land rows FindByLANDID would return Nothing, so nothing below may run.
-        If _cpfile.Land.Rows.Count = 0 Then
+        ' With no land row for currentlandid (none yet, or none selected: Mono's ListBox raises
+        ' SelectedIndexChanged with no selection while it moves to another item) FindByLANDID would
+        ' return Nothing, so nothing below may run.
+        If _cpfile.Land.FindByLANDID(currentlandid) Is Nothing Then
             Exit Sub
         End If
 
@@ -246,7 +248,9 @@ Partial Public Class frmMain
         Dim dr2 As System.Data.DataRow
         Dim counter As Integer
 
-        dc1 = New System.Data.DataColumn("ID")
+        ' ID holds LANDID as an Integer, so setting lstImmovables.SelectedValue to a LANDID finds its
+        ' item (Mono matches SelectedValue by Equals, and a String "1" never equals 1).
+        dc1 = New System.Data.DataColumn("ID", GetType(Integer))
         dc2 = New System.Data.DataColumn("NUMAR_TIP")
 
         dt.Columns.Add(dc1)
