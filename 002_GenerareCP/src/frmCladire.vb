@@ -529,8 +529,6 @@ Public Class frmCladire
     Private Sub cmdBuildAddress_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBuildAddress.Click
 
         Dim frm As New frmAdresa
-        Dim me1 As New frmCladire
-        cmdBuildAddress.Parent.Text = me1.Name
 
         ' An existing address row is passed to frmAdresa. If there is no address, a new row is
         ' added to the table only after the user confirms with OK.
