@@ -16,11 +16,11 @@ Partial Public Class frmMain
             If result = MsgBoxResult.Yes Then
                 If Me.Text = strFrmText Then
                     ' The generated name is series_year_counter.cpxml. For series X12 and counter
-                    ' 3 that is X12_<year>_3.cpxml. Both branches use this name, and only the flag
-                    ' differs, depending on whether the title still lacks an opened file path.
+                    ' 3 that is X12_<year>_3.cpxml. A file whose path is in the title (opened or
+                    ' saved) is written back to that path, as Salveaza does.
                     SaveData(_setari.SerieLicenta & "_" & DateTime.Now.Year & "_" & intFisierCounter & ".cpxml", True)
                 Else
-                    SaveData(_setari.SerieLicenta & "_" & DateTime.Now.Year & "_" & intFisierCounter & ".cpxml", False)
+                    SaveData(strFisierDeschis, False)
                 End If
 
             End If
