@@ -363,22 +363,22 @@ Partial Public Class frmMain
                 Else
                     CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).OPERATIONTYPE = cmbOperationType.SelectedValue
                 End If
-                ChangeInterface(False)
             ElseIf cmbOperationType.SelectedValue = "TECH_APPROVAL" Or cmbOperationType.SelectedValue = "JUDICIAL_EXPERTISE" Then
                 If CheckbyOperation(False, True, True) = False Then
                     cmbOperationType.SelectedValue = CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).OPERATIONTYPE
                 Else
                     CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).OPERATIONTYPE = cmbOperationType.SelectedValue
                 End If
-                ChangeInterface(True)
             Else
                 If CheckbyOperation(False, True, True) = False Then
                     cmbOperationType.SelectedValue = CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).OPERATIONTYPE
                 Else
                     CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).OPERATIONTYPE = cmbOperationType.SelectedValue
                 End If
-                ChangeInterface(False)
             End If
+            ' The layout follows the operation the combo ends on: after a refused switch that is the
+            ' stored one, set back above (which ran this handler again for it).
+            ChangeInterface(cmbOperationType.SelectedValue = "TECH_APPROVAL" Or cmbOperationType.SelectedValue = "JUDICIAL_EXPERTISE")
             ' Polygon names and types depend on OPERATIONTYPE, so the map is rebuilt after every
             ' operation change.
             VIEWMAP.Elements = RepopulateGraphic(VIEWMAP.Errors)
