@@ -18,6 +18,7 @@ Public Module MainFormHelper
             "<VersionsFileFTPLocation></VersionsFileFTPLocation><AutoUpdate>0</AutoUpdate></GenerareCP>")
         GetType(ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).
             SetValue(GenerareCP.My.MyProject.Application, New ReadOnlyCollection(Of String)(New List(Of String)))
+        ' No lands, so the last window closes without asking to save (Mono's Dispose closes it).
         If _cpfile IsNot Nothing Then _cpfile.Land.Clear()
         GenerareCP.My.MyProject.Forms.frmMain = Nothing
         Dim f As frmMain = GenerareCP.My.MyProject.Forms.frmMain
