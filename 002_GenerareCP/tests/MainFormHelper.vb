@@ -5,19 +5,19 @@ Imports Microsoft.VisualBasic.ApplicationServices
 ''' <summary>
 ''' The program's main window as its start makes it, for the tests. Open() writes config.xml with
 ''' the surveyor's name and series (empty ones make the start ask for them in Optiuni) and no tips
-''' window, empties the command line the runner left in My.Application (frmMain_Load opens its
-''' first argument as a .cpxml), and shows a fresh default instance frmMain. Answer() runs a step
+''' window, puts cpxml (or nothing) as the command line in place of the runner's arguments
+''' (frmMain_Load opens the first argument as a .cpxml), and shows a fresh default instance frmMain. Answer() runs a step
 ''' while a timer answers each modal dialog or message box it opens; ChooseFile() answers a file
 ''' dialog with a path.
 ''' </summary>
 Public Module MainFormHelper
-    Public Function Open(Optional ByVal name As String = "Ion Popescu", Optional ByVal series As String = "RO-123") As frmMain
+    Public Function Open(Optional ByVal name As String = "Ion Popescu", Optional ByVal series As String = "RO-123", Optional ByVal cpxml As String = Nothing) As frmMain
         File.WriteAllText(Path.Combine(Application.StartupPath, "config.xml"),
             "<GenerareCP><NumeAutorizat>" & name & "</NumeAutorizat><SerieAutorizat>" & series & "</SerieAutorizat>" &
             "<NumarLucrare>7</NumarLucrare><Delimitatori>32,9,59</Delimitatori><ShowTips>0</ShowTips>" &
             "<VersionsFileFTPLocation></VersionsFileFTPLocation><AutoUpdate>0</AutoUpdate></GenerareCP>")
         GetType(ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).
-            SetValue(GenerareCP.My.MyProject.Application, New ReadOnlyCollection(Of String)(New List(Of String)))
+            SetValue(GenerareCP.My.MyProject.Application, New ReadOnlyCollection(Of String)(If(cpxml Is Nothing, {}, {cpxml})))
         ' No lands, so the last window closes without asking to save (Mono's Dispose closes it).
         If _cpfile IsNot Nothing Then _cpfile.Land.Clear()
         GenerareCP.My.MyProject.Forms.frmMain = Nothing

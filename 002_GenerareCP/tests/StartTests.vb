@@ -122,6 +122,13 @@ Public Class StartTests
         Return f
     End Function
 
+    Private Shared Function SampleOnDisk(ByVal name As String) As String
+        Dim cp As CPXML = SampleFile.Make()
+        cp.FileDescription(0).OPERATIONTYPE = "UPDATE_DATA_LAND"
+        cp.WriteXml(Path.Combine(Tmp, name))
+        Return Path.Combine(Tmp, name)
+    End Function
+
     Private Shared Function Coords(ByVal f As frmMain) As DataGridView
         Return CType(GetType(frmMain).GetProperty("dgCoords", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), DataGridView)
     End Function
@@ -160,6 +167,11 @@ Public Class StartTests
         Assert.Equal(0, _cpfile.Land.Count)
         Assert.Equal(f.cmbOperationType.SelectedValue, _cpfile.FileDescription(0).OPERATIONTYPE)
         Assert.False(f.tabOptions.Enabled)
+        ' A .cpxml given to the start is opened.
+        Dim given As String = SampleOnDisk("dat.cpxml")
+        f = Open(cpxml:=given)
+        Assert.EndsWith(" - " & given, f.Text)
+        Assert.Equal("Imobil 1 - vechi", f.lstImmovables.Text)
     End Sub
 
     <Fact>
@@ -270,10 +282,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub OpenFile_SaveAsWritesAndCountsTheWorkOnlyWhenValid_NewFileSavesBackToIt()
-        Dim opened As String = Path.Combine(Tmp, "deschis.cpxml")
-        Dim cp As CPXML = SampleFile.Make()
-        cp.FileDescription(0).OPERATIONTYPE = "UPDATE_DATA_LAND"
-        cp.WriteXml(opened)
+        Dim opened As String = SampleOnDisk("deschis.cpxml")
         Dim f As frmMain = Open()
         FileToChoose = opened
         Click(f.DeschideFisierToolStripMenuItem)
