@@ -10,12 +10,13 @@ Partial Public Class frmMain
             valuser = MsgBox("Salvati datele inainte de inchiderea aplicatiei?", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, "Salvare la iesire")
             If valuser = MsgBoxResult.Yes Then
                 ' The title still equals strFrmText only when no file name has been appended to
-                ' it. The flag therefore tells SaveData whether the data came from an opened file.
-                ' The name is "<series>_<year>_<counter>.cpxml", e.g. "X12_<year>_7.cpxml".
+                ' it: a new file is offered the name "<series>_<year>_<counter>.cpxml", e.g.
+                ' "X12_<year>_7.cpxml"; an opened (or saved) file is written back to its path, as
+                ' Salveaza does.
                 If Text = strFrmText Then
                     SaveData(_setari.SerieLicenta & "_" & Date.Now.Year & "_" & intFisierCounter & ".cpxml", True)
                 Else
-                    SaveData(_setari.SerieLicenta & "_" & Date.Now.Year & "_" & intFisierCounter & ".cpxml", False)
+                    SaveData(strFisierDeschis, False)
                 End If
                 ' A save attempt that leaves DialogResult at Abort keeps the form open.
                 If DialogResult = Windows.Forms.DialogResult.Abort Then
