@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Collections.ObjectModel
 
 ''' <summary>frmMain's menus, toolbars and controls that had no handler (issue 7), used as a user would.</summary>
 Public Class MainEventsTests
@@ -8,14 +7,7 @@ Public Class MainEventsTests
 
     ''' <summary>The program's default frmMain, started afresh (no file) with the surveyor set.</summary>
     Private Shared Function StartMain() As frmMain
-        File.WriteAllText(Path.Combine(Application.StartupPath, "config.xml"), "<GenerareCP><NumeAutorizat>Ion Popescu</NumeAutorizat><SerieAutorizat>RO-123</SerieAutorizat><NumarLucrare>1</NumarLucrare><Delimitatori>32,9,59</Delimitatori><ShowTips>0</ShowTips><VersionsFileFTPLocation></VersionsFileFTPLocation><AutoUpdate>0</AutoUpdate></GenerareCP>")
-        ' The runner's own arguments are no .cpxml to open.
-        GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", NonPublic).SetValue(Global.GenerareCP.My.MyProject.Application, New ReadOnlyCollection(Of String)(New String() {}))
-        Global.GenerareCP.My.MyProject.Forms.frmMain = Nothing
-        _cpfile = Nothing ' as at a real start: no other test's file checked against the operation
-        Dim f As frmMain = Global.GenerareCP.My.MyProject.Forms.frmMain
-        f.Show()
-        Return f
+        Return MainFormHelper.Open()
     End Function
 
     ''' <summary>StartMain with SampleFile open as UPDATE_DATA_LAND, for which it is valid.</summary>
@@ -52,13 +44,6 @@ Public Class MainEventsTests
         Return seen
     End Function
 
-    ''' <summary>Types file into a (Mono) file dialog's name box and presses its Open/Save button.</summary>
-    Private Shared Sub Choose(ByVal dialog As Form, ByVal file As String)
-        Dim owner As Object = dialog.GetType().GetField("owner", NonPublic).GetValue(dialog)
-        CType(GetType(FileDialog).GetField("fileNameComboBox", NonPublic).GetValue(owner), ComboBox).Text = file
-        CType(dialog.AcceptButton, Button).PerformClick()
-    End Sub
-
     Private Shared Function TempFile(ByVal ext As String) As String
         Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ext)
     End Function
@@ -88,10 +73,10 @@ Public Class MainEventsTests
         Dim f As frmMain = OpenSample()
         _cpfile.Person.Clear() ' a file that would not pass validation
         Dim tmp As String = TempFile(".cptmp")
-        Modal(Sub() f.tsmSalvareTemporara.PerformClick(), Sub(d) Choose(d, tmp))
+        Modal(Sub() f.tsmSalvareTemporara.PerformClick(), Sub(d) ChooseFile(d, tmp))
         Assert.True(File.Exists(tmp))
         f = StartMain()
-        Modal(Sub() f.tsmDeschideSalvareTemporara.PerformClick(), Sub(d) Choose(d, tmp))
+        Modal(Sub() f.tsmDeschideSalvareTemporara.PerformClick(), Sub(d) ChooseFile(d, tmp))
         Assert.Equal(0, _cpfile.Person.Count)
         Assert.Equal(8, _cpfile.Points.Count)
         Assert.Equal(1, f.lstImmovables.Items.Count)
@@ -176,7 +161,7 @@ Public Class MainEventsTests
         Assert.Equal(_cpfile.Building(0).BUILDINGID, wizard.id)
 
         Dim dxf As String = TempFile(".dxf")
-        Modal(Sub() f.ExportPolilinieInDXFToolStripMenuItem.PerformClick(), Sub(d) Choose(d, dxf))
+        Modal(Sub() f.ExportPolilinieInDXFToolStripMenuItem.PerformClick(), Sub(d) ChooseFile(d, dxf))
         Dim lines As String() = File.ReadAllLines(dxf)
         Assert.Equal(1, lines.Count(Function(l) l = "POLYLINE"))
         Assert.Equal(5, lines.Count(Function(l) l = "VERTEX")) ' C1's four points, closed
@@ -301,7 +286,7 @@ Public Class MainEventsTests
         _cpfile.FileDescription(0).OPERATIONTYPE = "UPDATE_DATA_LAND"
         f.RefreshAll()
         Dim saved As String = TempFile(".cpxml")
-        Dim seen = Modal(Sub() f.SalveazaToolStripMenuItem.PerformClick(), Sub(d) If TypeOf d IsNot frmSalvare Then Choose(d, saved))
+        Dim seen = Modal(Sub() f.SalveazaToolStripMenuItem.PerformClick(), Sub(d) If TypeOf d IsNot frmSalvare Then ChooseFile(d, saved))
         Assert.True(File.Exists(saved))
         Assert.EndsWith(" - " & saved, f.Text)
         Dim back As New CPXML

@@ -21,6 +21,7 @@ Public Module MainFormHelper
         ' No lands, so the last window closes without asking to save (Mono's Dispose closes it).
         If _cpfile IsNot Nothing Then _cpfile.Land.Clear()
         GenerareCP.My.MyProject.Forms.frmMain = Nothing
+        _cpfile = Nothing ' as at a real start: no earlier test's file is checked against the operation
         Dim f As frmMain = GenerareCP.My.MyProject.Forms.frmMain
         f.Show()
         Application.DoEvents()
