@@ -1,4 +1,3 @@
-Imports System.CodeDom.Compiler
 Imports System.Reflection
 
 ''' <summary>
@@ -103,10 +102,9 @@ Public Class AutoUpdateTests
             versions.WriteXml(IO.Path.Combine(dir, "Versions.xml"))
         End If
         Dim bin = IO.Path.GetDirectoryName(New Uri(GetType(AutoUpdateTests).Assembly.CodeBase).LocalPath)
-        Dim host As New CompilerParameters({IO.Path.Combine(bin, "GenerareCP.Tests.dll")}, IO.Path.Combine(dir, "host.exe")) With {.GenerateExecutable = True}
-        Dim compiled = New Microsoft.CSharp.CSharpCodeProvider().CompileAssemblyFromSource(host, "class H { [System.STAThread] static void Main(string[] a) { GenerareCP.Tests.UpdateHost.Run(a); } }")
-        Assert.Empty(compiled.Errors)
-        IO.File.Copy(host.OutputAssembly, IO.Path.Combine(dir, "AUTOUPDATE.EXE"))
+        ' The tests' own exe (its Main is UpdateHost.Main) is the host, and the harmless AUTOUPDATE.EXE.
+        IO.File.Copy(IO.Path.Combine(bin, "GenerareCP.Tests.exe"), IO.Path.Combine(dir, "host.exe"))
+        IO.File.Copy(IO.Path.Combine(bin, "GenerareCP.Tests.exe"), IO.Path.Combine(dir, "AUTOUPDATE.EXE"))
         Dim child = Mono(bin, IO.Path.Combine(dir, "host.exe"), location, CStr(cuActualizare), CStr(cuMesaj))
         Dim output As New Text.StringBuilder
         AddHandler child.OutputDataReceived, Sub(sender, e) If e.Data IsNot Nothing Then output.AppendLine(e.Data)
@@ -171,7 +169,7 @@ Public Class AutoUpdateTests
 End Class
 
 ''' <summary>
-''' The child process of AutoUpdateTests (host.exe, compiled by the test into the temporary folder).
+''' The child process of AutoUpdateTests (host.exe, the tests' exe copied into the temporary folder).
 ''' With three arguments (location, CuActualizare, CuMesaj) it runs CautaActualizari, writing each
 ''' message box's text to standard output and closing it, and choosing frmUpdateTimer's first
 ''' offer; with one argument it is the harmless AUTOUPDATE.EXE and records the argument.
@@ -179,7 +177,8 @@ End Class
 Public Module UpdateHost
     Private offered As Boolean
 
-    Public Sub Run(ByVal args() As String)
+    <STAThread>
+    Public Sub Main(ByVal args() As String)
         If args.Length = 1 Then
             IO.File.WriteAllText(IO.Path.Combine(Application.StartupPath, "AUTOUPDATE.args"), args(0))
             Return
