@@ -7,7 +7,7 @@ Public Module SampleFile
     Public Function Make() As CPXML
         Dim cp As New CPXML()
         Dim fd = cp.FileDescription.AddFileDescriptionRow("test", "1.0.0", "FIRST_REGISTRATION", "Ion Popescu", "RO-123")
-        Dim adr = cp.Address.AddAddressRow("179132", "179141", True, "", "", "Strada", "Lalelelor", "7", "", "", "", "", "", "", "")
+        Dim adr = cp.Address.AddAddressRow("179141", "179141", True, "", "", "Strada", "Lalelelor", "7", "", "", "", "", "", "", "")
         cp.Person.AddPersonRow(adr, "Maria", True, "Ionescu", "2800101000000", "", "I", "RO", "CI", "XX", "123456", "", "", "", fd)
         cp.Deed.AddDeedRow("12", New Date(2020, 1, 2), "CONTRACT", "Notar", fd)
         Dim land = cp.Land.AddLandRow("", "", "100", adr, 1200, 1200, False, fd, 100)

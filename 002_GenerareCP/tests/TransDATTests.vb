@@ -72,4 +72,23 @@ Public Class TransDATTests
         Assert.Equal(-1.0, lon)
     End Sub
 
+    <Fact>
+    Public Sub MenuConvertsEveryPointOfABucharestFileToStereo70()
+        Dim f As frmMain = MainFormHelper.Open()
+        _cpfile = SampleFile.Make()
+        _cpfile.FileDescription(0).OPERATIONTYPE = "UPDATE_DATA_LAND" ' an old immovable: valid for it
+        f.RefreshAll()
+        Dim x70, y70, bx70, by70 As Double
+        TransDAT.Transform.ST30toST70(40.0, 30.0, x70, y70)
+        TransDAT.Transform.ST30toST70(10.0, 20.0, bx70, by70)
+        Dim seen = MainFormHelper.Answer(Sub() f.Stereo30BucurestiStereo1970RomaniaToolStripMenuItem.PerformClick(), Function(d) DialogResult.OK)
+        Assert.Equal({"Conversie in Stereo 70: Toate coordonatele au fost translatate cu succes in Stereo70."}, seen)
+        ' Point 3 of the land was X 40, Y 30 (East, North in Stereo 30); X and Y are East and North.
+        Assert.Equal(y70, _cpfile.Points(2).X, 3)
+        Assert.Equal(x70, _cpfile.Points(2).Y, 3)
+        ' The building's last point (10, 20) too.
+        Assert.Equal(by70, _cpfile.Points(7).X, 3)
+        Assert.Equal(bx70, _cpfile.Points(7).Y, 3)
+    End Sub
+
 End Class
