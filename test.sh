@@ -5,5 +5,5 @@ cd "$(dirname "$0")"
 dotnet build 002_GenerareCP/tests
 dotnet build 001_My/tests
 export MONO_IOMAP=all
-xvfb-run -a mono 002_GenerareCP/tests/bin/Debug/net48/xunit.console.exe \
+timeout 1800 xvfb-run -a mono 002_GenerareCP/tests/bin/Debug/net48/xunit.console.exe \
   002_GenerareCP/tests/bin/Debug/net48/GenerareCP.Tests.exe 001_My/tests/bin/Debug/net48/AUTOUPDATE.Tests.dll
