@@ -513,9 +513,9 @@ Partial Public Class CPXML
                 ' buildings.
                 _cpfile.Land.FindByLANDID(e.Row.LANDID).SetBUILDINGLEGALAREANull()
             Else
-                ' A building with a null LEGALAREA leaves the parcel's recorded building area
-                ' unchanged when other buildings remain on that parcel.
-                If Not e.Row.IsLEGALAREANull Then
+                ' A building with a null LEGALAREA, or a parcel with no recorded building area,
+                ' leaves the parcel's building area unchanged when other buildings remain on it.
+                If Not e.Row.IsLEGALAREANull AndAlso Not _cpfile.Land.FindByLANDID(e.Row.LANDID).IsBUILDINGLEGALAREANull Then
                     Dim v As Double = _cpfile.Land.FindByLANDID(e.Row.LANDID).BUILDINGLEGALAREA
                     ' If the parcel's recorded total equals this building's own area, no other
                     ' building contributed to it, and the total is cleared. For example, a total

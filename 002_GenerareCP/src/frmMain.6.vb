@@ -22,7 +22,8 @@ Partial Public Class frmMain
                 Else
                     SaveData(strFisierDeschis, False)
                 End If
-
+                ' A refused or cancelled save leaves DialogResult at Abort, and the work stays.
+                If DialogResult = Windows.Forms.DialogResult.Abort Then Exit Sub
             End If
             NewFile()
             clearAll()
@@ -413,6 +414,7 @@ Partial Public Class frmMain
                         txtTechApprovalDate.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).APPROVALDATE.ToString("dd.MM.yyyy")
                     End If
                     txtTechApprovalNo.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).APPROVALNO.ToString
+                    txtTechIssuedBy.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).APPROVALISSUEDBY.ToString
                     txtTechExecutant.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).EXECUTANT.ToString
                     txtTechName.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).NAME.ToString
                     txtTechPurpose.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).PURPOSE.ToString

@@ -378,14 +378,14 @@ Partial Public Class frmMain
             mydlg.OverwritePrompt = True
 
             If mydlg.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-                ' The 255-character limit applies to the part after the last "\". When it is
-                ' exceeded nothing is written and the counter is not advanced.
-                If (Split(mydlg.FileName, "\")(Split(mydlg.FileName, "\").Length - 1)).Length > 255 Then
+                ' The 255-character limit applies to the file's name. When it is exceeded nothing
+                ' is written and the counter is not advanced.
+                If Path.GetFileName(mydlg.FileName).Length > 255 Then
                     MsgBox("Numele fisierului este prea mare. Maximul de caractere este 255." & Chr(13) & Chr(10) & "Modificati numele fisierului.", MsgBoxStyle.Exclamation, "Input incorect")
                 Else
                     ' Every save needs exactly one FileDescription row at index 0. It is stamped
                     ' with the name, version, operation type and licence details before writing.
-                    CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILENAME = (Split(mydlg.FileName, "\")(Split(mydlg.FileName, "\").Length - 1))
+                    CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILENAME = Path.GetFileName(mydlg.FileName)
                     CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILEVERSION = Application.ProductVersion.ToString
                     CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).OPERATIONTYPE = cmbOperationType.SelectedValue
                     CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).LICENSEDNAME = _setari.NumeAutorizat
@@ -407,7 +407,7 @@ Partial Public Class frmMain
                 Me.DialogResult = System.Windows.Forms.DialogResult.Abort
             End If
         Else
-            CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILENAME = (Split(filename, "\")(Split(filename, "\").Length - 1))
+            CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILENAME = Path.GetFileName(filename)
             CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILEVERSION = Application.ProductVersion.ToString
             CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).OPERATIONTYPE = cmbOperationType.SelectedValue
             CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).LICENSEDNAME = _setari.NumeAutorizat

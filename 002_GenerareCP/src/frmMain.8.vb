@@ -29,6 +29,7 @@ Partial Public Class frmMain
         For i = 0 To _cpfile.Land.Rows.Count - 1
             poly = New PolygonGDI
             points = New PointsGDI
+            tpoly = Nothing
             landpoint = _cpfile.Points.Select("IMMOVABLEID=" & CType(_cpfile.Land.Rows(i), CPXML.LandRow).LANDID)
             If landpoint.Length > 0 Then
                 For k = 0 To landpoint.Length - 1
@@ -122,8 +123,10 @@ Partial Public Class frmMain
                     If CType(_cpfile.Land.Rows(i), CPXML.LandRow).ISNEW Then
                         err = clsTopology.IsSelfIntersectPolygon(tpoly3, "Imobilul " & i + 1 & " - nou." & vbCrLf & "Poligonul constructiei C" & buildings(j).Item("BUILDNO").ToString & vbCrLf)
                         If Not err Is Nothing Then _errors.Add(err)
-                        err = clsTopology.IsNotContainedBy(tpoly, "imobilului teren " & i + 1 & " - nou", tpoly3, "constructiei C" & buildings(j).Item("BUILDNO").ToString)
-                        If Not err Is Nothing Then _errors.Add(err)
+                        If Not tpoly Is Nothing Then
+                            err = clsTopology.IsNotContainedBy(tpoly, "imobilului teren " & i + 1 & " - nou", tpoly3, "constructiei C" & buildings(j).Item("BUILDNO").ToString)
+                            If Not err Is Nothing Then _errors.Add(err)
+                        End If
 
                     Else
                         err1 = clsTopology.IsSelfIntersectPolygon(tpoly3, "Imobilul " & i + 1 & " - vechi." & vbCrLf & "Poligonul constructiei C" & buildings(j).Item("BUILDNO").ToString & vbCrLf)

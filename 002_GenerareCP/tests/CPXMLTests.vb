@@ -31,6 +31,11 @@ Public Class CPXMLTests
         modMain._cpfile = SampleFile.Make()
         Dim cp = modMain._cpfile
         Dim second = cp.Building.AddBuildingRow(cp.Land(0), Nothing, 2, 30, 30, "CL", 1, 0, 0, "", True, 30, "", 0)
+        ' The land's building area never typed: nothing to subtract.
+        cp.Land(0).SetBUILDINGLEGALAREANull()
+        second.Delete()
+        Assert.True(cp.Land(0).IsBUILDINGLEGALAREANull())
+        second = cp.Building.AddBuildingRow(cp.Land(0), Nothing, 2, 30, 30, "CL", 1, 0, 0, "", True, 30, "", 0)
         cp.Land(0).BUILDINGLEGALAREA = 130
         second.Delete()
         Assert.Equal(100.0, cp.Land(0).BUILDINGLEGALAREA)

@@ -175,6 +175,11 @@ Public Class MapTopologyTests
         OpenFile(Square(0, 0, 100), Square(10, 10, 10))
         Repopulate(errors)
         Assert.Equal(0, errors.Count)
+        ' A second land with no points yet: its C1 is drawn and held against no other land's outline.
+        Dim second As CPXML.LandRow = _cpfile.Land.AddLandRow("", "", "", Nothing, 0, 0, True, _cpfile.FileDescription(0), 0)
+        AddPoints("BUILDINGID", _cpfile.Building.AddBuildingRow(second, Nothing, 1, 0, 0, "CL", 1, 0, 0, "", True, 0, "", 0).BUILDINGID, Square(200, 0, 10))
+        Assert.Equal("I2- C1", CType(Repopulate(errors)(2), PolygonGDI).Name)
+        Assert.Equal(0, errors.Count)
         ' C2 overlaps C1 by 100 mp, C3 lies wholly outside the land, C4 crosses itself at (55, 55).
         OpenFile(Square(0, 0, 100), Square(10, 10, 20), Square(20, 20, 20), Square(200, 0, 10), New Double() {50, 50, 60, 60, 60, 50, 50, 60})
         Dim map As TestMap = NewMap()

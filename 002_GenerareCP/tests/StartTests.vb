@@ -239,6 +239,7 @@ Public Class StartTests
         Click(f.cmdEditApproval)
         Assert.Equal("Primaria", f.txtTechBeneficiary.Text)
         Assert.Equal("03.04.2021", f.txtTechApprovalDate.Text)
+        Assert.Equal("OCPI", f.txtTechIssuedBy.Text)
         Assert.Equal("OCPI", _cpfile.Approval(0).APPROVALISSUEDBY)
     End Sub
 
@@ -294,7 +295,7 @@ Public Class StartTests
         FileToChoose = Path.Combine(Tmp, "copie.cpxml")
         File.Delete(FileToChoose)
         Assert.Equal({"Save As"}, Click(f.SalveazaCaToolStripMenuItem))
-        Assert.True(File.Exists(FileToChoose))
+        Assert.Contains("<FILENAME>copie.cpxml</FILENAME>", File.ReadAllText(FileToChoose))
         Assert.Equal("8", WorkNumber())
 
         ' Without deeds the validation list shows and nothing is written.
@@ -308,6 +309,9 @@ Public Class StartTests
         Assert.Equal("Nu sunt introduse acte juridice.", list.Items(0).SubItems(1).Text)
         Assert.False(File.Exists(FileToChoose))
         Assert.Equal("8", WorkNumber())
+        ' Fisier nou, Yes: the refused save keeps the work.
+        Click(f.FisierNouToolStripMenuItem)
+        Assert.Equal(1, _cpfile.Land.Count)
 
         ' Fisier nou on the saved file: Yes writes it back where it is, then the window is empty.
         _cpfile.Deed.AddDeedRow("12", New Date(2020, 1, 2), "NOTARIAL_DEED", "Notar", _cpfile.FileDescription(0))
