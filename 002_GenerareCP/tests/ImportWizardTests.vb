@@ -208,7 +208,10 @@ Public Class ImportWizardTests
         Return captions
     End Function
 
+    ''' <summary>Presses the wizard's button, once every control of the page shown lies inside that page.</summary>
     Private Shared Sub Press(ByVal wizard As CustomControls.Wizard, ByVal caption As String)
+        Dim page = wizard.Pages.Single(Function(p) p.Visible)
+        Assert.All(page.Controls.Cast(Of Control)(), Sub(c) Assert.True(page.ClientRectangle.Contains(c.Bounds), page.Name & "." & c.Name))
         AllControls(wizard).OfType(Of Button)().First(Function(b) b.Text = caption).PerformClick()
     End Sub
 

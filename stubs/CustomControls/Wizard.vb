@@ -21,7 +21,7 @@ Public Class WizardPage
         End Get
         Set(ByVal value As String)
             _title = value
-            If Parent IsNot Nothing Then Parent.Invalidate()
+            Invalidate()
         End Set
     End Property
 End Class
@@ -142,6 +142,7 @@ Public Class Wizard
     Friend Sub Attach(ByVal page As WizardPage)
         page.Visible = False
         If Not Controls.Contains(page) Then Controls.Add(page)
+        AddHandler page.Paint, AddressOf PaintHeader
         If _selected < 0 Then ShowPage(0)
     End Sub
 
@@ -174,10 +175,10 @@ Public Class Wizard
         Next
         _selected = index
         Dim page As WizardPage = Pages(index)
-        page.SetBounds(0, HeaderHeight, Width, Math.Max(0, Height - pnlButtons.Height - HeaderHeight))
+        page.SetBounds(0, 0, Width, Math.Max(0, Height - pnlButtons.Height))
         btnBack.Enabled = index > 0 AndAlso page.Style <> WizardPageStyle.Finish
         btnNext.Visible = page.Style <> WizardPageStyle.Finish
-        Invalidate()
+        page.Invalidate()
     End Sub
 
     ''' <summary>On a Finish page the button ends the wizard; elsewhere it cancels, unless a handler says no.</summary>
@@ -195,10 +196,9 @@ Public Class Wizard
         If form IsNot Nothing AndAlso Not form.Modal Then form.Close()
     End Sub
 
-    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-        MyBase.OnPaint(e)
-        If _selected < 0 Then Return
-        Dim page As WizardPage = Pages(_selected)
+    ''' <summary>The header, on the page's own top band that the forms' designers leave free.</summary>
+    Private Sub PaintHeader(ByVal sender As Object, ByVal e As PaintEventArgs)
+        Dim page As WizardPage = CType(sender, WizardPage)
         Dim image As Image = If(page.Style = WizardPageStyle.Standard, HeaderImage, WelcomeImage)
         e.Graphics.FillRectangle(Brushes.White, 0, 0, Width, HeaderHeight)
         If image IsNot Nothing Then e.Graphics.DrawImage(image, Width - image.Width - 8, 8)
