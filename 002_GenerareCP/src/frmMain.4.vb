@@ -337,6 +337,15 @@ Partial Public Class frmMain
         e.Cancel = True
     End Sub
 
+    ''' <summary>
+    ''' Mono begins editing on a right click on the current cell, which leaves the grid broken once
+    ''' the popup's paste clears it, and on Ctrl+V, which then never reaches dgCoords_KeyUp; .NET
+    ''' begins on neither.
+    ''' </summary>
+    Private Sub dgCoords_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgCoords.CellBeginEdit
+        e.Cancel = Control.MouseButtons = Windows.Forms.MouseButtons.Right Or (Control.ModifierKeys And Keys.Control) = Keys.Control
+    End Sub
+
     Private Sub dgCoords_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgCoords.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then popupCoordonate.Show(dgCoords, e.Location)
     End Sub
@@ -518,9 +527,10 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Renumbering after every add or remove keeps cell 0 at 1..n in grid order, overwriting any
-    ''' number typed or pasted. The new row is skipped.
+    ''' number typed or pasted. The new row is skipped. A typed row is numbered on UserAddedRow:
+    ''' Mono raises no RowsAdded for it, only UserAddedRow once it is committed.
     ''' </summary>
-    Private Sub dgCoords_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgCoords.RowsAdded
+    Private Sub dgCoords_RowsAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgCoords.RowsAdded, dgCoords.UserAddedRow
         For i As Integer = 0 To dgCoords.RowCount - 1
             If Not dgCoords.Rows(i).IsNewRow Then dgCoords.Rows(i).Cells(0).Value = i + 1
         Next

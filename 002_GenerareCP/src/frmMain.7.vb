@@ -101,9 +101,13 @@ Partial Public Class frmMain
         dgCoords.Columns(0).ReadOnly = True
 
         dgCoords.Columns(1).ValueType = Type.GetType("System.Double")
+        ' Mono's text cells keep the type they were made with (Object), not the column's, so the
+        ' templates carry Double to the rows made later, the new row included.
+        dgCoords.Columns(1).CellTemplate.ValueType = dgCoords.Columns(1).ValueType
         ' Coordinates display with three decimals, e.g. 512345.6 shows as 512345.600.
         dgCoords.Columns(1).DefaultCellStyle.Format = "#####0.000"
         dgCoords.Columns(2).ValueType = Type.GetType("System.Double")
+        dgCoords.Columns(2).CellTemplate.ValueType = dgCoords.Columns(2).ValueType
         dgCoords.Columns(2).DefaultCellStyle.Format = "#####0.000"
 
     End Sub

@@ -231,6 +231,27 @@ Public Class MainEventsTests
     End Sub
 
     <Fact>
+    Public Sub CoordinatesPopup_InsertAfterARightClickOnTheCurrentCell_PastesAllPoints()
+        Dim f As frmMain = OpenSample()
+        f.tabPrincipal.SelectedIndex = 1 ' the grid in view
+        f.lstEntities.SelectedIndex = 0
+        f.EditeazaCoordonateToolStripMenuItem.PerformClick()
+        Dim grid As DataGridView = CType(f.Controls.Find("dgCoords", True).Single(), DataGridView)
+        grid.CurrentCell = grid.Rows(4).Cells(1) ' the new row's Nord, clicked once
+        Dim cell = grid.GetCellDisplayRectangle(1, 4, False)
+        Dim rightClick As New MouseEventArgs(MouseButtons.Right, 1, cell.X + 5, cell.Y + 5, 0)
+        ' Mono's X11 driver holds the pressed buttons: a user's right click sets them before MouseDown.
+        Dim pressed As FieldInfo = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("MouseState", BindingFlags.NonPublic Or BindingFlags.Static)
+        pressed.SetValue(Nothing, MouseButtons.Right)
+        Raise(grid, "OnMouseDown", rightClick)
+        pressed.SetValue(Nothing, MouseButtons.None)
+        Raise(grid, "OnMouseUp", rightClick)
+        Clipboard.SetText("1" & vbTab & "2" & vbCrLf & "3" & vbTab & "4" & vbCrLf & "5" & vbTab & "6" & vbCrLf)
+        f.mnuInserareCoord.PerformClick() ' from the open menu
+        Assert.Equal({"1:0,0", "2:40,0", "3:40,30", "4:0,30", "5:1,2", "6:3,4", "7:5,6"}, grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value & ":" & CDbl(r.Cells(1).Value) & "," & CDbl(r.Cells(2).Value)))
+    End Sub
+
+    <Fact>
     Public Sub DataError_OnDeedsAndIndividualUnits_IsKeptFromTheErrorDialog()
         Dim f As frmMain = OpenSample()
         For Each grid As DataGridView In New DataGridView() {f.dgDeeds, f.dgIndividualUnit}

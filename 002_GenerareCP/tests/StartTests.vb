@@ -280,6 +280,49 @@ Public Class StartTests
         Assert.Equal(4, _cpfile.Points.Count)
     End Sub
 
+    ''' <summary>A new immovable with the coordinates of its land open for editing.</summary>
+    Private Shared Function EditNewLand() As frmMain
+        Dim f As frmMain = Open()
+        f.tabPrincipal.SelectedIndex = 1
+        Click(f.btAddImmovable)
+        f.lstEntities.SelectedIndex = 0
+        f.EditeazaCoordonateToolStripMenuItem.PerformClick()
+        Return f
+    End Function
+
+    ''' <summary>Types text into a cell of the coordinates grid as the keys do; False when the grid refuses it.</summary>
+    Private Shared Function TypeInto(ByVal f As frmMain, ByVal row As Integer, ByVal col As Integer, ByVal text As String) As Boolean
+        Coords(f).CurrentCell = Coords(f).Rows(row).Cells(col)
+        Coords(f).BeginEdit(True)
+        Coords(f).EditingControl.Text = text
+        Return Coords(f).EndEdit()
+    End Function
+
+    <Fact>
+    Public Sub Coordinates_TypedPoints_AreNumberedAndSavedSo()
+        Dim f As frmMain = EditNewLand()
+        Dim xy As String() = {"400000", "500000", "400040", "500000", "400040", "500030"}
+        For k As Integer = 0 To xy.Length - 1 Step 2
+            Dim row As Integer = Coords(f).NewRowIndex
+            TypeInto(f, row, 1, xy(k))
+            TypeInto(f, row, 2, xy(k + 1))
+        Next
+        Assert.Equal({1, 2, 3}, Coords(f).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value))
+        Click(f.btDelEntity)
+        Assert.Equal({"1", "2", "3"}, _cpfile.Points.Cast(Of CPXML.PointsRow).Select(Function(p) p.NO))
+        Assert.Equal(600, _cpfile.Land(0).MEASUREDAREA)
+    End Sub
+
+    <Fact>
+    Public Sub Coordinates_ANonNumericValue_IsRefusedWithAMessage()
+        Dim f As frmMain = EditNewLand()
+        Dim kept As Boolean
+        Assert.Equal({"Informatie: Valoarea introdusa pentru coordonata X a punctului  nu este o valoare numerica."},
+                     Answer(Sub() kept = TypeInto(f, 0, 1, "abc"), AddressOf Reply))
+        Assert.False(kept)
+        Assert.Null(Coords(f).Rows(0).Cells(1).Value)
+    End Sub
+
     <Fact>
     Public Sub OpenFile_SaveAsWritesAndCountsTheWorkOnlyWhenValid_NewFileSavesBackToIt()
         Dim opened As String = SampleOnDisk("deschis.cpxml")
