@@ -93,6 +93,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ReadOnlyGrid(ByVal value As Boolean)
+        ' The current cell is left first: Mono keeps a new row that holds it as "being added" once
+        ' adding is switched off, and the next edit then shows the last point as the new row.
+        If value Then dgCoords.CurrentCell = Nothing
         dgCoords.AllowUserToAddRows = Not value
         dgCoords.AllowUserToDeleteRows = Not value
         dgCoords.ReadOnly = value

@@ -309,9 +309,14 @@ Public Class StartTests
             TypeInto(f, row, 2, xy(k + 1))
         Next
         Assert.Equal({1, 2, 3}, Coords(f).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(0).Value))
+        Coords(f).CurrentCell = Coords(f).Rows(3).Cells(1) ' Enter after the last point
         Click(f.btDelEntity)
         Assert.Equal({"1", "2", "3"}, _cpfile.Points.Cast(Of CPXML.PointsRow).Select(Function(p) p.NO))
         Assert.Equal(600, _cpfile.Land(0).MEASUREDAREA)
+        ' Edited again, the grid holds the three points and a new row after them.
+        f.lstEntities.SelectedIndex = 0
+        f.EditeazaCoordonateToolStripMenuItem.PerformClick()
+        Assert.Equal(3, Coords(f).NewRowIndex)
     End Sub
 
     <Fact>
