@@ -55,7 +55,7 @@ Public Class FileDownloadControl
             Dim resp1 As WebResponse = req.GetResponse()
 
             ToolStripProgressBar1.Value = 0
-            ToolStripProgressBar1.Maximum = Math.Abs(resp1.ContentLength)
+            ToolStripProgressBar1.Maximum = CInt(Math.Min(Math.Abs(resp1.ContentLength), CLng(Integer.MaxValue)))
 
             DownloadSpeedTimer.Enabled = True
 
@@ -74,7 +74,7 @@ Public Class FileDownloadControl
                 Application.DoEvents()
 
                 ' Keeps Value from going past Maximum, which the progress bar does not accept.
-                If ToolStripProgressBar1.Value + numBytesRead <= ToolStripProgressBar1.Maximum Then
+                If CLng(ToolStripProgressBar1.Value) + numBytesRead <= ToolStripProgressBar1.Maximum Then
                     ToolStripProgressBar1.Value += numBytesRead
                 Else
                     ToolStripProgressBar1.Value = ToolStripProgressBar1.Maximum
@@ -83,6 +83,7 @@ Public Class FileDownloadControl
                 fs.Write(buff, 0, numBytesRead)
             Loop While numBytesRead <> 0
 
+            fs.Flush()
             Return True
 
         Catch ex As Exception
