@@ -22,16 +22,34 @@ Public Class GeometryValidation
     End Property
 
     Private Function OverlapPointLine(ByVal p As PointGDI, ByVal line As Line) As Boolean
-        ' Every test is strict and the bounds are rounded to 3 decimals, so a point on a segment's
-        ' endpoint does not count. This includes the corner shared by consecutive edges.
-        If p.X > Math.Round(Math.Min(line.StartPoint.X, line.EndPoint.X), 3) And p.X < Math.Round(Math.Max(line.StartPoint.X, line.EndPoint.X), 3) And _
-            p.Y > Math.Round(Math.Min(line.StartPoint.Y, line.EndPoint.Y), 3) And p.Y < Math.Round(Math.Max(line.StartPoint.Y, line.EndPoint.Y), 3) Then
+        ' Every test is strict, except on the axis where a vertical or horizontal segment has no
+        ' extent, and the bounds are rounded to 3 decimals, so a point on a segment's endpoint
+        ' does not count, nor any point of a zero-length segment. This includes the corner shared
+        ' by consecutive edges.
+        If ((p.X > Math.Round(Math.Min(line.StartPoint.X, line.EndPoint.X), 3) And p.X < Math.Round(Math.Max(line.StartPoint.X, line.EndPoint.X), 3)) Or _
+            (line.StartPoint.X = line.EndPoint.X And line.StartPoint.Y <> line.EndPoint.Y And p.X = Math.Round(line.StartPoint.X, 3))) And _
+            ((p.Y > Math.Round(Math.Min(line.StartPoint.Y, line.EndPoint.Y), 3) And p.Y < Math.Round(Math.Max(line.StartPoint.Y, line.EndPoint.Y), 3)) Or _
+            (line.StartPoint.Y = line.EndPoint.Y And line.StartPoint.X <> line.EndPoint.X And p.Y = Math.Round(line.StartPoint.Y, 3))) Then
             Return True
         Else
             Return False
         End If
     End Function
 
+
+    Private Function OverlapCollinear(ByVal l1 As Line, ByVal l2 As Line, ByRef _intpoint As PointGDI) As Boolean
+        Dim candidates() As PointGDI = {l2.StartPoint, l2.EndPoint, l1.StartPoint, l1.EndPoint}
+        Dim others() As Line = {l1, l1, l2, l2}
+        Dim k As Integer
+        For k = 0 To 3
+            Dim p As New PointGDI("1", Math.Round(candidates(k).X, 3), Math.Round(candidates(k).Y, 3))
+            If OverlapPointLine(p, others(k)) Then
+                _intpoint = p
+                Return True
+            End If
+        Next
+        Return False
+    End Function
 
     ''' <summary>
     ''' numnull is only ever set, never cleared, so callers must pass False. For a vertical line,
@@ -86,12 +104,27 @@ Public Class GeometryValidation
         Dim num As Boolean = False
         GetEquation(l1, dir1, deltaACy, num)
         GetEquation(l2, dir2, deltaDCx, flag)
-        ' A vertical edge on either side returns Coincident, which IsSelfIntersecting does not
-        ' report.
-        If num Then
+        ' Two vertical edges are checked for overlap when they share the same X; a single
+        ' vertical edge is intersected at its X.
+        If num And flag Then
+            If l1.StartPoint.X = l2.StartPoint.X AndAlso OverlapCollinear(l1, l2, _intpoint) Then
+                Return IntersectResult.Intersecting
+            End If
             Return IntersectResult.Coincident
-        ElseIf flag Then
-            Return IntersectResult.Coincident
+        ElseIf num Or flag Then
+            If num Then
+                deltaBAy = Math.Round(l1.StartPoint.X, 3)
+                intY = Math.Round(dir2 * l1.StartPoint.X + deltaDCx, 3)
+            Else
+                deltaBAy = Math.Round(l2.StartPoint.X, 3)
+                intY = Math.Round(dir1 * l2.StartPoint.X + deltaACy, 3)
+            End If
+            _intpoint = New PointGDI("1", deltaBAy, intY)
+            If OverlapPointLine(_intpoint, l1) And OverlapPointLine(_intpoint, l2) Then
+                Return IntersectResult.Intersecting
+            Else
+                Return IntersectResult.Not_Interesting
+            End If
         ElseIf dir1 <> dir2 Then
             ' x = (b2 - b1) / (m1 - m2). Example: y = x and y = -x + 2 give x = (2 - 0) / (1 + 1)
             ' = 1, y = 1.
@@ -114,10 +147,9 @@ Public Class GeometryValidation
             ' Parallel lines with different intercepts reach the end without a Return, so the enum
             ' default Parallel comes back.
             If deltaACy = deltaDCx Then
-                Dim point As New PointGDI("1", deltaBAy, intY)
-                flag = OverlapPointLine(point, l2)
-                If Not flag Then
-                    flag = OverlapPointLine(point, l1)
+                flag = OverlapCollinear(l1, l2, _intpoint)
+                If flag Then
+                    Return IntersectResult.Intersecting
                 End If
                 Return IntersectResult.Coincident
             Else
@@ -135,10 +167,9 @@ Public Class GeometryValidation
             Dim i As Integer
             Dim j As Integer
             Dim current As PointGDI
-            ' Every ordered pair is tested. An edge paired with itself is Coincident and is
-            ' skipped, while a real crossing is reported twice, once as (i,j) and once as (j,i).
+            ' Each unordered pair is tested once, and an edge is never paired with itself.
             For i = 0 To _lines.Count - 1
-                For j = 0 To _lines.Count - 1
+                For j = i + 1 To _lines.Count - 1
                     current = New PointGDI()
                     If Lineintersection(_lines(i), _lines(j), current) = IntersectResult.Intersecting Then
                         If Name = "" Then

@@ -218,6 +218,22 @@ Public Class MapTopologyTests
     End Sub
 
     <Fact>
+    Public Sub GeometryValidation_AxisParallelEdges_EachCrossingReportedOnce()
+        Dim msg As String = ""
+        ' An L with collinear consecutive edges and a ring that repeats its first point are valid.
+        For Each valid As PolygonGDI In {Outline(0, 0, 5, 0, 10, 0, 10, 5, 5, 5, 5, 10, 0, 10), Outline(0, 0, 10, 0, 10, 10, 0, 10, 0, 0)}
+            Dim geom As New GeometryValidation With {.Points = valid.Points}
+            Assert.False(geom.IsSelfIntersecting(msg))
+        Next
+        ' A bow-tie, a vertical and a horizontal edge crossing, two overlapping vertical edges.
+        For Each crossed As PolygonGDI In {Outline(0, 0, 10, 10, 10, 0, 0, 10), Outline(0, 0, 10, 5, 5, 10, 5, -5), Outline(0, 0, 10, 0, 2, 5, 8, -5), Outline(0, 0, 0, 10, 5, 10, 5, 7, 0, 7, 0, 3, -5, 3, -5, 0)}
+            Dim geom As New GeometryValidation With {.Points = crossed.Points}
+            Assert.True(geom.IsSelfIntersecting(msg))
+            Assert.Equal(1, UBound(Split(msg, vbCrLf)))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Transform_WorldToScreenAndBack()
         Dim t As New MapControl.Transform
         Dim topleft As New PointF(1000, 2000), bottomright As New PointF(1100, 1950)
