@@ -476,6 +476,7 @@ Public Class MapControl
         pgdi.Add(Elements(index))
         pgdi.CenterOfEntities()
         tr.CalculateScale(New SizeF(Me.Width, Me.Height), pgdi.TopLeftPoint, pgdi.BottomRightPoint)
+        tr.Graphics.Dispose()
         ' Only the zoom is taken from the temporary fit. The path bounds must be read after
         ' setting it, so the centring below uses the new zoom. ExtentScale and ExtentPanX/Y of the
         ' main transform still describe the full extent.
@@ -607,8 +608,12 @@ Public Class MapControl
                 rect.Y = _transform.TransformToScreen(New PointF(_elements.TopLeftPoint.X + deltaw, _elements.TopLeftPoint.Y - deltah), _elements.TopLeftPoint, _elements.BottomRightPoint).Y
                 rect.Width = _rectangle.Width * _transform.ZoomValue
                 rect.Height = _rectangle.Height * _transform.ZoomValue
-                e.Graphics.FillRectangle(New SolidBrush(Color.Yellow), rect)
-                e.Graphics.DrawRectangle(New Pen(Color.Red, 3), rect)
+                Using br As New SolidBrush(Color.Yellow)
+                    e.Graphics.FillRectangle(br, rect)
+                End Using
+                Using pn As New Pen(Color.Red, 3)
+                    e.Graphics.DrawRectangle(pn, rect)
+                End Using
             End If
         End If
 
@@ -648,7 +653,9 @@ Public Class MapControl
             ' Pixel length divided by the zoom gives world length: a 30 x 40 pixel drag at zoom 2
             ' reads 25 m.
             Dim distance As Double = Math.Sqrt((_oldmousey - rulery) ^ 2 + (_oldmousex - rulerx) ^ 2) / _transform.ZoomValue
-            e.Graphics.DrawLine(New Pen(Color.LightSeaGreen, 2), rulerx - _transform.PanPositionX, rulery - _transform.PanPositionY, _oldmousex - _transform.PanPositionX, _oldmousey - _transform.PanPositionY)
+            Using pn As New Pen(Color.LightSeaGreen, 2)
+                e.Graphics.DrawLine(pn, rulerx - _transform.PanPositionX, rulery - _transform.PanPositionY, _oldmousex - _transform.PanPositionX, _oldmousey - _transform.PanPositionY)
+            End Using
             DrawRotatedRectangle(e.Graphics, "[ " & FormatNumber(distance, 2, TriState.False, TriState.False, TriState.False) & " m]", rot_ang, ptm.X, ptm.Y)
             DrawRotatedText(e.Graphics, "[ " & FormatNumber(distance, 2, TriState.False, TriState.False, TriState.False) & " m]", rot_ang, ptm.X, ptm.Y)
         End If
@@ -658,7 +665,9 @@ Public Class MapControl
                 rot_ang = Math.Atan((_oldmousey - rulery) / (_oldmousex - rulerx))
                 rot_ang = rot_ang * 180 / Math.PI
             End If
-            e.Graphics.DrawLine(New Pen(Color.LightSeaGreen, 2), rotatex - _transform.PanPositionX, rotatey - _transform.PanPositionY, _oldmousex - _transform.PanPositionX, _oldmousey - _transform.PanPositionY)
+            Using pn As New Pen(Color.LightSeaGreen, 2)
+                e.Graphics.DrawLine(pn, rotatex - _transform.PanPositionX, rotatey - _transform.PanPositionY, _oldmousex - _transform.PanPositionX, _oldmousey - _transform.PanPositionY)
+            End Using
         End If
     End Sub
     Private Sub DrawRotatedRectangle(ByVal gr As Graphics, ByVal txt As String, ByVal angle As Single, ByVal cx As Double, ByVal cy As Double)
@@ -669,7 +678,10 @@ Public Class MapControl
 
         Dim x0 As Integer = cx
         Dim y0 As Integer = cy
-        Dim string_size As SizeF = gr.MeasureString(txt, New Font("Arial", 10, FontStyle.Regular))
+        Dim string_size As SizeF
+        Using fnt As New Font("Arial", 10, FontStyle.Regular)
+            string_size = gr.MeasureString(txt, fnt)
+        End Using
         gr_path.AddRectangle(New RectangleF(cx - (string_size.Width / 2), cy - (string_size.Height / 2), string_size.Width, string_size.Height))
         Dim rotate_at As New Drawing2D.Matrix()
         ' The box and the text both rotate about the rounded centre (x0, y0), so they stay
@@ -678,6 +690,9 @@ Public Class MapControl
         gr_path.Transform(rotate_at)
         gr.FillPath(Brushes.White, gr_path)
         gr.DrawPath(Pens.White, gr_path)
+        rotate_at.Dispose()
+        gr_path.Dispose()
+        bounds.Dispose()
     End Sub
     Private Sub DrawRotatedText(ByVal gr As Graphics, ByVal txt As String, ByVal angle As Single, ByVal cx As Double, ByVal cy As Double)
         Dim bounds As New System.Drawing.StringFormat
@@ -686,12 +701,17 @@ Public Class MapControl
         Dim gr_path As New Drawing2D.GraphicsPath(Drawing2D.FillMode.Alternate)
         Dim x0 As Integer = cx
         Dim y0 As Integer = cy
-        gr_path.AddString(txt, New FontFamily("Arial"), 0, 10, New PointF(x0, y0), bounds)
+        Using ff As New FontFamily("Arial")
+            gr_path.AddString(txt, ff, 0, 10, New PointF(x0, y0), bounds)
+        End Using
         Dim rotate_at As New Drawing2D.Matrix()
         rotate_at.RotateAt(angle, New PointF(x0, y0))
         gr_path.Transform(rotate_at)
         gr.FillPath(Brushes.Black, gr_path)
         gr.DrawPath(Pens.Black, gr_path)
+        rotate_at.Dispose()
+        gr_path.Dispose()
+        bounds.Dispose()
     End Sub
     Private Sub MapControl_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' CalculateScale also overwrites PanPositionX/Y, so a resize re-centres the view for the
