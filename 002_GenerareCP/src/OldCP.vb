@@ -98,7 +98,9 @@ Public Class OldCP
                 FilePut(1, CurrentPoint)
             Next
             FileClose(1)
+            Return True
         Catch ex As Exception
+            FileClose(1)
             Throw New Exception("Nu s-a putut salva fisierul " & UCase(_filename))
         End Try
     End Function
@@ -137,7 +139,7 @@ Public Class OldCP
                 Try
                     If _filestruct.IsAp = True Then
                         If InStr(CurrentParcel.MeasuredArea, CultureInfo.CurrentCulture.NumberFormat.CurrencyGroupSeparator) > 0 Then
-                            CurrentParcel.MeasuredArea = Replace(CurrentParcel.MeasuredArea, CultureInfo.CurrentUICulture.NumberFormat.CurrencyGroupSeparator, CultureInfo.CurrentUICulture.NumberFormat.CurrencyDecimalSeparator)
+                            CurrentParcel.MeasuredArea = Replace(CurrentParcel.MeasuredArea, CultureInfo.CurrentCulture.NumberFormat.CurrencyGroupSeparator, CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator)
                         End If
                         ' The '.' to ',' rewrite makes "12.5" parse as 12.5 only where the current
                         ' culture uses ',' as decimal separator. The Double is stored back as a
@@ -161,7 +163,7 @@ Public Class OldCP
                 Try
                     If _filestruct.IsAp = True Then
                         If InStr(CurrentBuilding.MeasuredArea, CultureInfo.CurrentCulture.NumberFormat.CurrencyGroupSeparator) > 0 Then
-                            CurrentBuilding.MeasuredArea = Replace(CurrentBuilding.MeasuredArea, CultureInfo.CurrentUICulture.NumberFormat.NumberGroupSeparator, CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
+                            CurrentBuilding.MeasuredArea = Replace(CurrentBuilding.MeasuredArea, CultureInfo.CurrentCulture.NumberFormat.CurrencyGroupSeparator, CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator)
                         End If
                         CurrentBuilding.MeasuredArea = Convert.ToDouble(Replace(Trim(CurrentBuilding.MeasuredArea), ".", ","))
                     Else
