@@ -295,8 +295,9 @@ Public Class PolygonGDI
                              ByVal location As PointF, _
                              ByVal g As Graphics)
         Dim p As New Drawing2D.GraphicsPath()
+        Dim ff As New FontFamily(fontname)
         p.AddString(text, _
-                        New FontFamily(fontname), _
+                        ff, _
                         style, _
                         Convert.ToSingle(size), _
                         location, _
@@ -305,12 +306,16 @@ Public Class PolygonGDI
         ' Draw thick borders first.
         Dim pen As New Pen(halocolor, 2)
         g.DrawPath(pen, p)
+        pen.Dispose()
 
         ' Then fill the path.
 
-        g.FillPath(New SolidBrush(textcolor), p)
+        Dim brush As New SolidBrush(textcolor)
+        g.FillPath(brush, p)
+        brush.Dispose()
 
         p.Dispose()
+        ff.Dispose()
     End Sub
 
     ''' <summary>
@@ -364,7 +369,10 @@ Public Class PolygonGDI
                     New PointF(CType(center.X, Single), CType(center.Y, Single)), _
                     topleft, _
                     bottomright)
-                Dim namesize As SizeF = g.MeasureString(Name, New Font("Arial", 14, FontStyle.Bold))
+                Dim namesize As SizeF
+                Using namefont As New Font("Arial", 14, FontStyle.Bold)
+                    namesize = g.MeasureString(Name, namefont)
+                End Using
                 ' A parcel that is hidden by the filter gets its name in light gray, so it still
                 ' shows which parcel it is.
                 If filtered And Not _Singlevisible Then
@@ -396,8 +404,10 @@ Public Class PolygonGDI
                 ' Selection draws red at double width, but not in single-visible mode, where the
                 ' type colour is kept.
                 If Selected And Not _Singlevisible Then
-                    g.DrawLine(New Pen(Color.Red, CType(LineWidth * 2, Single)), _
-                    startpoint.X, startpoint.Y, endpoint.X, endpoint.Y)
+                    Using redpen As New Pen(Color.Red, CType(LineWidth * 2, Single))
+                        g.DrawLine(redpen, _
+                        startpoint.X, startpoint.Y, endpoint.X, endpoint.Y)
+                    End Using
                 Else
                     Dim selectedpen As New Pen(LineColor, CType(LineWidth, Single))
                     ' A parcel that is not legal is drawn with dotted edges.
@@ -407,6 +417,7 @@ Public Class PolygonGDI
                     g.DrawLine(selectedpen, _
                                         startpoint.X, startpoint.Y, _
                                         endpoint.X, endpoint.Y)
+                    selectedpen.Dispose()
                 End If
 
             Else
@@ -417,6 +428,7 @@ Public Class PolygonGDI
                 g.DrawLine(selectedpen, _
                                     startpoint.X, startpoint.Y, _
                                     endpoint.X, endpoint.Y)
+                selectedpen.Dispose()
             End If
         Next
 
@@ -776,27 +788,27 @@ Public Class PolygonGDI
         Dim minx, maxx, miny, maxy As Double
         Dim i, pcount As Integer
         With Points
-            maxx = .Item(1).X
-            minx = .Item(1).X
-            miny = .Item(1).Y
-            maxy = .Item(1).Y
+            maxx = .Item(0).X
+            minx = .Item(0).X
+            miny = .Item(0).Y
+            maxy = .Item(0).Y
             pcount = .PointsCount
-            For i = 2 To pcount
-                If .Item(i).X < maxx Then
+            For i = 1 To pcount - 1
+                If .Item(i).X > maxx Then
                     maxx = .Item(i).X
-                ElseIf .Item(i).X > minx Then
+                ElseIf .Item(i).X < minx Then
                     minx = .Item(i).X
                 End If
-                If .Item(i).Y < maxy Then
-                    maxx = .Item(i).Y
-                ElseIf .Item(i).Y > miny Then
-                    minx = .Item(i).Y
+                If .Item(i).Y > maxy Then
+                    maxy = .Item(i).Y
+                ElseIf .Item(i).Y < miny Then
+                    miny = .Item(i).Y
                 End If
             Next i
         End With
         pgcenter.No = Name
-        pgcenter.X = (minx - maxx) / 2
-        pgcenter.Y = (miny - maxy) / 2
+        pgcenter.X = (minx + maxx) / 2
+        pgcenter.Y = (miny + maxy) / 2
         Return pgcenter
     End Function
 
@@ -899,6 +911,7 @@ Public Class PolygonGDI
                 Dim pens As New Pen(Color.Black, 2)
                 Dim graph As New Drawing2D.GraphicsPath()
                 Dim size As New SizeF()
+                Try
                 Dim prstl As PointF = _transform.TransformToScreen( _
                New PointF(CType(StartPoint.X, Single), _
                         CType(StartPoint.Y, Single)), _
@@ -937,6 +950,10 @@ Public Class PolygonGDI
                         Return False
                     End If
                 End If
+                Finally
+                    pens.Dispose()
+                    graph.Dispose()
+                End Try
             End Function
         End Class
 

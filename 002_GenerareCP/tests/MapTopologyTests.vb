@@ -246,4 +246,10 @@ Public Class MapTopologyTests
         Assert.Equal(1010, w.X, 3)
         Assert.Equal(1990, w.Y, 3)
     End Sub
+
+    <Fact>
+    Public Sub CenterofPolygon_IsTheMiddleOfTheBounds()
+        Dim c As PointGDI = Outline(10, 20, 30, 20, 30, 40, 20, 50, 10, 40).CenterofPolygon()
+        Assert.Equal({20.0, 35.0}, {c.X, c.Y})
+    End Sub
 End Class
