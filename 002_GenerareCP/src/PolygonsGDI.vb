@@ -1,6 +1,7 @@
 ''' <summary>
-''' Collection of PolygonGDI items. Add, Item, Remove, RemoveAt, Clear and Count all go to the
-''' private _list, so the storage inherited from ArrayList stays empty.
+''' Collection of PolygonGDI items. Add, Insert, Item, Remove, RemoveAt, Clear, Count, Contains,
+''' IndexOf and ToArray all go to the private _list, so the storage inherited from ArrayList stays
+''' empty.
 ''' </summary>
 Public Class PolygonsGDI : Inherits ArrayList
     Private _list As ArrayList = New ArrayList
@@ -16,6 +17,23 @@ Public Class PolygonsGDI : Inherits ArrayList
         _list.Add(value)
         CenterOfEntities()
         Return _list.Count - 1
+    End Function
+
+    Public Overrides Sub Insert(ByVal index As Integer, ByVal value As Object)
+        _list.Insert(index, value)
+        CenterOfEntities()
+    End Sub
+    Public Overrides Function Contains(ByVal item As Object) As Boolean
+        Return _list.Contains(item)
+    End Function
+    Public Overrides Function IndexOf(ByVal value As Object) As Integer
+        Return _list.IndexOf(value)
+    End Function
+    Public Overrides Function ToArray() As Object()
+        Return _list.ToArray()
+    End Function
+    Public Overrides Function ToArray(ByVal type As Type) As Array
+        Return _list.ToArray(type)
     End Function
 
     Public Overrides Property Item(ByVal index As Integer) As Object
@@ -95,8 +113,10 @@ Public Class PolygonsGDI : Inherits ArrayList
             Dim transformedPoint As PointF = transform.TransformToScreen(newP, TopLeftPoint, BottomRightPoint)
             ' The ring is drawn with a 3-pixel pen before the fill, so the fill covers the inner
             ' half of the ring and only an outer halo stays visible.
-            g.DrawEllipse(New Pen(firstPolygon.HighLightColor, 3), transformedPoint.X - firstPolygon.PointDiameter / 2, transformedPoint.Y - _
-                          firstPolygon.PointDiameter / 2, firstPolygon.PointDiameter, firstPolygon.PointDiameter)
+            Using ringPen As New Pen(firstPolygon.HighLightColor, 3)
+                g.DrawEllipse(ringPen, transformedPoint.X - firstPolygon.PointDiameter / 2, transformedPoint.Y - _
+                              firstPolygon.PointDiameter / 2, firstPolygon.PointDiameter, firstPolygon.PointDiameter)
+            End Using
             g.FillEllipse(firstPolygon.PointColor, transformedPoint.X - firstPolygon.PointDiameter / 2, transformedPoint.Y - _
                           firstPolygon.PointDiameter / 2, firstPolygon.PointDiameter, firstPolygon.PointDiameter)
         Next
@@ -105,34 +125,38 @@ Public Class PolygonsGDI : Inherits ArrayList
             Dim transformedPoint2 As PointF = transform.TransformToScreen(New PointF(Line.EndPoint.X, Line.EndPoint.Y), TopLeftPoint, BottomRightPoint)
             ' Highlighted segments use twice the polygon's line width so they stand out over the
             ' normal outline.
-            g.DrawLine(New Pen(firstPolygon.HighLightColor, firstPolygon.LineWidth * 2), transformedPoint1.X, transformedPoint1.Y, transformedPoint2.X, transformedPoint2.Y)
+            Using linePen As New Pen(firstPolygon.HighLightColor, firstPolygon.LineWidth * 2)
+                g.DrawLine(linePen, transformedPoint1.X, transformedPoint1.Y, transformedPoint2.X, transformedPoint2.Y)
+            End Using
         Next
+        Using textFont As New Font("Arial", 8, FontStyle.Regular), textFormat As New StringFormat, borderPen As New Pen(Color.Black, 0.1)
         If pointsText <> "" Then
             pointsText = "Puncte:" + vbNewLine + pointsText
             Dim pointsTextSizeF As New SizeF
             ' The measure uses the same 8-point Arial that DrawString uses, so the box fits the
             ' text.
-            pointsTextSizeF = g.MeasureString(pointsText, New Font("Arial", 8, FontStyle.Regular), p, New StringFormat)
+            pointsTextSizeF = g.MeasureString(pointsText, textFont, p, textFormat)
             ' The points box sits to the left of p, with a 3-pixel gap, and its bottom edge is at
             ' p.Y. The pan offset is subtracted so the box follows the cursor position on screen.
             g.FillRectangle(Brushes.LightYellow, New RectangleF(New PointF(p.X - transform.PanPositionX - pointsTextSizeF.Width - 3, _
                             p.Y - transform.PanPositionY - pointsTextSizeF.Height), pointsTextSizeF))
-            g.DrawRectangle(New Pen(Color.Black, 0.1), p.X - transform.PanPositionX - pointsTextSizeF.Width - 3, p.Y - transform.PanPositionY - pointsTextSizeF.Height, _
+            g.DrawRectangle(borderPen, p.X - transform.PanPositionX - pointsTextSizeF.Width - 3, p.Y - transform.PanPositionY - pointsTextSizeF.Height, _
                             pointsTextSizeF.Width, pointsTextSizeF.Height)
-            g.DrawString(pointsText, New Font("Arial", 8, FontStyle.Regular), Brushes.Black, p.X - transform.PanPositionX - pointsTextSizeF.Width - 3, p.Y - transform.PanPositionY - pointsTextSizeF.Height)
+            g.DrawString(pointsText, textFont, Brushes.Black, p.X - transform.PanPositionX - pointsTextSizeF.Width - 3, p.Y - transform.PanPositionY - pointsTextSizeF.Height)
         End If
         If linestext <> "" Then
             linestext = "Segmente:" + vbNewLine + linestext
             Dim linesTextSizeF As New SizeF
-            linesTextSizeF = g.MeasureString(linestext, New Font("Arial", 8, FontStyle.Regular), p, New StringFormat)
+            linesTextSizeF = g.MeasureString(linestext, textFont, p, textFormat)
             ' The segments box starts at p, to the right of the points box, with the same bottom
             ' edge.
             g.FillRectangle(Brushes.LightYellow, New RectangleF(New PointF(p.X - transform.PanPositionX, _
                             p.Y - transform.PanPositionY - linesTextSizeF.Height), linesTextSizeF))
-            g.DrawRectangle(New Pen(Color.Black, 0.1), p.X - transform.PanPositionX, p.Y - transform.PanPositionY - linesTextSizeF.Height, _
+            g.DrawRectangle(borderPen, p.X - transform.PanPositionX, p.Y - transform.PanPositionY - linesTextSizeF.Height, _
                              linesTextSizeF.Width, linesTextSizeF.Height)
-            g.DrawString(linestext, New Font("Arial", 8, FontStyle.Regular), Brushes.Black, p.X - transform.PanPositionX, p.Y - transform.PanPositionY - linesTextSizeF.Height)
+            g.DrawString(linestext, textFont, Brushes.Black, p.X - transform.PanPositionX, p.Y - transform.PanPositionY - linesTextSizeF.Height)
         End If
+        End Using
     End Sub
     Public Sub Draw(transform As MapControl.Transform, focused As Boolean, p As PointF, g As Graphics, filtered As Boolean)
         Dim i As Integer
@@ -177,6 +201,7 @@ Public Class PolygonsGDI : Inherits ArrayList
         Dim labels As LabelsGDI = New LabelsGDI
         Dim label As LabelGDI = New LabelGDI
         For i As Integer = 0 To _list.Count - 1 'Labeling of polygons' names
+            If CType(_list(i), PolygonGDI).Points.Count = 0 Then Continue For
             label = New LabelGDI
             label.Value = CType(_list(i), PolygonGDI).Name
             Dim centroid As PointGDI = CType(_list(i), PolygonGDI).CentroidArea
@@ -240,8 +265,9 @@ Public Class PolygonsGDI : Inherits ArrayList
                 label.TextColor = Color.Violet
                 labels.Add(label)
             Next
-            ' Every polygon needs at least one point here. With exactly one point, this adds a 0 m
+            ' Polygons with no points get no closing label here. With exactly one point, this adds a 0 m
             ' label.
+            If polygon.Points.Count > 0 Then
             label = New LabelGDI  ' last segment of polygon
             Dim lastpoint1 As PointGDI = CType(polygon.Points(polygon.Points.Count - 1), PointGDI)
             Dim lastpoint2 As PointGDI = CType(polygon.Points(0), PointGDI)
@@ -279,6 +305,7 @@ Public Class PolygonsGDI : Inherits ArrayList
             label.LabelType = LabelGDI.LabelTypeEnum.DistanceLine
             label.TextColor = Color.Violet
             labels.Add(label)
+            End If
         Next
         For i As Integer = 0 To _list.Count - 1
             Dim polygon As PolygonGDI = CType(_list(i), PolygonGDI)
