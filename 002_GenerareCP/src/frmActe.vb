@@ -107,7 +107,7 @@ Public Class frmActe
             booRetVal = False
         Else
             If txtDeedDate.MaskCompleted Then
-                If Not IsDate(txtDeedDate.Text) And (txtDeedDate.Text <> "00/00/0000") Then
+                If Not IsDate(txtDeedDate.Text) Then
                     MsgBox("Data introdusa este incorecta. Verificati data introdusa sau setarile din Regional Settings", vbExclamation + vbOKOnly, "Validare Document")
                     booRetVal = False
                 End If
