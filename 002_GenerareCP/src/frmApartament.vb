@@ -8,8 +8,8 @@ Public Class frmApartament
 
 #Region "Variables"
     ''' <summary>
-    ''' Set by a KeyDown handler and consumed by the following KeyPress, which swallows the
-    ''' character and resets the flag. Only KeyPress can cancel a typed character through Handled.
+    ''' Cleared and then set by a KeyDown handler, and consumed by the following KeyPress, which
+    ''' swallows the character. Only KeyPress can cancel a typed character through Handled.
     ''' </summary>
     Dim booInputIncorect As Boolean = False
 
@@ -525,6 +525,7 @@ Public Class frmApartament
     End Sub
 
     Private Sub txtProvenientaNoua_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtProvenientaNoua.KeyDown
+        booInputIncorect = False
         If Not (((CInt(e.KeyCode) >= 44) And (CInt(e.KeyCode) <= Keys.D9)) Or _
                 ((CInt(e.KeyCode) >= Keys.NumPad0) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back)) Or e.Shift Then
@@ -540,6 +541,7 @@ Public Class frmApartament
     End Sub
 
     Private Sub txtCotaPartiComune_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCotaPartiComune.KeyDown
+        booInputIncorect = False
         If Not (((CInt(e.KeyCode) >= 44) And (CInt(e.KeyCode) <= Keys.D9)) Or _
                 ((CInt(e.KeyCode) >= Keys.NumPad0) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back) Or _
@@ -589,6 +591,7 @@ Public Class frmApartament
     End Sub
 
     Private Sub txtCotaTerenIndiviza_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCotaTerenIndiviza.KeyDown
+        booInputIncorect = False
         If Not (((CInt(e.KeyCode) >= 44) And (CInt(e.KeyCode) <= Keys.D9)) Or _
                 ((CInt(e.KeyCode) >= Keys.NumPad0) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back) Or _
@@ -633,6 +636,7 @@ Public Class frmApartament
     ''' digits are accepted from the keyboard here.
     ''' </summary>
     Private Sub txtSupMasurataSol_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSupMasurataSol.KeyDown
+        booInputIncorect = False
         If Not (((CInt(e.KeyCode) >= 44) And (CInt(e.KeyCode) <= Keys.D9)) Or _
                 ((CInt(e.KeyCode) >= Keys.NumPad0) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back)) Or e.Shift Then
@@ -651,6 +655,7 @@ Public Class frmApartament
     ''' Same as the ground area, but the decimal point is allowed.
     ''' </summary>
     Private Sub txtSupUtila_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSupUtila.KeyDown
+        booInputIncorect = False
         If Not (((CInt(e.KeyCode) >= 44) And (CInt(e.KeyCode) <= Keys.D9)) Or _
                 ((CInt(e.KeyCode) >= Keys.NumPad0) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back) Or _
@@ -689,7 +694,7 @@ Public Class frmApartament
                 End If
 
             Next
-            If InStrRev(oldiu, Trim(txtProvenientaNoua.Text)) = 0 Then
+            If Array.IndexOf(Split(oldiu, "~"), Trim(txtProvenientaNoua.Text)) = -1 Then
 
 
                 If Not Me.txtProvenienta.Text = "" Then
@@ -713,7 +718,7 @@ Public Class frmApartament
                     End If
                 End If
             Next
-            If InStrRev(oldiu, Trim(txtProvenientaNoua.Text)) = 0 Then
+            If Array.IndexOf(Split(oldiu, "~"), Trim(txtProvenientaNoua.Text)) = -1 Then
                 txtProvenienta.Text = txtProvenientaNoua.Text
                 txtProvenientaNoua.Text = ""
             Else
@@ -729,6 +734,7 @@ Public Class frmApartament
                 " Daca continuati aceasta provenienta va fi stersa", _
                 MsgBoxStyle.OkCancel, "Confirmare") = MsgBoxResult.Ok Then
                 txtProvenienta.Text = ""
+            Else
                 chkTipOperatie.CheckState = CheckState.Checked
             End If
 
