@@ -44,7 +44,7 @@ Public Class frmApproval
 		Me.txtTechName.Text = Me._currentapproval.NAME
 		Me.txtTechPurpose.Text = Me._currentapproval.PURPOSE
 		Me.txtTechApprovalNo.Text = Me._currentapproval.APPROVALNO
-		If Not (Me._currentapproval.IsAPPROVALISSUEDBYNull AndAlso Me._currentapproval.APPROVALISSUEDBY.ToString = "") Then
+		If Not (Me._currentapproval.IsAPPROVALISSUEDBYNull OrElse Me._currentapproval.APPROVALISSUEDBY.ToString = "") Then
 			Me.cmbTechIssuedBy.SelectedValue = Me._currentapproval.APPROVALISSUEDBY
 		Else
 			cmbTechIssuedBy.SelectedIndex = -1
@@ -103,7 +103,7 @@ Public Class frmApproval
 				MsgBox("Nu ati completat data avizului.", MsgBoxStyle.Critical, "Eroare")
 				booSaveApproval = False
 			ElseIf Me.dtTechApprovalDate.MaskCompleted Then
-				If Not IsDate(Me.dtTechApprovalDate.Text) And Not (Me.dtTechApprovalDate.Text = "00/00/0000") Then
+				If Not IsDate(Me.dtTechApprovalDate.Text) Then
 					MsgBox("Data introdusa este incorecta. Verificati data introdusa sau setarile din Regional Settings", MsgBoxStyle.Critical, "Eroare")
 					booSaveApproval = False
 				End If

@@ -414,7 +414,7 @@ Partial Public Class frmMain
                         txtTechApprovalDate.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).APPROVALDATE.ToString("dd.MM.yyyy")
                     End If
                     txtTechApprovalNo.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).APPROVALNO.ToString
-                    txtTechIssuedBy.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).APPROVALISSUEDBY.ToString
+                    txtTechIssuedBy.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).Item("APPROVALISSUEDBY").ToString
                     txtTechExecutant.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).EXECUTANT.ToString
                     txtTechName.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).NAME.ToString
                     txtTechPurpose.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).PURPOSE.ToString
