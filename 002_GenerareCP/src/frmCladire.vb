@@ -1,8 +1,8 @@
 Public Class frmCladire
     ''' <summary>
     ''' Set by a KeyDown handler and consumed by the next KeyPress on the same box, which then
-    ''' swallows the character. KeyDown fires before KeyPress, so the flag is reset once the
-    ''' rejected key has been dropped.
+    ''' swallows the character. Each KeyDown clears it first, so a rejected key that raises no
+    ''' KeyPress (an arrow key) does not swallow the next one.
     ''' </summary>
     Private booInputIncorect As Boolean = False
     Public currentBuilding As CPXML.BuildingRow
@@ -132,7 +132,7 @@ Public Class frmCladire
             End If
 
             ' ''suprafata construita desfasurata nu poate fi mai mica decat suprafata masurata
-            If Trim(txtTotalArea.Text).Length > 1 Then
+            If Trim(txtTotalArea.Text).Length > 0 Then
                 If Convert.ToInt64(txtTotalArea.Text) < Convert.ToInt64(txtMeasuredArea.Text) Then
                     txtTotalArea.BackColor = Color.Pink
                     MsgBox("Suprafata desfasurata introdusa este mai mica decat cea masurata la sol", MsgBoxStyle.Critical, "Eroare")
@@ -169,6 +169,15 @@ Public Class frmCladire
                 booResult = False
             End If
 
+            '-check taxvalue
+            If txtTaxValue.Text <> "" AndAlso Not IsNumeric(Replace(txtTaxValue.Text, System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator, System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)) Then
+                txtTaxValue.BackColor = Color.Pink
+                MsgBox("Valoarea de impozitare nu este o valoare numerica.", MsgBoxStyle.Critical, "Validare Constructii")
+                booResult = False
+            Else
+                txtTaxValue.BackColor = SystemColors.Window
+            End If
+
             ' Notes are required, which matches the bold "Mentiuni" group caption.
             If Trim(txtNotes.Text) = "" Then
                 MsgBox("Nu ati introdus mentiuni/detalii privind constructia.", MsgBoxStyle.Critical, "Eroare")
@@ -199,7 +208,7 @@ Public Class frmCladire
             With currentBuilding
                 .TOPONO = Trim(txtTopoNo.Text)
                 .LANDID = frmMain.currentlandid
-                .BUILDNO = Replace(UCase(txtBuildNo.Text), "C", "")
+                .BUILDNO = Replace(UCase(strBuildNo), "C", "")
                 .ISLEGAL = chkAreActe.CheckState
                 .MEASUREDAREA = Trim(txtMeasuredArea.Text)
                 If txtSupActe.Text <> "" Then
@@ -253,6 +262,7 @@ Public Class frmCladire
     End Function
 
     Private Sub txtUIInscrise_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtUIInscrise.KeyDown
+        booInputIncorect = False
         ' Blocks a leading zero, so the registered unit count cannot begin with 0.
         If (e.KeyCode = Keys.D0 Or e.KeyCode = Keys.NumPad0) And txtUIInscrise.Text.Length = 0 Then
 
@@ -287,6 +297,7 @@ Public Class frmCladire
     End Sub
 
     Private Sub txtMeasuredArea_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMeasuredArea.KeyDown
+        booInputIncorect = False
         If Not ((e.KeyCode >= Keys.PrintScreen And Not e.Shift And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And Not e.Shift And e.KeyCode <= Keys.NumPad9) Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) Then
             booInputIncorect = True
         End If
@@ -300,6 +311,7 @@ Public Class frmCladire
     End Sub
 
     Private Sub txtTotalArea_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTotalArea.KeyDown
+        booInputIncorect = False
         If Not ((e.KeyCode >= Keys.PrintScreen And Not e.Shift And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And Not e.Shift And e.KeyCode <= Keys.NumPad9) Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) Then
             booInputIncorect = True
         End If
@@ -313,6 +325,7 @@ Public Class frmCladire
     End Sub
 
     Private Sub txtLevelsNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtLevelsNo.KeyDown
+        booInputIncorect = False
         If Not ((e.KeyCode >= Keys.PrintScreen And Not e.Shift And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And Not e.Shift And e.KeyCode <= Keys.NumPad9) Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) Then
             booInputIncorect = True
         End If
@@ -326,6 +339,7 @@ Public Class frmCladire
     End Sub
 
     Private Sub txtIUNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtIUNo.KeyDown
+        booInputIncorect = False
         If Not ((e.KeyCode >= Keys.PrintScreen And Not e.Shift And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And Not e.Shift And e.KeyCode <= Keys.NumPad9) Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) Then
             booInputIncorect = True
         End If
@@ -339,6 +353,7 @@ Public Class frmCladire
     End Sub
 
     Private Sub txtTaxValue_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTaxValue.KeyDown
+        booInputIncorect = False
         ' Unlike the other boxes, tax value also accepts the numpad decimal, period and comma
         ' keys, because it may hold a fraction.
         If Not ((e.KeyCode >= Keys.PrintScreen And Not e.Shift And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And Not e.Shift And e.KeyCode <= Keys.NumPad9) Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back Or e.KeyCode = Keys.Decimal Or e.KeyCode = Keys.OemPeriod Or e.KeyCode = Keys.Oemcomma) Then
@@ -354,6 +369,7 @@ Public Class frmCladire
     End Sub
 
     Private Sub txtSupActe_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSupActe.KeyDown
+        booInputIncorect = False
         If Not ((e.KeyCode >= Keys.PrintScreen And Not e.Shift And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And Not e.Shift And e.KeyCode <= Keys.NumPad9) Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) Then
             booInputIncorect = True
 
@@ -549,6 +565,7 @@ Public Class frmCladire
             End If
 
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
