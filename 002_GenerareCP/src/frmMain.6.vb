@@ -391,7 +391,7 @@ Partial Public Class frmMain
                 'Land Parcel Number Label
                 txtCadastralNumber.Text = _cpfile.Land.FindByLANDID(currentlandid).PAPERCADNO
                 txtTopoNo.Text = _cpfile.Land.FindByLANDID(currentlandid).TOPONO
-                txtLandbookNumber.Text = _cpfile.Land.FindByLANDID(currentlandid).PAPERLANDBOOKNO
+                txtLandbookNumber.Text = _cpfile.Land.FindByLANDID(currentlandid).Item("PAPERLANDBOOKNO").ToString
 
                 If _cpfile.Land.FindByLANDID(currentlandid).ISNEW Then
                     txtImmovableType.Text = "Imobil Nou"

@@ -243,6 +243,43 @@ Public Class StartTests
         Assert.Equal("OCPI", _cpfile.Approval(0).APPROVALISSUEDBY)
     End Sub
 
+    <Fact>
+    Public Sub LandWithoutLandBookNumber_AndApprovalWithoutIssuer_AreShownAndOpenForEditing()
+        Dim failed As Exception = Nothing ' thrown in a form's Load: kept here, not shown in a dialog
+        Dim keep As Threading.ThreadExceptionEventHandler = Sub(s, e) failed = e.Exception
+        AddHandler Application.ThreadException, keep
+        Try
+            Dim f As frmMain = OpenSample()
+            _cpfile.Land(0).PAPERCADNO = "55"
+            _cpfile.Land(0).SetPAPERLANDBOOKNONull()
+            f.RedesenareToolStripMenuItem.PerformClick()
+            Assert.Equal("55", f.txtCadastralNumber.Text)
+            Dim land As New frmImobil With {._currentland = _cpfile.Land(0)} ' as btEditImmovable opens it
+            land.Show(f)
+            Assert.Null(failed)
+            Assert.Equal("55|Imobil vechi", land.txtCadastralNumber.Text & "|" & land.cmbImmovabletype.Text)
+            land.Close()
+
+            f = Open()
+            f.tabPrincipal.SelectedIndex = 1
+            f.cmbOperationType.SelectedValue = "TECH_APPROVAL"
+            Click(f.btAddImmovable)
+            f.tabOptions.SelectedIndex = 1
+            Application.DoEvents()
+            Click(f.cmdEditApproval)
+            _cpfile.Approval(0).SetAPPROVALISSUEDBYNull()
+            f.RedesenareToolStripMenuItem.PerformClick()
+            Assert.Equal("Primaria", f.txtTechBeneficiary.Text)
+            Dim approval As New frmApproval With {._currentapproval = _cpfile.Approval(0)} ' as cmdEditApproval opens it
+            approval.Show(f)
+            Assert.Null(failed)
+            Assert.Equal("-1|03.04.2021", approval.cmbTechIssuedBy.SelectedIndex & "|" & approval.dtTechApprovalDate.Text)
+            approval.Close()
+        Finally
+            RemoveHandler Application.ThreadException, keep
+        End Try
+    End Sub
+
     ''' <summary>Enters a ring in the coordinates grid of the selected entity and saves it.</summary>
     Private Shared Sub EnterRing(ByVal f As frmMain, ByVal ParamArray xy As Double())
         f.EditeazaCoordonateToolStripMenuItem.PerformClick()
