@@ -33,6 +33,12 @@ Public Class frmImportCP
         ' The conversion runs when leaving the import type page for the finish page. Setting
         ' e.Cancel keeps the user on the current page and nothing is converted.
         If e.OldIndex = 2 And e.NewIndex = 3 Then
+            If Not BuildingsAndPointsConvert() Then
+                MsgBox("Fisierul selectat contine constructii sau puncte care nu pot fi importate.", MsgBoxStyle.Exclamation, "Import fisier CP v 1.0")
+                e.Cancel = True
+                Exit Sub
+            End If
+
             If rdOverwrite.Checked Then
                 If lstImmovables.SelectedIndex < 0 Then
                     MsgBox("Selectati un imobil din lista pentru a suprascrie.", MsgBoxStyle.Information, "Import fisier CP v 1.0")
@@ -225,16 +231,38 @@ Public Class frmImportCP
 
         End With
     End Sub
+    Private Function BuildingsAndPointsConvert() As Boolean
+        With _selectedcpfile
+            Dim buildnos(.Filestruct.BuildingsNumber - 1) As Integer
+            Try
+                For i As Integer = 0 To .Filestruct.BuildingsNumber - 1
+                    buildnos(i) = CInt(Replace(.Buildings(i).No, "C", ""))
+                Next
+                For i As Integer = 0 To .Filestruct.PointsNumber - 1
+                    If UCase(.Points(i).Name) <> "TEREN" Then
+                        If Array.IndexOf(buildnos, CInt(Replace(UCase(.Points(i).Name), "C", ""))) < 0 Then Return False
+                    End If
+                Next
+            Catch ex As Exception
+                Return False
+            End Try
+        End With
+        Return True
+    End Function
 #End Region
 #Region "Form"
     Private Sub cmdBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse.Click
         If CPOpenFile.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            ' A fresh OldCP is made for every chosen file. If loading fails the description is not
-            ' rebuilt.
+            ' A fresh OldCP is made for every chosen file. If loading fails the description is
+            ' cleared and Next is turned off.
             _selectedcpfile = New OldCP
             txtFilePath.Text = CPOpenFile.FileName
             _selectedcpfile.Filename = CPOpenFile.FileName
-            If Not _selectedcpfile.LoadFileFromDisk Then Exit Sub
+            If Not _selectedcpfile.LoadFileFromDisk Then
+                Me.txtCPContainer.Text = ""
+                wzControl.NextEnabled = False
+                Exit Sub
+            End If
             Me.txtCPContainer.Text = GenerateDescription()
             ' Next is enabled only after the file has loaded.
             wzControl.NextEnabled = True

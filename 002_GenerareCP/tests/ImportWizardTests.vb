@@ -137,6 +137,40 @@ Public Class ImportWizardTests
     End Sub
 
     <Fact>
+    Public Sub ImportCPv1RefusesABuildingItCannotNumberAndKeepsTheOldLand()
+        Dim old As New OldCP With {.Filename = IO.Path.GetTempFileName()}
+        old.Filestruct = New OldCP.FileStructure With {.FileHeader = "CP", .SIRUTA = 179141, .IE = 1, .BuildingsNumber = 1, .PointsNumber = 1, .TotalParcelsLarea = "0", .TotalParcelsMarea = "0", .TotalBuildingsLarea = "0"}
+        old.Buildings = {New OldCP.BuildingStructure With {.No = "A1", .MeasuredArea = "100"}}
+        old.Points = {New OldCP.PointStructure With {.No = "1", .Name = "A1"}}
+        old.SaveFileToDisk()
+        Dim keep = modMain._nomenclator
+        modMain._nomenclator = New DataSet()
+        Dim unit = modMain._nomenclator.Tables.Add("Administrativeunit"), loc = modMain._nomenclator.Tables.Add("Locality")
+        unit.Columns.Add("ADMINISTRATIVEUNITID", GetType(Integer)) : unit.Columns.Add("SIRUTA", GetType(Integer)) : unit.Columns.Add("NAME") : unit.Rows.Add(1, 179132, "Floresti")
+        loc.Columns.Add("SIRUTA", GetType(Integer)) : loc.Columns.Add("ADMINISTRATIVEUNITID", GetType(Integer)) : loc.Columns.Add("NAME") : loc.Rows.Add(179141, 1, "Luna de Sus")
+        Dim main = NewOwner("FIRST_REGISTRATION")
+        modMain._cpfile.Land(0).ISNEW = True
+        Dim f As New frmImportCP()
+        Dim w = f.wzControl
+        Try
+            Dim said = AsUser(Sub()
+                                  f.Show(main)
+                                  Press(w, w.NextText)
+                                  f.CPOpenFile.FileName = old.Filename
+                                  f.cmdBrowse.PerformClick()
+                                  Press(w, w.NextText)
+                                  Press(w, w.NextText)
+                              End Sub)
+            Assert.Equal({"Selectati fisierul ce va fi importat", "Import fisier CP v 1.0"}, said)
+        Finally
+            modMain._nomenclator = keep
+        End Try
+        Assert.Single(modMain._cpfile.Land.Rows)
+        Assert.Equal(4, modMain._cpfile.Land(0).GetPointsRows().Length)
+        Assert.Single(modMain._cpfile.Address.Rows)
+    End Sub
+
+    <Fact>
     Public Sub DxfReaderKeepsClosedPolylinesByLayerAndDropsShortOnes()
         Dim dxf As New DXFImport With {.DXFFileName = WriteDxf(0, 0)}
         dxf.ImportDXF()
