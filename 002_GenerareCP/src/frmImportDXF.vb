@@ -139,7 +139,7 @@ Public Class frmImportDXF
         ' A building number may be used only once across const_selected.
         For i = 0 To const_selected.Count - 1
             data_select = Split(CStr(const_selected.Item(i)), "_")
-            If data_select(1) = txtNrConst.Text Then
+            If CInt(data_select(1)) = CInt(txtNrConst.Text) Then
                 MsgBox("Numarul constructie nu poate fi asociat. Ati mai introdus aceasta valoare.", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Eroare")
                 Exit Sub
             End If
@@ -167,14 +167,16 @@ Public Class frmImportDXF
                         For a = 0 To lstEntities2.Items.Count - 1
                             If IsNumeric(Replace(CType(lstEntities2.Items(a), ListItems).Value, "C", "")) Then
                                 found = True
-                                If CType(Replace(CType(lstEntities2.Items(a), ListItems).Value, "C", ""), String) < txtNrConst.Text Then
-                                    j = i
+                                If CInt(Replace(CType(lstEntities2.Items(a), ListItems).Value, "C", "")) < CInt(txtNrConst.Text) Then
+                                    j = a
                                 Else
                                     Exit For
                                 End If
                             End If
                         Next
-                        If Not found Then j = 0
+                        If j < 0 Then j = 0
+                        ' The row is taken out before it is put back, so a place after it moves up one.
+                        If j >= lstEntities2.SelectedIndex Then j = j - 1
                         CType(Map2.Elements(CType(lstEntities2.Items(lstEntities2.SelectedIndex), ListItems).IndexMap), PolygonGDI).LineColor = Color.Blue
                         CType(Map2.Elements(CType(lstEntities2.Items(lstEntities2.SelectedIndex), ListItems).IndexMap), PolygonGDI).LineWidth = 2
                         itm.IndexMap = CType(lstEntities2.Items(lstEntities2.SelectedIndex), ListItems).IndexMap
@@ -202,16 +204,16 @@ Public Class frmImportDXF
                 ' non-numeric after removing "C", since Replace is case sensitive by default.
                 If IsNumeric(Replace(CType(lstEntities2.Items(a), ListItems).Value, "C", "")) Then
                     found = True
-                    If CType(Replace(CType(lstEntities2.Items(a), ListItems).Value, "C", ""), String) < txtNrConst.Text Then
+                    If CInt(Replace(CType(lstEntities2.Items(a), ListItems).Value, "C", "")) < CInt(txtNrConst.Text) Then
                         j = a
                     Else
                         Exit For
                     End If
                 End If
             Next
-            ' With no building listed yet, the new row goes to position 1, just after the first
-            ' row, which holds TEREN when a land polyline was chosen.
-            If Not found Then j = 0
+            ' When no listed building has a lower number, the new row goes to position 1, just
+            ' after the first row, which holds TEREN when a land polyline was chosen.
+            If j < 0 Then j = 0
             const_selected.Add(CType(lstEntities2.Items(lstEntities2.SelectedIndex), ListItems).IndexCollection & "_" & txtNrConst.Text)
             ' Blue with width 2 marks a building. Load_Map draws entries of const_selected with
             ' the same style.
@@ -402,9 +404,9 @@ Public Class frmImportDXF
                 Dim oldtopo As String = _cpfile.Land.FindByLANDID(landID).TOPONO
 
 
-                ' DeleteLand runs before the coordinate range check inside ConvertDXFToCPXML, so
-                ' when booExtentOK comes back False the selected land has already been removed.
-                CType(Owner, frmMain).DeleteLand(CInt(lstImmovables.SelectedValue))
+                ' DeleteLand runs only when the land coordinates pass the same range check that
+                ' ConvertDXFToCPXML applies, so a refused import leaves the selected land in place.
+                If LandExtentOK() Then CType(Owner, frmMain).DeleteLand(CInt(lstImmovables.SelectedValue))
 
                 ConvertDXFToCPXML(landID, isnew, oldcadno, oldcf, oldtopo)
 
@@ -664,7 +666,7 @@ Public Class frmImportDXF
                     itm = New ListItems
                     itm.Value = "C" & data_select(1)
                     itm.IndexCollection = data_select(0)
-                    itm.IndexMap = data_select(0)
+                    itm.IndexMap = Map2Index(CInt(data_select(0)))
                     lstEntities2.Items.Add(itm)
                 Next
 
@@ -680,7 +682,7 @@ Public Class frmImportDXF
                     If found Then
                         itm = New ListItems
                         itm.Value = "Polilinia " & i
-                        itm.IndexMap = lstEntities2.Items.Count
+                        itm.IndexMap = Map2Index(i)
                         itm.IndexCollection = i
                         lstEntities2.Items.Add(itm)
                         ' DoEvents lets the form repaint while a large file is listed.
@@ -965,7 +967,7 @@ Public Class frmImportDXF
             For i = 0 To const_selected.Count - 2
                 na = Split(CStr(const_selected(i)), "_")
                 nb = Split(CStr(const_selected(i + 1)), "_")
-                If nb(1) < na(1) Then
+                If CInt(nb(1)) < CInt(na(1)) Then
                     aux = const_selected(i)
                     const_selected(i) = const_selected(i + 1)
                     const_selected(i + 1) = aux
@@ -975,6 +977,21 @@ Public Class frmImportDXF
         End While
 
     End Sub
+
+    Private Function Map2Index(ByVal entityIndex As Integer) As Integer
+        If entityIndex < teren_index Then Return entityIndex + 1
+        Return entityIndex
+    End Function
+
+    Private Function LandExtentOK() As Boolean
+        For i As Integer = 0 To m_DXFEntities(0).Polygon.Points.Count - 1
+            If m_DXFEntities(0).Polygon.Points.Item(i).X < 100000 Or m_DXFEntities(0).Polygon.Points.Item(i).X > 1000000 Or _
+                m_DXFEntities(0).Polygon.Points.Item(i).Y < 200000 Or m_DXFEntities(0).Polygon.Points.Item(i).Y > 1100000 Then
+                Return False
+            End If
+        Next
+        Return True
+    End Function
 
     Private Sub cmdZoomSelected_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZoomSelected.Click
         If lstEntities.SelectedIndex >= 0 Then

@@ -171,6 +171,53 @@ Public Class ImportWizardTests
     End Sub
 
     <Fact>
+    Public Sub ImportDXFOutsideRomaniaKeepsTheLandItWouldReplace()
+        Dim main = NewOwner("FIRST_REGISTRATION")
+        modMain._cpfile.Land(0).ISNEW = True
+        Dim f As New frmImportDXF()
+        Dim w = f.WizardControl
+        Dim said = AsUser(Sub()
+                              f.Show(main)
+                              Press(w, w.NextText)
+                              f.DlgFile1.FileName = WriteDxf(0, 0)
+                              f.cmdOpenFile.PerformClick()
+                              Press(w, w.NextText)
+                              f.cmbLayers.SelectedItem = "TEREN"
+                              f.lstEntities.SelectedIndex = 0
+                              For i = 1 To 4
+                                  Press(w, w.NextText)
+                              Next
+                          End Sub)
+        Assert.Equal({"Selectati Fisierul DXF", "Info", "Import fisier CP v1.0", "Input incorect"}, said)
+        Assert.Single(modMain._cpfile.Land.Rows)
+        Assert.Equal(4, modMain._cpfile.Land(0).GetPointsRows().Length)
+        Assert.Single(modMain._cpfile.Building.Rows)
+    End Sub
+
+    <Fact>
+    Public Sub ImportDXFReassociatedBuildingMovesToItsNumber()
+        Dim main = NewOwner("FIRST_REGISTRATION")
+        Dim f As New frmImportDXF()
+        Dim w = f.WizardControl
+        AsUser(Sub()
+                   f.Show(main)
+                   Press(w, w.NextText)
+                   f.DlgFile1.FileName = WriteDxf(500000, 400000)
+                   f.cmdOpenFile.PerformClick()
+                   Press(w, w.NextText)
+                   f.cmbLayers.SelectedItem = "TEREN"
+                   f.lstEntities.SelectedIndex = 0
+                   Press(w, w.NextText)
+                   For Each rowAndNo In {({1, 1}), ({2, 2}), ({1, 3})} ' list row, building number
+                       f.lstEntities2.SelectedIndex = rowAndNo(0)
+                       f.txtNrConst.Text = CStr(rowAndNo(1))
+                       f.cmdAsociate.PerformClick()
+                   Next
+               End Sub)
+        Assert.Equal({"TEREN", "C2", "C3"}, f.lstEntities2.Items.Cast(Of ListItems)().Select(Function(i) i.Value))
+    End Sub
+
+    <Fact>
     Public Sub DxfReaderKeepsClosedPolylinesByLayerAndDropsShortOnes()
         Dim dxf As New DXFImport With {.DXFFileName = WriteDxf(0, 0)}
         dxf.ImportDXF()
