@@ -205,13 +205,16 @@ Public Class frmImportDXFApproval
                 oldLb = _cpfile.Land.FindByLANDID(immId).PAPERLANDBOOKNO
                 oldTopo = _cpfile.Land.FindByLANDID(immId).TOPONO
 
-                ' The old land is deleted before conversion so its LANDID is free for the new row.
-                CType(Owner, frmMain).DeleteLand(CInt(lstImmovables.SelectedValue))
+                ' The old land is deleted before conversion so its LANDID is free for the new row,
+                ' but only when every vertex is in range, so a rejected polyline keeps the old land.
+                If LandInExtent() Then
+                    CType(Owner, frmMain).DeleteLand(CInt(lstImmovables.SelectedValue))
+                End If
 
                 ConvertDXFToCPXML(immId, oldNew, oldCad, oldLb, oldTopo)
 
                 ' The conversion returns without adding a land row when a coordinate is out of
-                ' range, so the row may be missing here. The old ISNEW flag is restored only when
+                ' range; the old row is then kept. The old ISNEW flag is restored only when
                 ' the row exists.
                 If Not _cpfile.Land.FindByLANDID(immId) Is Nothing Then
                     _cpfile.Land.FindByLANDID(immId).ISNEW = oldNew
@@ -332,6 +335,14 @@ Public Class frmImportDXFApproval
 
     End Sub
 
+
+    Private Function LandInExtent() As Boolean
+        For i As Integer = 0 To m_DXFEntities(0).Polygon.Points.Count - 1
+            Dim p As PointGDI = CType(m_DXFEntities(0).Polygon.Points(i), PointGDI)
+            If p.X < 100000 Or p.X > 1000000 Or p.Y < 200000 Or p.Y > 1100000 Then Return False
+        Next
+        Return True
+    End Function
 
     ''' <summary>
     ''' While panning, the layer and entity lists are locked so the selection cannot change under

@@ -218,6 +218,27 @@ Public Class ImportWizardTests
     End Sub
 
     <Fact>
+    Public Sub ApprovalDxfOutsideRomaniaKeepsTheLandItWouldReplace()
+        Dim main = NewOwner("TECH_APPROVAL")
+        Dim f As New frmImportDXFApproval()
+        Dim w = f.WizardControl
+        Dim said = AsUser(Sub()
+                              f.Show(main)
+                              Press(w, w.NextText)
+                              f.DlgFile1.FileName = WriteDxf(0, 0)
+                              f.cmdOpenFile.PerformClick()
+                              Press(w, w.NextText)
+                              f.cmbLayers.SelectedItem = "TEREN"
+                              f.lstEntities.SelectedIndex = 0
+                              Press(w, w.NextText)
+                              Press(w, w.NextText)
+                          End Sub)
+        Assert.Equal({"Selectati Fisierul DXF", "Info", "Import fisier CP v1.0", "Input incorect"}, said)
+        Assert.Single(modMain._cpfile.Land.Rows)
+        Assert.Equal(4, modMain._cpfile.Land(0).GetPointsRows().Length)
+    End Sub
+
+    <Fact>
     Public Sub DxfReaderKeepsClosedPolylinesByLayerAndDropsShortOnes()
         Dim dxf As New DXFImport With {.DXFFileName = WriteDxf(0, 0)}
         dxf.ImportDXF()
