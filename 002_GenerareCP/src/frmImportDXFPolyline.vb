@@ -43,18 +43,25 @@ Public Class frmImportDXFPolyline
         Dim i, j As Integer
         Dim liConstructii As ListItems
         Dim liTeren As ListItems
+        Dim k As Integer
 
         lstEntities.Items.Clear()
 
         ToolStrip1.Enabled = True
 
         'adaugare entitate pentru teren
-        If teren_index > 0 Then
+        If teren_index >= 0 Then
             If data_import.DXFEntities.Item(teren_index).LayerName = cmbLayers.Items.Item(cmbLayers.SelectedIndex) Then
                 ' Add Item to List Box
                 liTeren = New ListItems
                 liTeren.Value = "TEREN"
                 liTeren.IndexCollection = teren_index
+                liTeren.IndexMap = 0
+                For j = 0 To teren_index - 1
+                    If data_import.DXFEntities.Item(j).LayerName = cmbLayers.SelectedItem Then
+                        liTeren.IndexMap = liTeren.IndexMap + 1
+                    End If
+                Next
                 lstEntities.Items.Add(liTeren)
             End If
         End If
@@ -93,12 +100,13 @@ Public Class frmImportDXFPolyline
                     ' because Load_Map adds the same layer's entities in the same order: with
                     ' entities 3, 7 and 9 on a layer, the list gets IndexMap 0, 1 and 2 and the
                     ' map holds them at 0, 1 and 2.
-                    li.IndexMap = lstEntities.Items.Count
+                    li.IndexMap = k
                     li.IndexCollection = i
 
                     ' Add Item to List Box
                     lstEntities.Items.Add(li)
                 End If
+                k = k + 1
             End If
 
             ' Lets the form repaint during long lists; other events can run here before the loop
@@ -218,6 +226,19 @@ Public Class frmImportDXFPolyline
         Dim drPointsRowBuilding As CPXML.PointsRow
 
 
+        booExtentOK = True
+
+        For i = 0 To m_DXFEntities(0).Polygon.Points.Count - 1
+            ' A single vertex outside X 100000 to 1000000 or Y 200000 to 1100000 rejects the whole
+            ' polyline and leaves booExtentOK False, which the finish page reports. The points of
+            ' this id are removed only after this check, so a rejected polyline keeps them.
+            If ((m_DXFEntities(0).Polygon.Points(i).X < 100000 Or m_DXFEntities(0).Polygon.Points(i).X > 1000000) Or (m_DXFEntities(0).Polygon.Points(i).Y < 200000 Or m_DXFEntities(0).Polygon.Points(i).Y > 1100000)) Then
+                MsgBox("Coordonatele introduse pentru aceasta entitate grafica sunt in afara domeniului de definire al Romaniei", MsgBoxStyle.Critical, "Input incorect")
+                booExtentOK = False
+                Exit Sub
+            End If
+        Next
+
         ' Parcels keep their points under IMMOVABLEID, buildings under BUILDINGID.
         If island = True Then
             'sterg toate punctele pentru teren - important pentru backspace in cpobj
@@ -231,19 +252,6 @@ Public Class frmImportDXFPolyline
                 _cpfile.Points.RemovePointsRow(drPointsRowBuilding)
             Next
         End If
-
-        booExtentOK = True
-
-        For i = 0 To m_DXFEntities(0).Polygon.Points.Count - 1
-            ' A single vertex outside X 100000 to 1000000 or Y 200000 to 1100000 rejects the whole
-            ' polyline and leaves booExtentOK False, which the finish page reports. The points of
-            ' this id were already removed above, so a rejected polyline leaves it with none.
-            If ((m_DXFEntities(0).Polygon.Points(i).X < 100000 Or m_DXFEntities(0).Polygon.Points(i).X > 1000000) Or (m_DXFEntities(0).Polygon.Points(i).Y < 200000 Or m_DXFEntities(0).Polygon.Points(i).Y > 1100000)) Then
-                MsgBox("Coordonatele introduse pentru aceasta entitate grafica sunt in afara domeniului de definire al Romaniei", MsgBoxStyle.Critical, "Input incorect")
-                booExtentOK = False
-                Exit Sub
-            End If
-        Next
 
         ' The first vertex (index 0) is never stored, and a vertex equal to the one before it is
         ' skipped, so repeated consecutive points give a single row.

@@ -239,6 +239,26 @@ Public Class ImportWizardTests
     End Sub
 
     <Fact>
+    Public Sub PolylineOutsideRomaniaKeepsTheBuildingsPoints()
+        modMain._cpfile = SampleFile.Make()
+        Dim building = modMain._cpfile.Building(0)
+        Dim f As New frmImportDXFPolyline With {.island = False, .id = building.BUILDINGID}
+        Dim w = f.WizardControl
+        Dim said = AsUser(Sub()
+                              f.Show()
+                              Press(w, w.NextText)
+                              f.DlgFile1.FileName = WriteDxf(0, 0)
+                              f.cmdOpenFile.PerformClick()
+                              Press(w, w.NextText)
+                              f.cmbLayers.SelectedItem = "CLADIRI"
+                              f.lstEntities.SelectedIndex = 1
+                              Press(w, w.NextText)
+                          End Sub)
+        Assert.Equal({"Selectati Fisierul DXF", "Info", "Input incorect"}, said)
+        Assert.Equal({"5", "6", "7", "8"}, building.GetPointsRows().Select(Function(p) p.NO))
+    End Sub
+
+    <Fact>
     Public Sub DxfReaderKeepsClosedPolylinesByLayerAndDropsShortOnes()
         Dim dxf As New DXFImport With {.DXFFileName = WriteDxf(0, 0)}
         dxf.ImportDXF()
