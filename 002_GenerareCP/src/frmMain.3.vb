@@ -120,10 +120,8 @@ Partial Public Class frmMain
 
             'sterge adresa (daca e cazul)
             If Not IsDBNull(_cpfile.Building.Select("BUILDINGID=" & buildingId)(0).Item("ADDRESSID")) Then
-                If Not _cpfile.Land.FindByLANDID(currentlandid).IsADDRESSIDNull Then
-                    If Not _cpfile.Building.Select("BUILDINGID=" & buildingId)(0).Item("ADDRESSID") = _cpfile.Land.FindByLANDID(currentlandid).ADDRESSID Then
-                        _cpfile.Address.RemoveAddressRow(CType(_cpfile.Address.Select("ADDRESSID=" & _cpfile.Building.Select("BUILDINGID=" & buildingId)(0).Item("ADDRESSID"))(0), CPXML.AddressRow))
-                    End If
+                If _cpfile.Land.FindByLANDID(currentlandid).IsADDRESSIDNull OrElse Not _cpfile.Building.Select("BUILDINGID=" & buildingId)(0).Item("ADDRESSID") = _cpfile.Land.FindByLANDID(currentlandid).ADDRESSID Then
+                    _cpfile.Address.RemoveAddressRow(CType(_cpfile.Address.Select("ADDRESSID=" & _cpfile.Building.Select("BUILDINGID=" & buildingId)(0).Item("ADDRESSID"))(0), CPXML.AddressRow))
                 End If
             End If
             'sterge cladire din fisier
