@@ -373,7 +373,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub dgCoords_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgCoords.KeyUp
-        ' Any exception ends the handler silently. One raised after the grid was cleared leaves
+        ' Any exception ends the handler with a message. One raised after the grid was cleared leaves
         ' only the rows added so far.
         Try
             ' = binds tighter than And, so this means Ctrl is held and the key is V.
@@ -398,8 +398,8 @@ Partial Public Class frmMain
                         ' Pasted lines are inserted starting at this index in the rebuilt grid,
                         ' pushing existing rows down. With the cursor on row 2 of 5 and three
                         ' lines pasted, they land at 2 to 4 and old rows 2 to 4 move to 5 to 7. If
-                        ' no row is current, CurrentRow is Nothing and the empty Catch ends the
-                        ' paste.
+                        ' no row is current, CurrentRow is Nothing and the Catch ends the
+                        ' paste with a message.
                         i = dgCoords.CurrentRow.Index 'incepe adaugarea de la randul corespunzator pozitiei curent selectate
 
                         Dim tab As New ArrayList  'COnserva valorile text ale dgv
@@ -522,6 +522,7 @@ Partial Public Class frmMain
             End If
 
         Catch exp As Exception
+            MsgBox("Lipirea coordonatelor nu a putut fi finalizata: " & exp.Message, MsgBoxStyle.Exclamation, "Informatie")
         End Try
     End Sub
 
