@@ -389,6 +389,7 @@ Partial Public Class frmMain
                 ' is written and the counter is not advanced.
                 If Path.GetFileName(mydlg.FileName).Length > 255 Then
                     MsgBox("Numele fisierului este prea mare. Maximul de caractere este 255." & Chr(13) & Chr(10) & "Modificati numele fisierului.", MsgBoxStyle.Exclamation, "Input incorect")
+                    Me.DialogResult = System.Windows.Forms.DialogResult.Abort
                 Else
                     ' Every save needs exactly one FileDescription row at index 0. It is stamped
                     ' with the name, version, operation type and licence details before writing.

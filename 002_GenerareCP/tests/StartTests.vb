@@ -409,6 +409,17 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub FisierNou_ANameTooLongToSave_KeepsTheWork()
+        Dim f As frmMain = Open()
+        _cpfile = SampleFile.Make()
+        _cpfile.FileDescription(0).OPERATIONTYPE = "UPDATE_DATA_LAND"
+        f.RefreshAll()
+        FileToChoose = Path.Combine(Tmp, New String("a"c, 250) & ".cpxml")
+        Assert.Contains("Save As", Click(f.FisierNouToolStripMenuItem))
+        Assert.Equal(1, _cpfile.Land.Count)
+    End Sub
+
+    <Fact>
     Public Sub OptionsSettings_ChangeTheSeriesAndWorkNumber()
         Dim f As frmMain = Open()
         Answer(Sub() f.SetariToolStripMenuItem.PerformClick(), Function(d)
