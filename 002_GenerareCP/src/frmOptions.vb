@@ -75,6 +75,7 @@ Public Class frmOptions
 
         Dim temp As String
         For i As Integer = 0 To da.Length - 1
+            If da(i) = "" Then Continue For
             ' Each entry is wrapped in single quotes so spaces stay visible. SaveOptions strips
             ' exactly the first and last character.
             temp = "'"
@@ -206,8 +207,9 @@ Public Class frmOptions
 
     Private Sub cmdAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         If Not txtDelimiter.Text = "" Then
-            ' Duplicates are matched on the quoted text exactly as it appears in the list.
-            If lstDelimiters.Items.IndexOf("'" & txtDelimiter.Text & "'") >= 0 Then
+            ' Duplicates are matched on the quoted text exactly as it appears in the list, and a
+            ' tab is matched against its placeholder.
+            If lstDelimiters.Items.IndexOf("'" & txtDelimiter.Text & "'") >= 0 OrElse (txtDelimiter.Text = Chr(9) AndAlso (lstDelimiters.Items.IndexOf("'{TAB}'") >= 0 OrElse lstDelimiters.Items.IndexOf("'{Tab}'") >= 0)) Then
                 MsgBox("Delimitatorul exita in lista!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Setari delimitatori")
             Else
                 ' A tab typed into the box, which AcceptsTab allows, is stored as the {TAB}
@@ -256,9 +258,12 @@ Public Class frmOptions
     Public Shared Function GetElement(ByVal elementname As String) As String
         Dim result As String = ""
         Dim reader As XmlReader = XmlReader.Create(Application.StartupPath & "\config.xml")
-        reader.ReadToFollowing(elementname)
-        result = reader.ReadElementContentAsString(elementname, "")
-        reader.Close()
+        Try
+            reader.ReadToFollowing(elementname)
+            result = reader.ReadElementContentAsString(elementname, "")
+        Finally
+            reader.Close()
+        End Try
         Return result
     End Function
 
