@@ -255,6 +255,7 @@ Partial Public Class frmMain
         ' Backspace pass. Any other key, including a decimal separator key, sets the flag so that
         ' KeyPress drops its character.
         If ((e.KeyCode >= Keys.PrintScreen And e.Shift = False And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And e.Shift = False And e.KeyCode <= Keys.NumPad9) Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) Then
+            booInputIncorect = False
         Else
             booInputIncorect = True
         End If
@@ -303,6 +304,7 @@ Partial Public Class frmMain
 
     Private Sub txtLegalParcelsArea_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtLegalParcelsArea.KeyDown
         If ((e.KeyCode >= Keys.PrintScreen And e.Shift = False And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And e.Shift = False And e.KeyCode <= Keys.NumPad9) Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) Then
+            booInputIncorect = False
         Else
             booInputIncorect = True
         End If

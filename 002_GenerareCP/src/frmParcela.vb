@@ -4,8 +4,8 @@ Imports System
 Public Class frmParcela
     Public currentParcel As CPXML.ParcelRow
     ''' <summary>
-    ''' Shared by all three numeric boxes. KeyDown sets it and the next KeyPress clears it, so a
-    ''' rejected key is dropped before its character reaches the text.
+    ''' Shared by all three numeric boxes. KeyDown clears it, then sets it for a rejected key, and
+    ''' the next KeyPress drops that key's character before it reaches the text.
     ''' </summary>
     Private booInputIncorect As Boolean = False
 
@@ -16,6 +16,7 @@ Public Class frmParcela
     ''' </summary>
     Private Sub txtNumber_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNumber.KeyDown
         'Accept only digits, DEL and BACKSPACE
+        booInputIncorect = False
         If Not (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9 Or e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) Or e.Shift Then
             booInputIncorect = True
         End If
@@ -33,6 +34,7 @@ Public Class frmParcela
 
     Private Sub txtMeasuredArea_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMeasuredArea.KeyDown
         'Accept only digits, DEL and BACKSPACE and decimal separator
+        booInputIncorect = False
         If Not (e.KeyCode >= Keys.PrintScreen And e.KeyCode <= Keys.D9 Or e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back Or e.KeyCode = Keys.Decimal Or e.KeyCode = Keys.OemPeriod Or e.KeyCode = Keys.Oemcomma) Or e.Shift Then
             booInputIncorect = True
         End If
@@ -47,6 +49,7 @@ Public Class frmParcela
 
     Private Sub txtTaxValue_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTaxValue.KeyDown
         'Accept only digits, DEL and BACKSPACE and decimal separator
+        booInputIncorect = False
         If Not (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9 Or e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back Or e.KeyCode = Keys.Decimal Or e.KeyCode = Keys.OemPeriod Or e.KeyCode = Keys.Oemcomma) Or e.Shift Then
             booInputIncorect = True
         End If
