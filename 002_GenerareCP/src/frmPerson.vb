@@ -108,6 +108,8 @@ Public Class frmPerson
         If Not ((e.KeyCode >= Keys.PrintScreen And e.KeyCode <= Keys.D9) Or (e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9) _
             Or e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back) Or e.Shift Then
             booInputIncorect = True
+        Else
+            booInputIncorect = False
         End If
 
     End Sub
@@ -168,9 +170,9 @@ Public Class frmPerson
                 If Not booEditare Then
                     For Each rowperson In _cpfile.Person
                         If rowperson("ISPHYSICAL") = True _
-                            And rowperson("IDCODE") = Trim(txtIDCODE.Text) _
-                            And Not DirectCast(rowperson, CPXML.PersonRow).IsIDCODENull _
-                            And Not Trim(rowperson("IDCODE")) = "" Then
+                            AndAlso Not DirectCast(rowperson, CPXML.PersonRow).IsIDCODENull _
+                            AndAlso rowperson("IDCODE") = Trim(txtIDCODE.Text) _
+                            AndAlso Not Trim(rowperson("IDCODE")) = "" Then
                             MsgBox("CNP-ul introdus a fost folosit pentru alta persoana fizica", MsgBoxStyle.Critical, "Eroare")
                             booValid = False
                             Exit For
@@ -182,7 +184,7 @@ Public Class frmPerson
                     rows = _cpfile.Person.Select("NOT PERSONID=" & _currentperson.PERSONID)
                     For i = 0 To rows.Length - 1
                         drNewPerson = DirectCast(rows(i), CPXML.PersonRow)
-                        If drNewPerson.ISPHYSICAL = True And drNewPerson.IDCODE = Trim(txtIDCODE.Text) And Not drNewPerson.IsIDCODENull And Not drNewPerson.IDCODE = "" Then
+                        If drNewPerson.ISPHYSICAL = True AndAlso Not drNewPerson.IsIDCODENull AndAlso drNewPerson.IDCODE = Trim(txtIDCODE.Text) AndAlso Not drNewPerson.IDCODE = "" Then
                             MsgBox("CNP-ul introdus a fost folosit pentru alta persoana fizica", MsgBoxStyle.Critical, "Eroare")
                             booValid = False
                             Exit For
@@ -211,7 +213,7 @@ Public Class frmPerson
                 End If
                 If Not booEditare Then
                     For Each rowperson In _cpfile.Person
-                        If rowperson("ISPHYSICAL") = False And rowperson("IDCODE") = Trim(txtIDCODE.Text) Then
+                        If rowperson("ISPHYSICAL") = False AndAlso Not DirectCast(rowperson, CPXML.PersonRow).IsIDCODENull AndAlso rowperson("IDCODE") = Trim(txtIDCODE.Text) Then
                             MsgBox("CUI-ul introdus a fost folosit pentru  alta persoana juridica", MsgBoxStyle.Critical, "Eroare")
                             booValid = False
                             Exit For

@@ -244,6 +244,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Person_WithACNP_IsAdded_WhileAnotherHasNoIDCODE()
+        Dim f As frmMain = Open()
+        _cpfile.Person.AddPersonRow(Nothing, "Ion", True, "Pop", "", "", "", "RO", "", "", "", "", "", "", _cpfile.FileDescription(0)).SetIDCODENull()
+        Dim failed As Exception = Nothing
+        Answer(Sub() f.btAddPerson.PerformClick(),
+               Function(d)
+                   Try
+                       Return Reply(d)
+                   Catch ex As Exception ' thrown inside BeginInvoke: kept here, the dialog closed
+                       failed = ex
+                       Return DialogResult.Cancel
+                   End Try
+               End Function)
+        Assert.Null(failed)
+        Assert.Equal(2, _cpfile.Person.Count)
+    End Sub
+
+    <Fact>
     Public Sub LandWithoutLandBookNumber_AndApprovalWithoutIssuer_AreShownAndOpenForEditing()
         Dim failed As Exception = Nothing ' thrown in a form's Load: kept here, not shown in a dialog
         Dim keep As Threading.ThreadExceptionEventHandler = Sub(s, e) failed = e.Exception
