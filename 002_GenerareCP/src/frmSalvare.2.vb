@@ -112,15 +112,15 @@ Partial Public Class frmSalvare
                         ' gives 0 and passes as a whole number.
                         If CDbl(valoare(0)) - CInt(valoare(0)) <> 0 Or CDbl(valoare(1)) - CInt(valoare(1)) <> 0 Then
                             Dim cifreDupaVirguala1 As Integer = 0
-                            If InStr(valoare(0), ".") > 0 Then
-                                ' InStr is 1-based, so Length minus the position of the first "."
-                                ' is the count of digits after it: "12.50" has length 5 and "." at
-                                ' 3, giving 2.
-                                cifreDupaVirguala1 = valoare(0).Length - InStr(valoare(0), ".")
+                            If InStr(valoare(0), System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) > 0 Then
+                                ' InStr is 1-based, so Length minus the position of the first
+                                ' decimal separator is the count of digits after it: "12.50" has
+                                ' length 5 and "." at 3, giving 2.
+                                cifreDupaVirguala1 = valoare(0).Length - InStr(valoare(0), System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator)
                             End If
                             Dim cifreDupaVirguala2 As Integer = 0
-                            If InStr(valoare(1), ".") > 0 Then
-                                cifreDupaVirguala2 = valoare(1).Length - InStr(valoare(1), ".")
+                            If InStr(valoare(1), System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) > 0 Then
+                                cifreDupaVirguala2 = valoare(1).Length - InStr(valoare(1), System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator)
                             End If
                             If cifreDupaVirguala1 > 0 Or cifreDupaVirguala2 > 0 Then
                                 ReDim Preserve Err(Err.Length + 1)
@@ -160,12 +160,12 @@ Partial Public Class frmSalvare
                         valoare = rowIU.COMMONPARTSAREA.Split("/")
                         If CDbl(valoare(0)) - CInt(valoare(0)) <> 0 Or CDbl(valoare(1)) - CInt(valoare(1)) <> 0 Then
                             Dim cifreDupaVirguala1 As Integer = 0
-                            If InStr(valoare(0), ".") > 0 Then
-                                cifreDupaVirguala1 = valoare(0).Length - InStr(valoare(0), ".")
+                            If InStr(valoare(0), System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) > 0 Then
+                                cifreDupaVirguala1 = valoare(0).Length - InStr(valoare(0), System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator)
                             End If
                             Dim cifreDupaVirguala2 As Integer = 0
-                            If InStr(valoare(1), ".") > 0 Then
-                                cifreDupaVirguala2 = valoare(1).Length - InStr(valoare(1), ".")
+                            If InStr(valoare(1), System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) > 0 Then
+                                cifreDupaVirguala2 = valoare(1).Length - InStr(valoare(1), System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator)
                             End If
                             If cifreDupaVirguala1 > 0 Or cifreDupaVirguala2 > 0 Then
                                 ReDim Preserve Err(Err.Length + 1)
