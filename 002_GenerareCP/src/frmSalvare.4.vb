@@ -208,7 +208,7 @@ Partial Public Class frmSalvare
                 Next
                 ' A tolerance of 1 is allowed. For example, a land of 500 passes with parcels
                 ' summing 499 to 501, but a sum of 501.5 is flagged.
-                If Not (aria <= r("MEASUREDAREA") + 1 And aria >= r("MEASUREDAREA") - 1) Then
+                If Not IsDBNull(r("MEASUREDAREA")) AndAlso Not (aria <= r("MEASUREDAREA") + 1 And aria >= r("MEASUREDAREA") - 1) Then
                     ReDim Preserve areerr(areerr.Length)
                     areerr(0) = "false"
                     areerr(areerr.Length - 1) = r("LANDID")
@@ -251,7 +251,7 @@ Partial Public Class frmSalvare
                 Next
                 ' No tolerance applies here. For example, buildings of 120 and 90 on a land of 200
                 ' give 210, which is flagged, while a sum of exactly 200 passes.
-                If aria > r("MEASUREDAREA") Then
+                If Not IsDBNull(r("MEASUREDAREA")) AndAlso aria > r("MEASUREDAREA") Then
                     ReDim Preserve areerr(areerr.Length)
                     areerr(0) = "false"
                     areerr(areerr.Length - 1) = r("LANDID")

@@ -52,7 +52,7 @@ Partial Public Class frmSalvare
                     s(s.Length - 1) = r("LANDID")
                 End If
             Else
-                If r("MEASUREDAREA") - r("PARCELLEGALAREA") > (fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * r("PARCELLEGALAREA") Then
+                If Not IsDBNull(r("MEASUREDAREA")) AndAlso r("MEASUREDAREA") - r("PARCELLEGALAREA") > (fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * r("PARCELLEGALAREA") Then
                     ReDim Preserve s(s.Length)
                     s(0) = "false"
                     s(s.Length - 1) = r("LANDID")

@@ -129,7 +129,7 @@ Partial Public Class frmSalvare
                         valoriNetraduse(valoriNetraduse.Length - 1) = parcela("LANDID")
                     End If
                 Else
-                    If (fValidariCp.DiferenteSuprafete(0).DiferentaMinima / 100) * parcela("PARCELLEGALAREA") <= Math.Abs(parcela("MEASUREDAREA") - parcela("PARCELLEGALAREA")) And Math.Abs(parcela("MEASUREDAREA") - parcela("PARCELLEGALAREA")) <= (fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * parcela("PARCELLEGALAREA") Then
+                    If Not IsDBNull(parcela("MEASUREDAREA")) AndAlso ((fValidariCp.DiferenteSuprafete(0).DiferentaMinima / 100) * parcela("PARCELLEGALAREA") <= Math.Abs(parcela("MEASUREDAREA") - parcela("PARCELLEGALAREA")) And Math.Abs(parcela("MEASUREDAREA") - parcela("PARCELLEGALAREA")) <= (fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * parcela("PARCELLEGALAREA")) Then
                         ReDim Preserve valoriNetraduse(valoriNetraduse.Length)
                         valoriNetraduse(0) = "false"
                         valoriNetraduse(valoriNetraduse.Length - 1) = parcela("LANDID")
@@ -199,7 +199,7 @@ Partial Public Class frmSalvare
                         valoriNetraduse(valoriNetraduse.Length - 1) = parcela("LANDID")
                     End If
                 Else
-                    If parcela("MEASUREDAREA") - parcela("PARCELLEGALAREA") < (-fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * parcela("PARCELLEGALAREA") Then
+                    If Not IsDBNull(parcela("MEASUREDAREA")) AndAlso parcela("MEASUREDAREA") - parcela("PARCELLEGALAREA") < (-fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * parcela("PARCELLEGALAREA") Then
                         ReDim Preserve valoriNetraduse(valoriNetraduse.Length)
                         valoriNetraduse(0) = "false"
                         valoriNetraduse(valoriNetraduse.Length - 1) = parcela("LANDID")

@@ -583,4 +583,18 @@ Public Class StartTests
         Assert.Equal(DialogResult.Cancel, v.cmdOk.DialogResult)
         Assert.StartsWith("Suma suprafetelor parcelelor difera de suprafata masurata a imobilului", v.lstErrors.Groups(0).Items(0).SubItems(1).Text)
     End Sub
+
+    <Fact>
+    Public Sub SaveValidation_ALandWithoutMeasuredArea_RunsEveryRule()
+        Dim f As frmMain = OpenSample()
+        _cpfile.Land(0).SetMEASUREDAREANull()
+        Dim v As New frmSalvare With {.Owner = f}
+        Dim ok As Boolean
+        Assert.Empty(Answer(Sub() ok = v.ValidateforSave(), AddressOf Reply))
+        Assert.True(ok)
+        _cpfile.Land(0).ISNEW = True
+        v = New frmSalvare With {.Owner = f}
+        Assert.Empty(Answer(Sub() ok = v.ValidateforSave(), AddressOf Reply))
+        Assert.Equal({"OK"}, v.lstErrors.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+    End Sub
 End Class
