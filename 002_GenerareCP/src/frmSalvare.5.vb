@@ -3,8 +3,8 @@ Partial Public Class frmSalvare
 
 #Region "Validari E21"
     Private Function validareUAT() As Boolean
-        ' A single land unit passes without a check, even if its ADDRESSID is null.
-        If _cpfile.Land.Rows.Count = 1 Then Return True
+        ' No land unit, or a single one, passes without a check, even if its ADDRESSID is null.
+        If _cpfile.Land.Rows.Count <= 1 Then Return True
         If IsDBNull(_cpfile.Land.Rows(0)("ADDRESSID")) Then Return False
         Dim _sirsup As Integer
         ' The SIRSUP of the first land unit's address is the reference every other unit must
