@@ -334,14 +334,16 @@ Partial Public Class frmSalvare
                     Try
                         ' Each check runs by name through CallByName, so every ERRnn method must
                         ' stay Public, take no parameters and match its CodValidare exactly. A
-                        ' missing method or validation row throws here and only produces the
-                        ' old-file message, and the loop goes on with the next check.
+                        ' missing method only produces the old-file message, any other failure
+                        ' is listed as an error, and the loop goes on with the next check.
                         CallByName(Me, CStr(fValidariCp.Validari.Select("IdValidare=" & Validare.Item("IdValidare"))(0).Item("CodValidare")), CallType.Method)
                         ' DoEvents lets the progress window repaint between checks.
                         GC.Collect()
                         My.Application.DoEvents()
-                    Catch ex As Exception
+                    Catch ex As MissingMemberException
                         MsgBox("Folositi un fisier de validari vechi! Va rugam sa-l actualizati, altfel riscati ca acest CP sa contina erori.", vbInformation, "Validari")
+                    Catch ex As Exception
+                        adaugaEroare("Eroare", 0, "Validarea nu a putut fi efectuata: " & ex.Message, "")
                     End Try
                 Next
 
@@ -367,8 +369,10 @@ Partial Public Class frmSalvare
                         CallByName(Me, CStr(fValidariCp.Validari.Select("IdValidare=" & Validare.Item("IdValidare"))(0).Item("CodValidare")), CallType.Method)
                         GC.Collect()
                         My.Application.DoEvents()
-                    Catch ex As Exception
+                    Catch ex As MissingMemberException
                         MsgBox("Folositi un fisier de validari vechi! Va rugam sa-l actualizati, altfel riscati ca acest CP sa contina erori.", vbInformation, "Validari")
+                    Catch ex As Exception
+                        adaugaEroare("Eroare", 0, "Validarea nu a putut fi efectuata: " & ex.Message, "")
                     End Try
                 Next
 
