@@ -316,7 +316,7 @@ Partial Public Class frmSalvare
             Next
             ' A land is flagged only when its buildings' total strictly exceeds its area. For
             ' example, 120 + 90 on a land of 200 fails. Null building areas add nothing.
-            If dblSum > _cpfile.Land(i)("MEASUREDAREA") Then
+            If Not IsDBNull(_cpfile.Land(i)("MEASUREDAREA")) AndAlso dblSum > _cpfile.Land(i)("MEASUREDAREA") Then
                 ReDim Preserve arrStr(arrStr.Length)
                 arrStr(0) = "false"
                 arrStr(arrStr.Length - 1) = _cpfile.Land(i)("LANDID")
@@ -342,7 +342,7 @@ Partial Public Class frmSalvare
                 Next
                 ' The parcel areas must equal the land area exactly. Parcels of 300 and 200 on a
                 ' land of 500 pass, while a total of 499.99 fails.
-                If Not dblSum = _cpfile.Land(i)("MEASUREDAREA") Then
+                If Not IsDBNull(_cpfile.Land(i)("MEASUREDAREA")) AndAlso Not dblSum = _cpfile.Land(i)("MEASUREDAREA") Then
                     ReDim Preserve arrStr(arrStr.Length)
                     arrStr(0) = "false"
                     arrStr(arrStr.Length - 1) = _cpfile.Land(i)("LANDID")
@@ -376,9 +376,10 @@ Partial Public Class frmSalvare
             ' The validareCoteIU result is read in pairs from index 1: an apartment number, then a
             ' message. Each pair adds one "Eroare" row.
             For i = 1 To strResp.Length - 1 Step 2
-                booResp = adaugaEroare("Eroare", 0, "Unitate individuala avand numar apartament " & _
+                adaugaEroare("Eroare", 0, "Unitate individuala avand numar apartament " & _
                         strResp(i) & ". " & strResp(i + 1), _
                     "Corectati cotele unitatii individuale")
+                booResp = False
             Next
         End If
         Return booResp
@@ -392,14 +393,14 @@ Partial Public Class frmSalvare
             ' and by FIRSTNAME alone otherwise.
             If booFizica Then
                 If IsDBNull(drPersoana("IDCODE")) Then
-                    ReDim Preserve arrStr(arrStr.Length + 1)
+                    ReDim Preserve arrStr(arrStr.Length)
                     arrStr(0) = "false"
                     arrStr(arrStr.Length - 1) = drPersoana("FIRSTNAME") & " " & _
                             drPersoana("LASTNAME")
                 End If
             Else
                 If IsDBNull(drPersoana("IDCODE")) Then
-                    ReDim Preserve arrStr(arrStr.Length + 1)
+                    ReDim Preserve arrStr(arrStr.Length)
                     arrStr(0) = "false"
                     arrStr(arrStr.Length - 1) = drPersoana("FIRSTNAME")
                 End If
