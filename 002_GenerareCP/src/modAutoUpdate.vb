@@ -2,6 +2,7 @@ Imports System
 Module modAutoUpdate
     
     Public Sub CautaActualizari(ByVal CuActualizare As Boolean, Optional ByVal CuMesaj As Boolean = False)
+        Dim progForm As Form = Nothing
         Try
             If _setari.VersionsFileFTPLocation.ToString = "" Then Throw New Exception("Nu este configurata locatia de update")
             Dim Path As String = Application.StartupPath & "\Update\"
@@ -13,7 +14,7 @@ Module modAutoUpdate
             Dim Actualizat As Boolean = False
             If Not IO.Directory.Exists(Path) Then IO.Directory.CreateDirectory(Path)
 
-            Dim progForm As New Form
+            progForm = New Form
             progForm.StartPosition = FormStartPosition.CenterScreen
             progForm.Size = New Size(400, 100)
             progForm.FormBorderStyle = FormBorderStyle.None
@@ -36,7 +37,7 @@ Module modAutoUpdate
 
                         For Each V2 As DataRow In fVersions.Tables("Version").Rows
                             If UCase(V2("Module").ToString) = UCase(Version("Module").ToString) Then
-                                If CInt(V2("Version").ToString.Replace(".", "")) > CInt(Version("Version").ToString.Replace(".", "")) Then
+                                If VersiuneMaiNoua(V2("Version").ToString, Version("Version").ToString) Then
                                     Try
                                         If CuActualizare Then
                                             myDownload.Download(V2("FTP_LOCATION").ToString & "/" & V2("Module").ToString, CaleInDosar(Path, V2("Module").ToString), "", "")
@@ -103,9 +104,21 @@ Module modAutoUpdate
             End If
 
         Catch ex As Exception
+            If progForm IsNot Nothing Then progForm.Close()
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
+
+    Private Function VersiuneMaiNoua(ByVal Noua As String, ByVal Veche As String) As Boolean
+        Dim a() As String = Noua.Split("."c)
+        Dim b() As String = Veche.Split("."c)
+        For i As Integer = 0 To Math.Max(a.Length, b.Length) - 1
+            Dim x As Integer = If(i < a.Length, CInt(a(i)), 0)
+            Dim y As Integer = If(i < b.Length, CInt(b(i)), 0)
+            If x <> y Then Return x > y
+        Next
+        Return False
+    End Function
 
 
     Private Function CaleInDosar(ByVal Dosar As String, ByVal Nume As String) As String
@@ -131,6 +144,7 @@ Module modAutoUpdate
             Else
                 System.Diagnostics.Debugger.Break()
             End If
+            response.Close()
             Return ReturnValue
         Catch ex As System.Net.WebException
             'the web exception is thrown because the ftp site doesn't respond.

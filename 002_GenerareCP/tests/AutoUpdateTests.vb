@@ -68,6 +68,13 @@ Public Class AutoUpdateTests
     End Sub
 
     <Fact>
+    Public Sub AHigherMinorIsNewerThanALongerLastPart()
+        StartServer()
+        Assert.Equal("Aveti instalata ultima versiune.", Check(Location(), True, True, "VersionInfo.mht=1.1.0"))
+        Assert.Equal({"Versions.xml"}, Downloaded())
+    End Sub
+
+    <Fact>
     Public Sub ModuleMissingFromTheLocalListIsNotDownloaded()
         StartServer()
         Assert.Equal("Aveti instalata ultima versiune.", Check(Location(), True, True, "Ajutor.htm=1.0.0"))
