@@ -29,6 +29,7 @@ Public Module modMain
         ' schema must load first so the typed columns exist.
         xtr = System.Xml.XmlReader.Create(Application.StartupPath & "\Data\County.xml")
         tblJudet.ReadXmlSchema(xtr)
+        xtr.Close()
         ' The key columns are switched to Int32 after the schema is read and before the data is
         ' loaded. Rows then load as integers, and filters such as "SIRUTA=" & code compare
         ' numerically.
@@ -36,6 +37,7 @@ Public Module modMain
         tblJudet.Columns("COUNTYID").DataType = System.Type.GetType("System.Int32")
         xtr = System.Xml.XmlReader.Create(Application.StartupPath & "\Data\County.xml")
         tblJudet.ReadXml(xtr)
+        xtr.Close()
 
         ' Administrativeunit.xml is preferred, and Admin.xml is read only when it is absent. The
         ' test is repeated for the second open, so both reads use the same file unless it appears
@@ -46,6 +48,7 @@ Public Module modMain
             xtr = System.Xml.XmlReader.Create(Application.StartupPath & "\Data\Admin.xml")
         End If
         tblUA.ReadXmlSchema(xtr)
+        xtr.Close()
         tblUA.Columns("SIRUTA").DataType = System.Type.GetType("System.Int32")
         tblUA.Columns("ADMINISTRATIVEUNITID").DataType = System.Type.GetType("System.Int32")
         tblUA.Columns("COUNTYID").DataType = System.Type.GetType("System.Int32")
@@ -56,19 +59,24 @@ Public Module modMain
             xtr = System.Xml.XmlReader.Create(Application.StartupPath & "\Data\Admin.xml")
         End If
         tblUA.ReadXml(xtr)
+        xtr.Close()
 
         xtr = System.Xml.XmlReader.Create(Application.StartupPath & "\Data\Locality.xml")
         tblLoc.ReadXmlSchema(xtr)
+        xtr.Close()
         tblLoc.Columns("SIRUTA").DataType = System.Type.GetType("System.Int32")
         tblLoc.Columns("LOCALITYID").DataType = System.Type.GetType("System.Int32")
         tblLoc.Columns("ADMINISTRATIVEUNITID").DataType = System.Type.GetType("System.Int32")
         xtr = System.Xml.XmlReader.Create(Application.StartupPath & "\Data\Locality.xml")
         tblLoc.ReadXml(xtr)
+        xtr.Close()
 
         xtr = System.Xml.XmlReader.Create(Application.StartupPath & "\Data\Dictionary.xml")
         tblDict.ReadXmlSchema(xtr)
+        xtr.Close()
         xtr = System.Xml.XmlReader.Create(Application.StartupPath & "\Data\Dictionary.xml")
         tblDict.ReadXml(xtr)
+        xtr.Close()
         'intializarea dataseturilor
         _nomenclator.Tables.Add(tblJudet)
         _nomenclator.Tables.Add(tblUA)
@@ -280,10 +288,12 @@ Public Module modMain
 
     ''' <summary>
     ''' Each comma-separated item becomes one delimiter, and "32&amp;32" becomes a two-character
-    ''' delimiter. Every code goes through CInt and Chr, so each item must be an integer.
+    ''' delimiter. Every code goes through CInt and Chr, so each item must be an integer. An empty
+    ''' list gives no delimiter.
     ''' </summary>
     Private Sub PopulateDelimitatori(ByVal delimitatori As String)
         Dim dels() As String = Split(delimitatori, ",")
+        If delimitatori = "" Then dels = New String() {}
         ReDim _setari.Delimitatori(dels.Length - 1)
         Dim I As Integer
         Dim strDel As String

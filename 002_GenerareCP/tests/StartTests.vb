@@ -452,6 +452,22 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub OptionsSettings_EveryDelimiterDeleted_SavesAndOpensAgain()
+        Dim f As frmMain = Open()
+        Dim listed As New List(Of Integer)
+        For i As Integer = 1 To 2
+            Answer(Sub() f.SetariToolStripMenuItem.PerformClick(), Function(d)
+                                                                     listed.Add(CType(d, frmOptions).lstDelimiters.Items.Count)
+                                                                     CType(d, frmOptions).lstDelimiters.Items.Clear()
+                                                                     CType(d, frmOptions).cmdOk.PerformClick()
+                                                                     Return DialogResult.None
+                                                                 End Function)
+        Next
+        Assert.Equal({3, 0}, listed)
+        Assert.Empty(_setari.Delimitatori)
+    End Sub
+
+    <Fact>
     Public Sub OperationType_AcceptedWhenTheFileFits_RefusedAndRestoredWhenNot()
         Dim f As frmMain = OpenSample()
         f.cmbOperationType.SelectedValue = "FIRST_REGISTRATION_UI"
