@@ -28,6 +28,8 @@ Public Class MainEventsTests
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each d As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   ' The validation list is read once its run has ended and enabled OK.
+                                   If TypeOf d Is frmSalvare AndAlso Not CType(d, frmSalvare).cmdOk.Enabled Then Continue For
                                    If d.Modal And d.Visible And Not seen.Contains(d) Then
                                        seen.Add(d)
                                        If act IsNot Nothing Then act(d)
