@@ -137,6 +137,128 @@ Public Class ImportWizardTests
     End Sub
 
     <Fact>
+    Public Sub ImportCPv1RefusesABuildingItCannotNumberAndKeepsTheOldLand()
+        Dim old As New OldCP With {.Filename = IO.Path.GetTempFileName()}
+        old.Filestruct = New OldCP.FileStructure With {.FileHeader = "CP", .SIRUTA = 179141, .IE = 1, .BuildingsNumber = 1, .PointsNumber = 1, .TotalParcelsLarea = "0", .TotalParcelsMarea = "0", .TotalBuildingsLarea = "0"}
+        old.Buildings = {New OldCP.BuildingStructure With {.No = "A1", .MeasuredArea = "100"}}
+        old.Points = {New OldCP.PointStructure With {.No = "1", .Name = "A1"}}
+        old.SaveFileToDisk()
+        Dim keep = modMain._nomenclator
+        modMain._nomenclator = New DataSet()
+        Dim unit = modMain._nomenclator.Tables.Add("Administrativeunit"), loc = modMain._nomenclator.Tables.Add("Locality")
+        unit.Columns.Add("ADMINISTRATIVEUNITID", GetType(Integer)) : unit.Columns.Add("SIRUTA", GetType(Integer)) : unit.Columns.Add("NAME") : unit.Rows.Add(1, 179132, "Floresti")
+        loc.Columns.Add("SIRUTA", GetType(Integer)) : loc.Columns.Add("ADMINISTRATIVEUNITID", GetType(Integer)) : loc.Columns.Add("NAME") : loc.Rows.Add(179141, 1, "Luna de Sus")
+        Dim main = NewOwner("FIRST_REGISTRATION")
+        modMain._cpfile.Land(0).ISNEW = True
+        Dim f As New frmImportCP()
+        Dim w = f.wzControl
+        Try
+            Dim said = AsUser(Sub()
+                                  f.Show(main)
+                                  Press(w, w.NextText)
+                                  f.CPOpenFile.FileName = old.Filename
+                                  f.cmdBrowse.PerformClick()
+                                  Press(w, w.NextText)
+                                  Press(w, w.NextText)
+                              End Sub)
+            Assert.Equal({"Selectati fisierul ce va fi importat", "Import fisier CP v 1.0"}, said)
+        Finally
+            modMain._nomenclator = keep
+        End Try
+        Assert.Single(modMain._cpfile.Land.Rows)
+        Assert.Equal(4, modMain._cpfile.Land(0).GetPointsRows().Length)
+        Assert.Single(modMain._cpfile.Address.Rows)
+    End Sub
+
+    <Fact>
+    Public Sub ImportDXFOutsideRomaniaKeepsTheLandItWouldReplace()
+        Dim main = NewOwner("FIRST_REGISTRATION")
+        modMain._cpfile.Land(0).ISNEW = True
+        Dim f As New frmImportDXF()
+        Dim w = f.WizardControl
+        Dim said = AsUser(Sub()
+                              f.Show(main)
+                              Press(w, w.NextText)
+                              f.DlgFile1.FileName = WriteDxf(0, 0)
+                              f.cmdOpenFile.PerformClick()
+                              Press(w, w.NextText)
+                              f.cmbLayers.SelectedItem = "TEREN"
+                              f.lstEntities.SelectedIndex = 0
+                              For i = 1 To 4
+                                  Press(w, w.NextText)
+                              Next
+                          End Sub)
+        Assert.Equal({"Selectati Fisierul DXF", "Info", "Import fisier CP v1.0", "Input incorect"}, said)
+        Assert.Single(modMain._cpfile.Land.Rows)
+        Assert.Equal(4, modMain._cpfile.Land(0).GetPointsRows().Length)
+        Assert.Single(modMain._cpfile.Building.Rows)
+    End Sub
+
+    <Fact>
+    Public Sub ImportDXFReassociatedBuildingMovesToItsNumber()
+        Dim main = NewOwner("FIRST_REGISTRATION")
+        Dim f As New frmImportDXF()
+        Dim w = f.WizardControl
+        AsUser(Sub()
+                   f.Show(main)
+                   Press(w, w.NextText)
+                   f.DlgFile1.FileName = WriteDxf(500000, 400000)
+                   f.cmdOpenFile.PerformClick()
+                   Press(w, w.NextText)
+                   f.cmbLayers.SelectedItem = "TEREN"
+                   f.lstEntities.SelectedIndex = 0
+                   Press(w, w.NextText)
+                   For Each rowAndNo In {({1, 1}), ({2, 2}), ({1, 3})} ' list row, building number
+                       f.lstEntities2.SelectedIndex = rowAndNo(0)
+                       f.txtNrConst.Text = CStr(rowAndNo(1))
+                       f.cmdAsociate.PerformClick()
+                   Next
+               End Sub)
+        Assert.Equal({"TEREN", "C2", "C3"}, f.lstEntities2.Items.Cast(Of ListItems)().Select(Function(i) i.Value))
+    End Sub
+
+    <Fact>
+    Public Sub ApprovalDxfOutsideRomaniaKeepsTheLandItWouldReplace()
+        Dim main = NewOwner("TECH_APPROVAL")
+        Dim f As New frmImportDXFApproval()
+        Dim w = f.WizardControl
+        Dim said = AsUser(Sub()
+                              f.Show(main)
+                              Press(w, w.NextText)
+                              f.DlgFile1.FileName = WriteDxf(0, 0)
+                              f.cmdOpenFile.PerformClick()
+                              Press(w, w.NextText)
+                              f.cmbLayers.SelectedItem = "TEREN"
+                              f.lstEntities.SelectedIndex = 0
+                              Press(w, w.NextText)
+                              Press(w, w.NextText)
+                          End Sub)
+        Assert.Equal({"Selectati Fisierul DXF", "Info", "Import fisier CP v1.0", "Input incorect"}, said)
+        Assert.Single(modMain._cpfile.Land.Rows)
+        Assert.Equal(4, modMain._cpfile.Land(0).GetPointsRows().Length)
+    End Sub
+
+    <Fact>
+    Public Sub PolylineOutsideRomaniaKeepsTheBuildingsPoints()
+        modMain._cpfile = SampleFile.Make()
+        Dim building = modMain._cpfile.Building(0)
+        Dim f As New frmImportDXFPolyline With {.island = False, .id = building.BUILDINGID}
+        Dim w = f.WizardControl
+        Dim said = AsUser(Sub()
+                              f.Show()
+                              Press(w, w.NextText)
+                              f.DlgFile1.FileName = WriteDxf(0, 0)
+                              f.cmdOpenFile.PerformClick()
+                              Press(w, w.NextText)
+                              f.cmbLayers.SelectedItem = "CLADIRI"
+                              f.lstEntities.SelectedIndex = 1
+                              Press(w, w.NextText)
+                          End Sub)
+        Assert.Equal({"Selectati Fisierul DXF", "Info", "Input incorect"}, said)
+        Assert.Equal({"5", "6", "7", "8"}, building.GetPointsRows().Select(Function(p) p.NO))
+    End Sub
+
+    <Fact>
     Public Sub DxfReaderKeepsClosedPolylinesByLayerAndDropsShortOnes()
         Dim dxf As New DXFImport With {.DXFFileName = WriteDxf(0, 0)}
         dxf.ImportDXF()

@@ -243,6 +243,61 @@ Public Class StartTests
         Assert.Equal("OCPI", _cpfile.Approval(0).APPROVALISSUEDBY)
     End Sub
 
+    <Fact>
+    Public Sub Person_WithACNP_IsAdded_WhileAnotherHasNoIDCODE()
+        Dim f As frmMain = Open()
+        _cpfile.Person.AddPersonRow(Nothing, "Ion", True, "Pop", "", "", "", "RO", "", "", "", "", "", "", _cpfile.FileDescription(0)).SetIDCODENull()
+        Dim failed As Exception = Nothing
+        Answer(Sub() f.btAddPerson.PerformClick(),
+               Function(d)
+                   Try
+                       Return Reply(d)
+                   Catch ex As Exception ' thrown inside BeginInvoke: kept here, the dialog closed
+                       failed = ex
+                       Return DialogResult.Cancel
+                   End Try
+               End Function)
+        Assert.Null(failed)
+        Assert.Equal(2, _cpfile.Person.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LandWithoutLandBookNumber_AndApprovalWithoutIssuer_AreShownAndOpenForEditing()
+        Dim failed As Exception = Nothing ' thrown in a form's Load: kept here, not shown in a dialog
+        Dim keep As Threading.ThreadExceptionEventHandler = Sub(s, e) failed = e.Exception
+        AddHandler Application.ThreadException, keep
+        Try
+            Dim f As frmMain = OpenSample()
+            _cpfile.Land(0).PAPERCADNO = "55"
+            _cpfile.Land(0).SetPAPERLANDBOOKNONull()
+            f.RedesenareToolStripMenuItem.PerformClick()
+            Assert.Equal("55", f.txtCadastralNumber.Text)
+            Dim land As New frmImobil With {._currentland = _cpfile.Land(0)} ' as btEditImmovable opens it
+            land.Show(f)
+            Assert.Null(failed)
+            Assert.Equal("55|Imobil vechi", land.txtCadastralNumber.Text & "|" & land.cmbImmovabletype.Text)
+            land.Close()
+
+            f = Open()
+            f.tabPrincipal.SelectedIndex = 1
+            f.cmbOperationType.SelectedValue = "TECH_APPROVAL"
+            Click(f.btAddImmovable)
+            f.tabOptions.SelectedIndex = 1
+            Application.DoEvents()
+            Click(f.cmdEditApproval)
+            _cpfile.Approval(0).SetAPPROVALISSUEDBYNull()
+            f.RedesenareToolStripMenuItem.PerformClick()
+            Assert.Equal("Primaria", f.txtTechBeneficiary.Text)
+            Dim approval As New frmApproval With {._currentapproval = _cpfile.Approval(0)} ' as cmdEditApproval opens it
+            approval.Show(f)
+            Assert.Null(failed)
+            Assert.Equal("-1|03.04.2021", approval.cmbTechIssuedBy.SelectedIndex & "|" & approval.dtTechApprovalDate.Text)
+            approval.Close()
+        Finally
+            RemoveHandler Application.ThreadException, keep
+        End Try
+    End Sub
+
     ''' <summary>Enters a ring in the coordinates grid of the selected entity and saves it.</summary>
     Private Shared Sub EnterRing(ByVal f As frmMain, ByVal ParamArray xy As Double())
         f.EditeazaCoordonateToolStripMenuItem.PerformClick()
@@ -372,6 +427,17 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub FisierNou_ANameTooLongToSave_KeepsTheWork()
+        Dim f As frmMain = Open()
+        _cpfile = SampleFile.Make()
+        _cpfile.FileDescription(0).OPERATIONTYPE = "UPDATE_DATA_LAND"
+        f.RefreshAll()
+        FileToChoose = Path.Combine(Tmp, New String("a"c, 250) & ".cpxml")
+        Assert.Contains("Save As", Click(f.FisierNouToolStripMenuItem))
+        Assert.Equal(1, _cpfile.Land.Count)
+    End Sub
+
+    <Fact>
     Public Sub OptionsSettings_ChangeTheSeriesAndWorkNumber()
         Dim f As frmMain = Open()
         Answer(Sub() f.SetariToolStripMenuItem.PerformClick(), Function(d)
@@ -383,6 +449,22 @@ Public Class StartTests
         Assert.Equal("X-1", f.txtLicenseNumber.Text)
         Assert.Equal(12, f.intFisierCounter)
         Assert.Equal("12", WorkNumber())
+    End Sub
+
+    <Fact>
+    Public Sub OptionsSettings_EveryDelimiterDeleted_SavesAndOpensAgain()
+        Dim f As frmMain = Open()
+        Dim listed As New List(Of Integer)
+        For i As Integer = 1 To 2
+            Answer(Sub() f.SetariToolStripMenuItem.PerformClick(), Function(d)
+                                                                     listed.Add(CType(d, frmOptions).lstDelimiters.Items.Count)
+                                                                     CType(d, frmOptions).lstDelimiters.Items.Clear()
+                                                                     CType(d, frmOptions).cmdOk.PerformClick()
+                                                                     Return DialogResult.None
+                                                                 End Function)
+        Next
+        Assert.Equal({3, 0}, listed)
+        Assert.Empty(_setari.Delimitatori)
     End Sub
 
     <Fact>
@@ -516,5 +598,19 @@ Public Class StartTests
         Assert.False(v.Tag)
         Assert.Equal(DialogResult.Cancel, v.cmdOk.DialogResult)
         Assert.StartsWith("Suma suprafetelor parcelelor difera de suprafata masurata a imobilului", v.lstErrors.Groups(0).Items(0).SubItems(1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub SaveValidation_ALandWithoutMeasuredArea_RunsEveryRule()
+        Dim f As frmMain = OpenSample()
+        _cpfile.Land(0).SetMEASUREDAREANull()
+        Dim v As New frmSalvare With {.Owner = f}
+        Dim ok As Boolean
+        Assert.Empty(Answer(Sub() ok = v.ValidateforSave(), AddressOf Reply))
+        Assert.True(ok)
+        _cpfile.Land(0).ISNEW = True
+        v = New frmSalvare With {.Owner = f}
+        Assert.Empty(Answer(Sub() ok = v.ValidateforSave(), AddressOf Reply))
+        Assert.Equal({"OK"}, v.lstErrors.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
     End Sub
 End Class
