@@ -3,33 +3,34 @@ Partial Public Class frmSalvare
 
     ''' <summary>
     ''' strCamp names the Building column that must be filled. The result has "true" or "false" in
-    ''' Err(0), followed by LANDID and building-label pairs. An empty Building table returns "true".
+    ''' rezultat(0), followed by LANDID and building-label pairs. An empty Building table returns
+    ''' "true".
     ''' </summary>
     Private Function validareTextCladiri(ByVal strCamp As Object) As String()
-        Dim Err(0) As String
-        Err(0) = "true"
+        Dim rezultat(0) As String
+        rezultat(0) = "true"
 
         'validez corespondenta intre text cladiri si constructii
         If _cpfile.Building.Rows.Count <= 0 Then
-            Return Err
+            Return rezultat
         End If
         For Each row As System.Data.DataRow In _cpfile.Building
             If IsDBNull(row(strCamp)) Then
                 ' ReDim takes the new upper bound, so Length + 1 adds two slots. The flag stays at
                 ' index 0 and each failing building appends a LANDID and "C" & BUILDNO pair, for
                 ' example {"false", "17", "C2"}.
-                ReDim Preserve Err(Err.Length + 1)
-                Err(0) = "false"
-                Err(Err.Length - 2) = row("LANDID")
-                Err(Err.Length - 1) = "C" & row("BUILDNO").ToString
+                ReDim Preserve rezultat(rezultat.Length + 1)
+                rezultat(0) = "false"
+                rezultat(rezultat.Length - 2) = row("LANDID")
+                rezultat(rezultat.Length - 1) = "C" & row("BUILDNO").ToString
             End If
         Next
-        Return Err
+        Return rezultat
     End Function
 
     Private Function validareSupActe(ByVal strEntitate As Object) As String()
-        Dim Err(0) As String
-        Err(0) = "true"
+        Dim rezultat(0) As String
+        rezultat(0) = "true"
 
         For Each row As System.Data.DataRow In _cpfile.Land
             Select Case strEntitate
@@ -37,45 +38,45 @@ Partial Public Class frmSalvare
                     If IsDBNull(row("PARCELLEGALAREA")) Then
                         ' Here the array grows by one slot per land row, so entries after the flag
                         ' are single LANDIDs, not pairs as in the other validators.
-                        ReDim Preserve Err(Err.Length)
-                        Err(0) = "false"
-                        Err(Err.Length - 1) = row("LANDID")
+                        ReDim Preserve rezultat(rezultat.Length)
+                        rezultat(0) = "false"
+                        rezultat(rezultat.Length - 1) = row("LANDID")
                     End If
                 Case "cladire"
                     ' With no buildings this returns on the first land row while the flag is still
                     ' "true". An empty Land table also returns "true", as does a strEntitate that
                     ' matches neither case.
-                    If _cpfile.Building.Rows.Count <= 0 Then Return Err
+                    If _cpfile.Building.Rows.Count <= 0 Then Return rezultat
                     If IsDBNull(row("BUILDINGLEGALAREA")) Then
-                        ReDim Preserve Err(Err.Length)
-                        Err(0) = "false"
-                        Err(Err.Length - 1) = row("LANDID")
+                        ReDim Preserve rezultat(rezultat.Length)
+                        rezultat(0) = "false"
+                        rezultat(rezultat.Length - 1) = row("LANDID")
                     End If
             End Select
         Next
 
-        Return Err
+        Return rezultat
     End Function
 
     Private Function validareValImpozit() As String()
-        Dim Err(0) As String
-        Err(0) = "true"
+        Dim rezultat(0) As String
+        rezultat(0) = "true"
         For Each row As System.Data.DataRow In _cpfile.Parcel
             ' Each parcel without a tax value appends its LANDID and PARCELNO after the flag.
             If IsDBNull(row("TAXVALUE")) Then
-                ReDim Preserve Err(Err.Length + 1)
-                Err(0) = "false"
-                Err(Err.Length - 2) = row("LANDID")
-                Err(Err.Length - 1) = row("PARCELNO").ToString
+                ReDim Preserve rezultat(rezultat.Length + 1)
+                rezultat(0) = "false"
+                rezultat(rezultat.Length - 2) = row("LANDID")
+                rezultat(rezultat.Length - 1) = row("PARCELNO").ToString
             End If
         Next
-        Return Err
+        Return rezultat
     End Function
 
     Private Function validareCoteIU() As String()
-        Dim Err(0) As String
-        Err(0) = "true"
-        ' The result keeps the flag in Err(0), followed by APNO and message pairs.
+        Dim rezultat(0) As String
+        rezultat(0) = "true"
+        ' The result keeps the flag in rezultat(0), followed by APNO and message pairs.
         Dim valoare As String()
         For Each rowIU As CPXML.IURow In _cpfile.IU
             ' Null or empty shares are skipped. A non-empty string's Length converts to True.
@@ -83,28 +84,28 @@ Partial Public Class frmSalvare
                 ' One part means no "/" and more than two means several. Only
                 ' "numerator/denominator" reaches the numeric checks.
                 If rowIU.LANDINDIVISIONAREA.ToString.Split("/").Length = 1 Then
-                    ReDim Preserve Err(Err.Length + 1)
-                    Err(0) = "false"
-                    Err(Err.Length - 2) = rowIU.APNO.ToString
-                    Err(Err.Length - 1) = "Cota de teren indiviza trebuie sa contina cel putin un caracter '/'."
+                    ReDim Preserve rezultat(rezultat.Length + 1)
+                    rezultat(0) = "false"
+                    rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                    rezultat(rezultat.Length - 1) = "Cota de teren indiviza trebuie sa contina cel putin un caracter '/'."
                 ElseIf rowIU.LANDINDIVISIONAREA.ToString.Split("/").Length > 2 Then
-                    ReDim Preserve Err(Err.Length + 1)
-                    Err(0) = "false"
-                    Err(Err.Length - 2) = rowIU.APNO.ToString
-                    Err(Err.Length - 1) = "Cota de teren indiviza trebuie sa contina un singur caracter '/'."
+                    ReDim Preserve rezultat(rezultat.Length + 1)
+                    rezultat(0) = "false"
+                    rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                    rezultat(rezultat.Length - 1) = "Cota de teren indiviza trebuie sa contina un singur caracter '/'."
                 Else
                     ' The numerator is checked before the denominator, so each share reports at
                     ' most one message even when both parts are wrong.
                     If Not IsNumeric(rowIU.LANDINDIVISIONAREA.ToString.Split("/")(0)) Then
-                        ReDim Preserve Err(Err.Length + 1)
-                        Err(0) = "false"
-                        Err(Err.Length - 2) = rowIU.APNO.ToString
-                        Err(Err.Length - 1) = "Numaratorul nu este o valoare numerica."
+                        ReDim Preserve rezultat(rezultat.Length + 1)
+                        rezultat(0) = "false"
+                        rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                        rezultat(rezultat.Length - 1) = "Numaratorul nu este o valoare numerica."
                     ElseIf Not IsNumeric(rowIU.LANDINDIVISIONAREA.ToString.Split("/")(1)) Then
-                        ReDim Preserve Err(Err.Length + 1)
-                        Err(0) = "false"
-                        Err(Err.Length - 2) = rowIU.APNO.ToString
-                        Err(Err.Length - 1) = "Numitorul nu este o valoare numerica."
+                        ReDim Preserve rezultat(rezultat.Length + 1)
+                        rezultat(0) = "false"
+                        rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                        rezultat(rezultat.Length - 1) = "Numitorul nu este o valoare numerica."
                     Else
                         valoare = rowIU.LANDINDIVISIONAREA.ToString.Split("/")
                         ' CInt rounds to the nearest integer, so any fractional part makes the
@@ -123,10 +124,10 @@ Partial Public Class frmSalvare
                                 cifreDupaVirguala2 = valoare(1).Length - InStr(valoare(1), System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator)
                             End If
                             If cifreDupaVirguala1 > 0 Or cifreDupaVirguala2 > 0 Then
-                                ReDim Preserve Err(Err.Length + 1)
-                                Err(0) = "false"
-                                Err(Err.Length - 2) = rowIU.APNO.ToString
-                                Err(Err.Length - 1) = "Cota de teren indiviza contine valori zecimale"
+                                ReDim Preserve rezultat(rezultat.Length + 1)
+                                rezultat(0) = "false"
+                                rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                                rezultat(rezultat.Length - 1) = "Cota de teren indiviza contine valori zecimale"
                             End If
                         End If
                     End If
@@ -136,26 +137,26 @@ Partial Public Class frmSalvare
             ' twice in the result.
             If Not rowIU.IsCOMMONPARTSAREANull AndAlso rowIU.COMMONPARTSAREA.ToString.Length Then
                 If rowIU.COMMONPARTSAREA.Split("/").Length = 1 Then
-                    ReDim Preserve Err(Err.Length + 1)
-                    Err(0) = "false"
-                    Err(Err.Length - 2) = rowIU.APNO.ToString
-                    Err(Err.Length - 1) = "Cota parti comune trebuie sa contina cel putin un caracter '/'."
+                    ReDim Preserve rezultat(rezultat.Length + 1)
+                    rezultat(0) = "false"
+                    rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                    rezultat(rezultat.Length - 1) = "Cota parti comune trebuie sa contina cel putin un caracter '/'."
                 ElseIf rowIU.COMMONPARTSAREA.Split("/").Length > 2 Then
-                    ReDim Preserve Err(Err.Length + 1)
-                    Err(0) = "false"
-                    Err(Err.Length - 2) = rowIU.APNO.ToString
-                    Err(Err.Length - 1) = "Cota parti comune trebuie sa contina un singur caracter '/'."
+                    ReDim Preserve rezultat(rezultat.Length + 1)
+                    rezultat(0) = "false"
+                    rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                    rezultat(rezultat.Length - 1) = "Cota parti comune trebuie sa contina un singur caracter '/'."
                 Else
                     If Not IsNumeric(rowIU.COMMONPARTSAREA.Split("/")(0)) Then
-                        ReDim Preserve Err(Err.Length + 1)
-                        Err(0) = "false"
-                        Err(Err.Length - 2) = rowIU.APNO.ToString
-                        Err(Err.Length - 1) = "Numaratorul nu este o valoare numerica."
+                        ReDim Preserve rezultat(rezultat.Length + 1)
+                        rezultat(0) = "false"
+                        rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                        rezultat(rezultat.Length - 1) = "Numaratorul nu este o valoare numerica."
                     ElseIf Not IsNumeric(rowIU.COMMONPARTSAREA.Split("/")(1)) Then
-                        ReDim Preserve Err(Err.Length + 1)
-                        Err(0) = "false"
-                        Err(Err.Length - 2) = rowIU.APNO.ToString
-                        Err(Err.Length - 1) = "Numitorul nu este o valoare numerica."
+                        ReDim Preserve rezultat(rezultat.Length + 1)
+                        rezultat(0) = "false"
+                        rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                        rezultat(rezultat.Length - 1) = "Numitorul nu este o valoare numerica."
                     Else
                         valoare = rowIU.COMMONPARTSAREA.Split("/")
                         If CDbl(valoare(0)) - CInt(valoare(0)) <> 0 Or CDbl(valoare(1)) - CInt(valoare(1)) <> 0 Then
@@ -168,17 +169,17 @@ Partial Public Class frmSalvare
                                 cifreDupaVirguala2 = valoare(1).Length - InStr(valoare(1), System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator)
                             End If
                             If cifreDupaVirguala1 > 0 Or cifreDupaVirguala2 > 0 Then
-                                ReDim Preserve Err(Err.Length + 1)
-                                Err(0) = "false"
-                                Err(Err.Length - 2) = rowIU.APNO.ToString
-                                Err(Err.Length - 1) = "Cota parti comune introdusa de dvs contine valori zecimale."
+                                ReDim Preserve rezultat(rezultat.Length + 1)
+                                rezultat(0) = "false"
+                                rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                                rezultat(rezultat.Length - 1) = "Cota parti comune introdusa de dvs contine valori zecimale."
                             End If
                         End If
                     End If
                 End If
             End If
         Next
-        Return Err
+        Return rezultat
     End Function
 
     ''' <summary>
