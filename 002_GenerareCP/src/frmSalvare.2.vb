@@ -215,7 +215,7 @@ Partial Public Class frmSalvare
     ''' validareSelfIntersecting uses the map polygons.
     ''' </summary>
     Private Function validareSelfIntersecting2() As Boolean
-        Dim built As Boolean = True
+        Dim booReturn As Boolean = True
         For j = 0 To _cpfile.Land.Rows.Count - 1
             'daca exista terenul in shape
             If _cpfile.Points.Select("IMMOVABLEID=" & _cpfile.Land(j).LANDID).Length >= 3 Then
@@ -225,12 +225,12 @@ Partial Public Class frmSalvare
                 Dim intersectCoord As NetTopologySuite.Geometries.Coordinate = Nothing
                 If Not clsTopology.CheckSelfIntersectPolygonNTS(geomTeren, errmsg, intersectCoord) Then
                     If DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).ISNEW Then
-                        ' built holds the result of the latest adaugaEroare call, so it stays True
-                        ' only when no error was added. The user sees j + 1, the 1-based position
-                        ' in the Land table, not the LANDID.
-                        built = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - nou. Poligonul Teren" & errmsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - nou. ")
+                        ' booReturn holds the result of the latest adaugaEroare call, which is
+                        ' always True. The user sees j + 1, the 1-based position in the Land
+                        ' table, not the LANDID.
+                        booReturn = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - nou. Poligonul Teren" & errmsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - nou. ")
                     Else
-                        built = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - vechi. " & " Poligonul Teren" & errmsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - vechi. ")
+                        booReturn = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - vechi. " & " Poligonul Teren" & errmsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - vechi. ")
                     End If
                 End If
             End If
@@ -247,20 +247,20 @@ Partial Public Class frmSalvare
                         ' The new/old label comes from the land row the building belongs to, not
                         ' from the building itself.
                         If DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).ISNEW Then
-                            built = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - nou. Poligonul constructiei C" & builds(i)("BUILDNO").ToString & errmsg, "Corectati coordonatele constructiei.")
+                            booReturn = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - nou. Poligonul constructiei C" & builds(i)("BUILDNO").ToString & errmsg, "Corectati coordonatele constructiei.")
                         Else
-                            built = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - vechi. Poligonul constructiei C" & builds(i)("BUILDNO").ToString & errmsg, "Corectati coordonatele constructiei.")
+                            booReturn = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - vechi. Poligonul constructiei C" & builds(i)("BUILDNO").ToString & errmsg, "Corectati coordonatele constructiei.")
                         End If
                     End If
                 End If
             Next
         Next
-        Return built
+        Return booReturn
     End Function
     Private Function validareSelfIntersecting() As Boolean
         Dim errMsg As String
 
-        Dim built As Boolean = True
+        Dim booReturn As Boolean = True
         ' Outlines come from the owner's map elements, not from the Points table. This form must
         ' therefore have an frmMain as Owner.
         Dim _polys As PolygonsGDI = CType(Me.Owner, frmMain).VIEWMAP.Elements
@@ -287,9 +287,9 @@ Partial Public Class frmSalvare
 
                 If geom.IsSelfIntersecting(errMsg) Then
                     If DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).ISNEW Then
-                        built = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - nou. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - nou. ")
+                        booReturn = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - nou. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - nou. ")
                     Else
-                        built = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - vechi. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - vechi. ")
+                        booReturn = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - vechi. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - vechi. ")
                     End If
                 End If
             End If
@@ -319,15 +319,15 @@ Partial Public Class frmSalvare
 
                     If geom.IsSelfIntersecting(errMsg) Then
                         If DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).ISNEW Then
-                            built = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - nou. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - nou. ")
+                            booReturn = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - nou. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - nou. ")
                         Else
-                            built = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - vechi. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - vechi. ")
+                            booReturn = adaugaEroare("Eroare", 0, "Imobilul " & j + 1 & " - vechi. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - vechi. ")
                         End If
                     End If
                 End If
             Next
         Next
-        Return built
+        Return booReturn
     End Function
 
     ''' <summary>
@@ -338,7 +338,7 @@ Partial Public Class frmSalvare
     Private Function validareSameCoordinates() As Boolean
         Dim errMsg As String
 
-        Dim built As Boolean = True
+        Dim booReturn As Boolean = True
         Dim _polys As PolygonsGDI = CType(Me.Owner, frmMain).VIEWMAP.Elements
         For j = 0 To _cpfile.Land.Rows.Count - 1
             Dim geom As New GeometryValidation
@@ -360,9 +360,9 @@ Partial Public Class frmSalvare
                 geom.Name = siPoly.Name
                 If geom.IsSameCoordinate(errMsg) Then
                     If DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).ISNEW Then
-                        built = adaugaEroare("Eroare", 1, "Imobilul " & j + 1 & " - nou. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - nou. ")
+                        booReturn = adaugaEroare("Eroare", 1, "Imobilul " & j + 1 & " - nou. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - nou. ")
                     Else
-                        built = adaugaEroare("Eroare", 1, "Imobilul " & j + 1 & " - vechi. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - vechi. ")
+                        booReturn = adaugaEroare("Eroare", 1, "Imobilul " & j + 1 & " - vechi. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - vechi. ")
                     End If
                 End If
             End If
@@ -391,16 +391,16 @@ Partial Public Class frmSalvare
 
                     If geom.IsSameCoordinate(errMsg) Then
                         If DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).ISNEW Then
-                            built = adaugaEroare("Eroare", 1, "Imobilul " & j + 1 & " - nou. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - nou. ")
+                            booReturn = adaugaEroare("Eroare", 1, "Imobilul " & j + 1 & " - nou. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - nou. ")
                         Else
-                            built = adaugaEroare("Eroare", 1, "Imobilul " & j + 1 & " - vechi. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - vechi. ")
+                            booReturn = adaugaEroare("Eroare", 1, "Imobilul " & j + 1 & " - vechi. " & errMsg, "Corectati coordonatele pentru imobilul " & j + 1 & " - vechi. ")
                         End If
                     End If
                 End If
             Next
 
         Next
-        Return built
+        Return booReturn
     End Function
 
 End Class
