@@ -241,9 +241,9 @@ Partial Public Class frmSalvare
                 'daca exista constructia in shape
                 If _cpfile.Points.Select("BUILDINGID=" & builds(i)("BUILDINGID")).Length >= 3 Then
                     Dim errmsg As String = ""
-                    Dim geomTeren As NetTopologySuite.Geometries.Polygon = clsTopology.createNTSGeometryfromXML(builds(i)("BUILDINGID"), 1)
+                    Dim geomCladire As NetTopologySuite.Geometries.Polygon = clsTopology.createNTSGeometryfromXML(builds(i)("BUILDINGID"), 1)
                     Dim intersectCoord As NetTopologySuite.Geometries.Coordinate = Nothing
-                    If Not clsTopology.CheckSelfIntersectPolygonNTS(geomTeren, errmsg, intersectCoord) Then
+                    If Not clsTopology.CheckSelfIntersectPolygonNTS(geomCladire, errmsg, intersectCoord) Then
                         ' The new/old label comes from the land row the building belongs to, not
                         ' from the building itself.
                         If DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).ISNEW Then
@@ -300,10 +300,10 @@ Partial Public Class frmSalvare
             _dtBuilds.DefaultView.RowFilter = "LANDID=" & DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).LANDID
             _dtBuilds.DefaultView.Sort = "BUILDNO"
             For i As Integer = 0 To _dtBuilds.DefaultView.Count - 1
-                Dim numarcladire As Integer = _dtBuilds.DefaultView(i)("BUILDINGID")
+                Dim idCladire As Integer = _dtBuilds.DefaultView(i)("BUILDINGID")
                 'caut conturul in PolygonsGDI
                 For it As Integer = 0 To _polys.Count - 1
-                    If CType(_polys(it), PolygonGDI).ID = numarcladire And CType(_polys(it), PolygonGDI).Type = PolygonType.Cladire Then
+                    If CType(_polys(it), PolygonGDI).ID = idCladire And CType(_polys(it), PolygonGDI).Type = PolygonType.Cladire Then
                         siPoly = CType(_polys(it), PolygonGDI)
                         Exit For
                     Else
@@ -372,10 +372,10 @@ Partial Public Class frmSalvare
             _dtBuilds.DefaultView.RowFilter = "LANDID=" & DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).LANDID
             _dtBuilds.DefaultView.Sort = "BUILDNO"
             For i As Integer = 0 To _dtBuilds.DefaultView.Count - 1
-                Dim numarcladire As Integer = _dtBuilds.DefaultView(i)("BUILDINGID")
+                Dim idCladire As Integer = _dtBuilds.DefaultView(i)("BUILDINGID")
                 'caut conturul in PolygonsGDI
                 For it As Integer = 0 To _polys.Count - 1
-                    If CType(_polys(it), PolygonGDI).ID = numarcladire And CType(_polys(it), PolygonGDI).Type = PolygonType.Cladire Then
+                    If CType(_polys(it), PolygonGDI).ID = idCladire And CType(_polys(it), PolygonGDI).Type = PolygonType.Cladire Then
                         siPoly = CType(_polys(it), PolygonGDI)
                         Exit For
                     Else
