@@ -222,30 +222,30 @@ Partial Public Class frmSalvare
         ' A TipValidare of True logs a warning at level 1; False logs an error at level 0. Every
         ' ERRn follows this rule.
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR1'")(0).Item("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR1'")(0).Item("Mesaj")
-        Dim sug As String = fValidariCp.Validari.Select("CodValidare='ERR1'")(0).Item("Sugestie")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR1'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR1'")(0).Item("Sugestie")
         If _cpfile.Land.Rows.Count <= 0 Then
             If tipValidare Then
-                adaugaEroare("Avertizare", 1, msg, sug)
+                adaugaEroare("Avertizare", 1, mesaj, sugestie)
             Else
-                adaugaEroare("Eroare", 0, msg, sug)
+                adaugaEroare("Eroare", 0, mesaj, sugestie)
             End If
         End If
     End Sub
 
     Public Sub ERR2()
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR2'")(0).Item("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR2'")(0).Item("Mesaj")
-        Dim sug As String = fValidariCp.Validari.Select("CodValidare='ERR2'")(0).Item("Sugestie")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR2'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR2'")(0).Item("Sugestie")
         If _cpfile.Person.Rows.Count = 0 Then
             ' The check only applies when there is at most one land. For FIRST_REGISTRATION there
             ' must be exactly one land; for any other operation fewer than two, so zero lands also
             ' fires. FileDescription must have at least one row.
             If (_cpfile.FileDescription.Item(0).OPERATIONTYPE <> "FIRST_REGISTRATION" And _cpfile.Land.Rows.Count < 2) Or (_cpfile.FileDescription.Item(0).OPERATIONTYPE = "FIRST_REGISTRATION" And _cpfile.Land.Rows.Count = 1) Then
                 If tipValidare Then
-                    adaugaEroare("Avertizare", 1, msg, sug)
+                    adaugaEroare("Avertizare", 1, mesaj, sugestie)
                 Else
-                    adaugaEroare("Eroare", 0, msg, sug)
+                    adaugaEroare("Eroare", 0, mesaj, sugestie)
                 End If
             End If
         End If
@@ -253,20 +253,20 @@ Partial Public Class frmSalvare
 
     Public Sub ERR3()
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR3'")(0).Item("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR3'")(0).Item("Mesaj")
-        Dim sug As String = fValidariCp.Validari.Select("CodValidare='ERR3'")(0).Item("Sugestie")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR3'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR3'")(0).Item("Sugestie")
         If _cpfile.Deed.Rows.Count = 0 Then
             If tipValidare Then
-                adaugaEroare("Avertizare", 1, msg, sug)
+                adaugaEroare("Avertizare", 1, mesaj, sugestie)
             Else
-                adaugaEroare("Eroare", 0, msg, sug)
+                adaugaEroare("Eroare", 0, mesaj, sugestie)
             End If
         End If
     End Sub
     Public Sub ERR4()
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR4'")(0).Item("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR4'")(0).Item("Mesaj")
-        Dim sug As String = fValidariCp.Validari.Select("CodValidare='ERR4'")(0).Item("Sugestie")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR4'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR4'")(0).Item("Sugestie")
         Dim i As Int16 = 0
         Dim rowLand As DataRow
         For Each rowLand In _cpfile.Land
@@ -278,16 +278,16 @@ Partial Public Class frmSalvare
         Next
         If i < 2 Then
             If tipValidare Then
-                adaugaEroare("Avertizare", 1, msg, sug)
+                adaugaEroare("Avertizare", 1, mesaj, sugestie)
             Else
-                adaugaEroare("Eroare", 0, msg, sug)
+                adaugaEroare("Eroare", 0, mesaj, sugestie)
             End If
         End If
     End Sub
     Public Sub ERR5()
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR5'")(0).Item("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR5'")(0).Item("Mesaj")
-        Dim sug As String = fValidariCp.Validari.Select("CodValidare='ERR5'")(0).Item("Sugestie")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR5'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR5'")(0).Item("Sugestie")
         Dim i As Int16 = 0
         Dim rowLand As DataRow
         For Each rowLand In _cpfile.Land
@@ -298,28 +298,28 @@ Partial Public Class frmSalvare
         Next
         If i < 2 Then
             If tipValidare Then
-                adaugaEroare("Avertizare", 1, msg, sug)
+                adaugaEroare("Avertizare", 1, mesaj, sugestie)
             Else
-                adaugaEroare("Eroare", 0, msg, sug)
+                adaugaEroare("Eroare", 0, mesaj, sugestie)
             End If
         End If
     End Sub
     Public Sub ERR6()
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR6'")(0).Item("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR6'")(0).Item("Mesaj")
-        Dim sug As String = fValidariCp.Validari.Select("CodValidare='ERR6'")(0).Item("Sugestie")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR6'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR6'")(0).Item("Sugestie")
         If _cpfile.IU.Rows.Count = 0 Then
             If tipValidare Then
-                adaugaEroare("Avertizare", 1, msg, sug)
+                adaugaEroare("Avertizare", 1, mesaj, sugestie)
             Else
-                adaugaEroare("Eroare", 0, msg, sug)
+                adaugaEroare("Eroare", 0, mesaj, sugestie)
             End If
         End If
     End Sub
     Public Sub ERR7()
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR7'")(0).Item("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR7'")(0).Item("Mesaj")
-        Dim sug As String = fValidariCp.Validari.Select("CodValidare='ERR7'")(0).Item("Sugestie")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR7'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR7'")(0).Item("Sugestie")
         Dim vCoord As String() = validareCoordonateImobil(True) 'True - cele noi
         Dim i As Int16
         If vCoord(0) = "false" Then
@@ -327,11 +327,11 @@ Partial Public Class frmSalvare
                 ' vCoord(0) is the flag. Each later entry is a LANDID, converted back to a number
                 ' for ExtractImmNamefromList.
                 For i = 1 To vCoord.Length - 1
-                    adaugaEroare("Avertizare", 1, msg & " (" & ExtractImmNamefromList(Int(vCoord(i))) & ")", sug)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & ExtractImmNamefromList(Int(vCoord(i))) & ")", sugestie)
                 Next
             Else
                 For i = 1 To vCoord.Length - 1
-                    adaugaEroare("Eroare", 0, msg & " (" & ExtractImmNamefromList(Int(vCoord(i))) & ")", sug)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & ExtractImmNamefromList(Int(vCoord(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -358,19 +358,19 @@ Partial Public Class frmSalvare
 
     Public Sub ERR8()
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR8'")(0).Item("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR8'")(0).Item("Mesaj")
-        Dim sug As String = fValidariCp.Validari.Select("CodValidare='ERR8'")(0).Item("Sugestie")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR8'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR8'")(0).Item("Sugestie")
         Dim vCoord As String() = validareCoordonateCladire(True) 'True - cele noi
         If vCoord(0) = "false" Then
             Dim i As Int16
             If tipValidare Then
                 ' vCoord(i) is the LANDID and vCoord(i + 1) is the building label, such as "C2".
                 For i = 1 To vCoord.Length - 1 Step 2
-                    adaugaEroare("Avertizare", 1, msg & " (" & vCoord(i + 1) & " din " & ExtractImmNamefromList(Int(vCoord(i))) & ")", sug)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & vCoord(i + 1) & " din " & ExtractImmNamefromList(Int(vCoord(i))) & ")", sugestie)
                 Next
             Else
                 For i = 1 To vCoord.Length - 1 Step 2
-                    adaugaEroare("Eroare", 0, msg & " (" & vCoord(i + 1) & " din " & ExtractImmNamefromList(Int(vCoord(i))) & ")", sug)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & vCoord(i + 1) & " din " & ExtractImmNamefromList(Int(vCoord(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -417,18 +417,18 @@ Partial Public Class frmSalvare
 
     Public Sub ERR9()
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR9'")(0).Item("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR9'")(0).Item("Mesaj")
-        Dim sug As String = fValidariCp.Validari.Select("CodValidare='ERR9'")(0).Item("Sugestie")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR9'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR9'")(0).Item("Sugestie")
         Dim vCoord As String() = validareCoordonateImobil(False) 'False - cele vechi
         Dim i As Int16
         If vCoord(0) = "false" Then
             If tipValidare Then
                 For i = 1 To vCoord.Length - 1
-                    adaugaEroare("Avertizare", 1, msg & " (" & ExtractImmNamefromList(Int(vCoord(i))) & ")", sug)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & ExtractImmNamefromList(Int(vCoord(i))) & ")", sugestie)
                 Next
             Else
                 For i = 1 To vCoord.Length - 1
-                    adaugaEroare("Eroare", 0, msg & " (" & ExtractImmNamefromList(Int(vCoord(i))) & ")", sug)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & ExtractImmNamefromList(Int(vCoord(i))) & ")", sugestie)
                 Next
             End If
         End If
