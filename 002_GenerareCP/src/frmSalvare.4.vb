@@ -9,37 +9,37 @@ Partial Public Class frmSalvare
         ' Exactly one row with this code is expected. With none, indexing (0) throws. TipValidare
         ' True reports the failure as a warning at level 1, and False reports it as an error at
         ' level 0.
-        Dim Avertizare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR10'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR10'")(0)("Mesaj")
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR10'")(0)("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR10'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR10'")(0)("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR10'")(0)("Sugestie")
         ' The loop below reads the result in the same layout as validareAdresaCladire: the flag in
         ' slot 0, then LANDID and building label pairs.
         Dim areerr As String() = validareCoordonateCladire(False)
         If areerr(0) = "false" Then
-            If Avertizare = True Then
+            If tipValidare = True Then
                 For i As Int16 = 1 To areerr.Length - 1 Step 2
-                    adaugaEroare("Avertizare", 1, Mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             Else
                 For i As Int16 = 1 To areerr.Length - 1 Step 2
-                    adaugaEroare("Eroare", 0, Mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             End If
         End If
     End Sub
     Public Sub ERR11()
-        Dim Avertizare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR11'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR11'")(0)("Mesaj")
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR11'")(0)("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR11'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR11'")(0)("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR11'")(0)("Sugestie")
         Dim areerr As String() = validareAdresaTeren()
         If areerr(0) = "false" Then
-            If Avertizare = True Then
+            If tipValidare = True Then
                 For i As Int16 = 1 To areerr.Length - 1
-                    adaugaEroare("Avertizare", 1, Mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             Else
                 For i As Int16 = 1 To areerr.Length - 1
-                    adaugaEroare("Eroare", 0, Mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -61,20 +61,20 @@ Partial Public Class frmSalvare
         Return areerr
     End Function
     Public Sub ERR12()
-        Dim Avertizare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR12'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR12'")(0)("Mesaj")
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR12'")(0)("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR12'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR12'")(0)("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR12'")(0)("Sugestie")
         Dim areerr As String() = validareAdresaCladire()
         If areerr(0) = "false" Then
-            If Avertizare = True Then
+            If tipValidare = True Then
                 ' Entries after slot 0 come in pairs. Slot i is the LANDID used to look up the
                 ' immovable name, and slot i+1 is the building label shown first in the message.
                 For i As Int16 = 1 To areerr.Length - 1 Step 2
-                    adaugaEroare("Avertizare", 1, Mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             Else
                 For i As Int16 = 1 To areerr.Length - 1 Step 2
-                    adaugaEroare("Eroare", 0, Mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -110,18 +110,18 @@ Partial Public Class frmSalvare
         Return areerr
     End Function
     Public Sub ERR13()
-        Dim Avertizare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR13'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR13'")(0)("Mesaj")
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR13'")(0)("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR13'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR13'")(0)("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR13'")(0)("Sugestie")
         Dim areerr As String() = validareExistentaParcele()
         If areerr(0) = "false" Then
-            If Avertizare = True Then
+            If tipValidare = True Then
                 For i As Int16 = 1 To areerr.Length - 1
-                    adaugaEroare("Avertizare", 1, Mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             Else
                 For i As Int16 = 1 To areerr.Length - 1
-                    adaugaEroare("Eroare", 0, Mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -142,18 +142,18 @@ Partial Public Class frmSalvare
         Return areerr
     End Function
     Public Sub ERR14()
-        Dim Avertizare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR14'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR14'")(0)("Mesaj")
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR14'")(0)("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR14'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR14'")(0)("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR14'")(0)("Sugestie")
         Dim areerr As String() = validareDateConstructii()
         If areerr(0) = "false" Then
-            If Avertizare = True Then
+            If tipValidare = True Then
                 For i As Int16 = 1 To areerr.Length - 1 Step 2
-                    adaugaEroare("Avertizare", 1, Mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             Else
                 For i As Int16 = 1 To areerr.Length - 1 Step 2
-                    adaugaEroare("Eroare", 0, Mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & areerr(i + 1) & " din " & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -176,18 +176,18 @@ Partial Public Class frmSalvare
         Return areerr
     End Function
     Public Sub ERR15()
-        Dim Avertizare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR15'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR15'")(0)("Mesaj")
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR15'")(0)("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR15'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR15'")(0)("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR15'")(0)("Sugestie")
         Dim areerr As String() = validareParceleTeren()
         If areerr(0) = "false" Then
-            If Avertizare = True Then
+            If tipValidare = True Then
                 For i As Int16 = 1 To areerr.Length - 1
-                    adaugaEroare("Avertizare", 1, Mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             Else
                 For i As Int16 = 1 To areerr.Length - 1
-                    adaugaEroare("Eroare", 0, Mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -218,18 +218,18 @@ Partial Public Class frmSalvare
         Return areerr
     End Function
     Public Sub ERR16()
-        Dim Avertizare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR16'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR16'")(0)("Mesaj")
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR16'")(0)("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR16'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR16'")(0)("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR16'")(0)("Sugestie")
         Dim areerr As String() = validareConstructiiTeren()
         If areerr(0) = "false" Then
-            If Avertizare = True Then
+            If tipValidare = True Then
                 For i As Int16 = 1 To areerr.Length - 1
-                    adaugaEroare("Avertizare", 1, Mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             Else
                 For i As Int16 = 1 To areerr.Length - 1
-                    adaugaEroare("Eroare", 0, Mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", Sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & ExtractImmNamefromList(Int(areerr(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -261,16 +261,16 @@ Partial Public Class frmSalvare
         Return areerr
     End Function
     Public Sub ERR17()
-        Dim Avertizare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR17'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR17'")(0)("Mesaj")
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR17'")(0)("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR17'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR17'")(0)("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR17'")(0)("Sugestie")
         Dim info As String = ""
         ' info starts empty and is set only when the check fails.
         If validareSupNoiCuVechi(info) = False Then
-            If Avertizare = True Then
-                adaugaEroare("Avertizare", 1, Mesaj & info, Sugestie)
+            If tipValidare = True Then
+                adaugaEroare("Avertizare", 1, mesaj & info, sugestie)
             Else
-                adaugaEroare("Eroare", 0, Mesaj & info, Sugestie)
+                adaugaEroare("Eroare", 0, mesaj & info, sugestie)
             End If
         End If
     End Sub
@@ -299,14 +299,14 @@ Partial Public Class frmSalvare
         Return True
     End Function
     Public Sub ERR18()
-        Dim Avertizare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR18'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR18'")(0)("Mesaj")
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR18'")(0)("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR18'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR18'")(0)("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR18'")(0)("Sugestie")
         If validareUAT() = False Then
-            If Avertizare = True Then
-                adaugaEroare("Avertizare", 1, Mesaj, Sugestie)
+            If tipValidare = True Then
+                adaugaEroare("Avertizare", 1, mesaj, sugestie)
             Else
-                adaugaEroare("Eroare", 0, Mesaj, Sugestie)
+                adaugaEroare("Eroare", 0, mesaj, sugestie)
             End If
         End If
     End Sub
