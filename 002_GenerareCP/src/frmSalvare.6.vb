@@ -5,8 +5,8 @@ Partial Public Class frmSalvare
     Public Sub ERR26()
         ' A missing ERR26 row in Validari makes (0) throw. TipValidare True reports a warning with
         ' level 1, and False reports an error with level 0.
-        Dim ValiderePeExternTrebuieSaFie As Boolean = fValidariCp.Validari.Select("CodValidare='ERR26'")(0)("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR26'")(0)("Mesaj")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR26'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR26'")(0)("Mesaj")
         Dim vect() As String
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR26'")(0)("Sugestie")
 
@@ -14,15 +14,15 @@ Partial Public Class frmSalvare
 
         If vect(0) = "false" Then
             Dim i As Short
-            If ValiderePeExternTrebuieSaFie = True Then
+            If tipValidare = True Then
                 For i = 1 To vect.Length - 1
                     ' Every "5" in the configured message text is replaced with the configured
                     ' maximum difference, not only a placeholder.
-                    adaugaEroare("Avertizare", 1, Replace(msg, 5, fValidariCp.DiferenteSuprafete(0).DiferentaMaxima) & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
+                    adaugaEroare("Avertizare", 1, Replace(mesaj, 5, fValidariCp.DiferenteSuprafete(0).DiferentaMaxima) & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
                 Next
             Else
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Eroare", 0, Replace(msg, 5, fValidariCp.DiferenteSuprafete(0).DiferentaMaxima) & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
+                    adaugaEroare("Eroare", 0, Replace(mesaj, 5, fValidariCp.DiferenteSuprafete(0).DiferentaMaxima) & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -62,21 +62,21 @@ Partial Public Class frmSalvare
         Return s
     End Function
     Public Sub ERR27()
-        Dim ValiderePeExternTrebuieSaFie As Boolean = fValidariCp.Validari.Select("CodValidare='ERR27'")(0)("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR27'")(0)("Mesaj")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR27'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR27'")(0)("Mesaj")
         Dim vect() As String
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR27'")(0)("Sugestie")
         vect = validareCladiriLegalArea()
 
         If vect(0) = "false" Then
             Dim i As Short
-            If ValiderePeExternTrebuieSaFie = True Then
+            If tipValidare = True Then
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Avertizare", 1, msg & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
                 Next
             Else
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Eroare", 0, msg & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -96,25 +96,25 @@ Partial Public Class frmSalvare
         Return s
     End Function
     Public Sub ERR28()
-        Dim ValiderePeExternTrebuieSaFie As Boolean = fValidariCp.Validari.Select("CodValidare='ERR28'")(0)("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR28'")(0)("Mesaj")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR28'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR28'")(0)("Mesaj")
         Dim vect() As String
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR28'")(0)("Sugestie")
         vect = validareNrApartamente()
 
         If vect(0) = "false" Then
             Dim i As Short
-            If ValiderePeExternTrebuieSaFie = True Then
+            If tipValidare = True Then
                 For i = 1 To vect.Length - 1
                     ' i is also incremented inside the body, so each pass advances by two. vect(i)
                     ' is the land ID and vect(i + 1) is the building label from
                     ' validareNrApartamente.
-                    adaugaEroare("Avertizare", 1, msg & " (" & vect(i + 1) & " din " & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & vect(i + 1) & " din " & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
                     i += 1
                 Next
             Else
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Eroare", 0, msg & " (" & vect(i + 1) & " din " & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & vect(i + 1) & " din " & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
                     i += 1
                 Next
             End If
@@ -140,8 +140,8 @@ Partial Public Class frmSalvare
         Return s
     End Function
     Public Sub ERR29()
-        Dim ValiderePeExternTrebuieSaFie As Boolean = fValidariCp.Validari.Select("CodValidare='ERR29'")(0)("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR29'")(0)("Mesaj")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR29'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR29'")(0)("Mesaj")
         Dim vect() As String
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR29'")(0)("Sugestie")
 
@@ -149,13 +149,13 @@ Partial Public Class frmSalvare
 
         If vect(0) = "false" Then
             Dim i As Short
-            If ValiderePeExternTrebuieSaFie = True Then
+            If tipValidare = True Then
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Avertizare", 1, msg & vect(i), sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & vect(i), sugestie)
                 Next
             Else
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Eroare", 0, msg & vect(i), sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & vect(i), sugestie)
                 Next
             End If
         End If
@@ -175,8 +175,8 @@ Partial Public Class frmSalvare
         Return s
     End Function
     Public Sub ERR30()
-        Dim ValiderePeExternTrebuieSaFie As Boolean = fValidariCp.Validari.Select("CodValidare='ERR30'")(0)("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR30'")(0)("Mesaj")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR30'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR30'")(0)("Mesaj")
         Dim vect() As String
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR30'")(0)("Sugestie")
 
@@ -184,17 +184,17 @@ Partial Public Class frmSalvare
 
         If vect(0) = "false" Then
             Dim i As Short
-            If ValiderePeExternTrebuieSaFie = True Then
+            If tipValidare = True Then
                 For i = 1 To vect.Length - 1
                     ' Entries come in pairs (land ID, building label), and the extra i += 1 steps
                     ' over the label. Breaking the pairing in validareUATConstUATImm would misread
                     ' every entry after it.
-                    adaugaEroare("Avertizare", 1, msg & " (" & vect(i + 1) & " din " & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & vect(i + 1) & " din " & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
                     i += 1
                 Next
             Else
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Eroare", 0, msg & " (" & vect(i + 1) & " din " & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & vect(i + 1) & " din " & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
                     i += 1
                 Next
             End If
@@ -225,8 +225,8 @@ Partial Public Class frmSalvare
     End Function
     '23.03.2015
     Public Sub ERR31()
-        Dim ValiderePeExternTrebuieSaFie As Boolean = fValidariCp.Validari.Select("CodValidare='ERR31'")(0)("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR31'")(0)("Mesaj")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR31'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR31'")(0)("Mesaj")
         Dim vect() As String
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR31'")(0)("Sugestie")
 
@@ -234,13 +234,13 @@ Partial Public Class frmSalvare
 
         If vect(0) = "false" Then
             Dim i As Short
-            If ValiderePeExternTrebuieSaFie = True Then
+            If tipValidare = True Then
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Avertizare", 1, msg & " -" & vect(i), sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " -" & vect(i), sugestie)
                 Next
             Else
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Eroare", 0, msg & " -" & vect(i), sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " -" & vect(i), sugestie)
                 Next
             End If
         End If
@@ -262,15 +262,15 @@ Partial Public Class frmSalvare
         Return s
     End Function
     Public Sub ERR32()
-        Dim ValiderePeExternTrebuieSaFie As Boolean = fValidariCp.Validari.Select("CodValidare='ERR32'")(0)("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR32'")(0)("Mesaj")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR32'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR32'")(0)("Mesaj")
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR32'")(0)("Sugestie")
 
         If validareNrConstructii() = False Then
-            If ValiderePeExternTrebuieSaFie = True Then
-                adaugaEroare("Avertizare", 1, msg, sugestie)
+            If tipValidare = True Then
+                adaugaEroare("Avertizare", 1, mesaj, sugestie)
             Else
-                adaugaEroare("Eroare", 0, msg, sugestie)
+                adaugaEroare("Eroare", 0, mesaj, sugestie)
             End If
         End If
     End Sub
@@ -293,8 +293,8 @@ Partial Public Class frmSalvare
         End If
     End Function
     Public Sub ERR33()
-        Dim ValiderePeExternTrebuieSaFie As Boolean = fValidariCp.Validari.Select("CodValidare='ERR33'")(0)("TipValidare")
-        Dim msg As String = fValidariCp.Validari.Select("CodValidare='ERR33'")(0)("Mesaj")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR33'")(0)("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR33'")(0)("Mesaj")
         Dim vect() As String
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR33'")(0)("Sugestie")
 
@@ -302,13 +302,13 @@ Partial Public Class frmSalvare
 
         If vect(0) = "false" Then
             Dim i As Short
-            If ValiderePeExternTrebuieSaFie = True Then
+            If tipValidare = True Then
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Avertizare", 1, msg & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
                 Next
             Else
                 For i = 1 To vect.Length - 1
-                    adaugaEroare("Eroare", 0, msg & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & ExtractImmNamefromList(Int(vect(i))) & ")", sugestie)
                 Next
             End If
         End If
