@@ -8,11 +8,11 @@ Partial Public Class frmSalvare
         'Să se scrie toate numerele cadastrale ale imobilelor parcele/tarlale care conduc la existenta clădirilor cu unităti individuale, neînregistrate în baza de date – Eroare
 
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR34'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR34'")(0)("Mesaj")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR34'")(0)("Mesaj")
 
         Dim valoriGasite() As String
 
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR34'")(0)("Sugestie")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR34'")(0)("Sugestie")
 
         valoriGasite = validareNrUIApartametare()
 
@@ -22,11 +22,11 @@ Partial Public Class frmSalvare
             ' errors with code 0.
             If tipValidare Then
                 For i = 1 To valoriGasite.Length - 1
-                    adaugaEroare("Avertizare", 1, Mesaj & " - " & valoriGasite(i), Sugestie)
+                    adaugaEroare("Avertizare", 1, mesaj & " - " & valoriGasite(i), sugestie)
                 Next
             Else
                 For i = 1 To valoriGasite.Length - 1
-                    adaugaEroare("Eroare", 0, Mesaj & " - " & valoriGasite(i), Sugestie)
+                    adaugaEroare("Eroare", 0, mesaj & " - " & valoriGasite(i), sugestie)
                 Next
             End If
         End If
@@ -72,11 +72,11 @@ Partial Public Class frmSalvare
         'Se verifice dacă rezultatele comparării suprafeţei legale cu suprafaţa măsurată este în limita procentului setat
 
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR35'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR35'")(0)("Mesaj")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR35'")(0)("Mesaj")
 
         Dim valoriGasite() As String
 
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR35'")(0)("Sugestie")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR35'")(0)("Sugestie")
 
         valoriGasite = validareProcentTotalLegalArtea2()
 
@@ -87,11 +87,11 @@ Partial Public Class frmSalvare
                 For i = 1 To valoriGasite.Length - 1
                     ' VB Replace changes every occurrence of the character 2 in the message text
                     ' to the minimum percentage.
-                    adaugaEroare("Avertizare", 1, Replace(Mesaj, 2, fValidariCp.DiferenteSuprafete(0).DiferentaMinima) & " (" & ExtractImmNamefromList(Int(valoriGasite(i))) & ")", Sugestie)
+                    adaugaEroare("Avertizare", 1, Replace(mesaj, 2, fValidariCp.DiferenteSuprafete(0).DiferentaMinima) & " (" & ExtractImmNamefromList(Int(valoriGasite(i))) & ")", sugestie)
                 Next
             Else
                 For i = 1 To valoriGasite.Length - 1
-                    adaugaEroare("Eroare", 0, Replace(Mesaj, 2, fValidariCp.DiferenteSuprafete(0).DiferentaMinima) & " (" & ExtractImmNamefromList(Int(valoriGasite(i))) & ")", Sugestie)
+                    adaugaEroare("Eroare", 0, Replace(mesaj, 2, fValidariCp.DiferenteSuprafete(0).DiferentaMinima) & " (" & ExtractImmNamefromList(Int(valoriGasite(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -148,11 +148,11 @@ Partial Public Class frmSalvare
     Public Sub ERR36()
 
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR36'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR36'")(0)("Mesaj")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR36'")(0)("Mesaj")
 
         Dim valoriGasite() As String
 
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR36'")(0)("Sugestie")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR36'")(0)("Sugestie")
 
         valoriGasite = validareProcentTotalLegalArtea3()
 
@@ -163,11 +163,11 @@ Partial Public Class frmSalvare
                 For i = 1 To valoriGasite.Length - 1
                     ' Every occurrence of the character 5 in the message text is replaced with the
                     ' maximum percentage.
-                    adaugaEroare("Avertizare", 1, Replace(Mesaj, 5, fValidariCp.DiferenteSuprafete(0).DiferentaMaxima) & " (" & ExtractImmNamefromList(Int(valoriGasite(i))) & ")", Sugestie)
+                    adaugaEroare("Avertizare", 1, Replace(mesaj, 5, fValidariCp.DiferenteSuprafete(0).DiferentaMaxima) & " (" & ExtractImmNamefromList(Int(valoriGasite(i))) & ")", sugestie)
                 Next
             Else
                 For i = 1 To valoriGasite.Length - 1
-                    adaugaEroare("Eroare", 0, Replace(Mesaj, 5, fValidariCp.DiferenteSuprafete(0).DiferentaMaxima) & " (" & ExtractImmNamefromList(Int(valoriGasite(i))) & ")", Sugestie)
+                    adaugaEroare("Eroare", 0, Replace(mesaj, 5, fValidariCp.DiferenteSuprafete(0).DiferentaMaxima) & " (" & ExtractImmNamefromList(Int(valoriGasite(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -219,11 +219,11 @@ Partial Public Class frmSalvare
     Public Sub ERR37()
 
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR37'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR37'")(0)("Mesaj")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR37'")(0)("Mesaj")
 
         Dim valoriGasite() As String
 
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR37'")(0)("Sugestie")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR37'")(0)("Sugestie")
 
         valoriGasite = ValidareSumaPartiComune()
 
@@ -232,11 +232,11 @@ Partial Public Class frmSalvare
             Dim i As Int16
             If tipValidare Then
                 For i = 1 To valoriGasite.Length - 1
-                    adaugaEroare("Avertizare", 1, valoriGasite(i), Sugestie)
+                    adaugaEroare("Avertizare", 1, valoriGasite(i), sugestie)
                 Next
             Else
                 For i = 1 To valoriGasite.Length - 1
-                    adaugaEroare("Eroare", 0, valoriGasite(i), Sugestie)
+                    adaugaEroare("Eroare", 0, valoriGasite(i), sugestie)
                 Next
             End If
         End If
@@ -329,11 +329,11 @@ Partial Public Class frmSalvare
         'se verifica daca pentru fiecare reprezentant este completata Adresa 
 
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR38'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR38'")(0)("Mesaj")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR38'")(0)("Mesaj")
 
         Dim valoriGasite() As String
 
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR38'")(0)("Sugestie")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR38'")(0)("Sugestie")
 
         valoriGasite = VerificareAdresa()
 
@@ -342,11 +342,11 @@ Partial Public Class frmSalvare
             If tipValidare Then
                 For i = 1 To valoriGasite.Length - 1
                     ' The person ID is appended to both the message and the suggestion.
-                    adaugaEroare("Avertizare", 1, Mesaj & " " & valoriGasite(i), Sugestie & " " & valoriGasite(i))
+                    adaugaEroare("Avertizare", 1, mesaj & " " & valoriGasite(i), sugestie & " " & valoriGasite(i))
                 Next
             Else
                 For i = 1 To valoriGasite.Length - 1
-                    adaugaEroare("Eroare", 0, Mesaj & " " & valoriGasite(i), Sugestie & " " & valoriGasite(i))
+                    adaugaEroare("Eroare", 0, mesaj & " " & valoriGasite(i), sugestie & " " & valoriGasite(i))
                 Next
             End If
         End If
@@ -384,11 +384,11 @@ Partial Public Class frmSalvare
     Public Sub ERR39()
 
         Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR39'")(0)("TipValidare")
-        Dim Mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR39'")(0)("Mesaj")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR39'")(0)("Mesaj")
 
         Dim valoriGasite() As String
 
-        Dim Sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR39'")(0)("Sugestie")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR39'")(0)("Sugestie")
 
         valoriGasite = VerificareCatParcela()
 
@@ -396,11 +396,11 @@ Partial Public Class frmSalvare
             Dim i As Int16
             If tipValidare Then
                 For i = 1 To valoriGasite.Length - 1
-                    adaugaEroare("Avertizare", 1, Mesaj & " " & valoriGasite(i), Sugestie & " " & valoriGasite(i))
+                    adaugaEroare("Avertizare", 1, mesaj & " " & valoriGasite(i), sugestie & " " & valoriGasite(i))
                 Next
             Else
                 For i = 1 To valoriGasite.Length - 1
-                    adaugaEroare("Eroare", 0, Mesaj & " " & valoriGasite(i), Sugestie & " " & valoriGasite(i))
+                    adaugaEroare("Eroare", 0, mesaj & " " & valoriGasite(i), sugestie & " " & valoriGasite(i))
                 Next
             End If
         End If
