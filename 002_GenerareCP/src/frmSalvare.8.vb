@@ -7,15 +7,15 @@ Partial Public Class frmSalvare
     Public Sub ERR40()
         ' TipValidare True turns the finding into a warning ("Avertizare", 1), and False into an
         ' error ("Eroare", 0). Saving is blocked only by items in Groups(0).
-        Dim TypeSource As Boolean = fValidariCp.Validari.Select("CodValidare='ERR40'")(0).Item("TipValidare")
-        Dim strSource As String = fValidariCp.Validari.Select("CodValidare='ERR40'")(0).Item("Mesaj")
-        Dim strSource1 As String = fValidariCp.Validari.Select("CodValidare='ERR40'")(0).Item("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR40'")(0).Item("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR40'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR40'")(0).Item("Sugestie")
 
         If VerificareImobile() = False Then
-            If TypeSource = True Then
-                adaugaEroare("Avertizare", 1, strSource, strSource1)
+            If tipValidare = True Then
+                adaugaEroare("Avertizare", 1, mesaj, sugestie)
             Else
-                adaugaEroare("Eroare", 0, strSource, strSource1)
+                adaugaEroare("Eroare", 0, mesaj, sugestie)
             End If
         End If
     End Sub
@@ -41,21 +41,21 @@ Partial Public Class frmSalvare
     End Function
 
     Public Sub ERR41()
-        Dim TypeSource As Boolean = fValidariCp.Validari.Select("CodValidare='ERR41'")(0).Item("TipValidare")
-        Dim strSource As String = fValidariCp.Validari.Select("CodValidare='ERR41'")(0).Item("Mesaj")
-        Dim strSource1 As String = fValidariCp.Validari.Select("CodValidare='ERR41'")(0).Item("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR41'")(0).Item("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR41'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR41'")(0).Item("Sugestie")
 
         Dim strError() As String = validareLocalitateConstLocalitateImm()
 
         If strError(0) = "false" Then
             Dim i As Int16
-            If TypeSource = True Then
+            If tipValidare = True Then
                 For i = 1 To strError.Length - 1 Step 2
-                    adaugaEroare("Avertizare", 1, strSource & " (" & strError(i + 1) & " din " & ExtractImmNamefromList(Int(strError(i))) & ")", strSource1)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & strError(i + 1) & " din " & ExtractImmNamefromList(Int(strError(i))) & ")", sugestie)
                 Next
             Else
                 For i = 1 To strError.Length - 1 Step 2
-                    adaugaEroare("Eroare", 0, strSource & " (" & strError(i + 1) & " din " & ExtractImmNamefromList(Int(strError(i))) & ")", strSource1)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & strError(i + 1) & " din " & ExtractImmNamefromList(Int(strError(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -87,21 +87,21 @@ Partial Public Class frmSalvare
     End Function
 
     Public Sub ERR42()
-        Dim TypeSource As Boolean = fValidariCp.Validari.Select("CodValidare='ERR42'")(0).Item("TipValidare")
-        Dim strSource As String = fValidariCp.Validari.Select("CodValidare='ERR42'")(0).Item("Mesaj")
-        Dim strSource1 As String = fValidariCp.Validari.Select("CodValidare='ERR42'")(0).Item("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR42'")(0).Item("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR42'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR42'")(0).Item("Sugestie")
 
         Dim strError() As String = validareEntitateCuCoordonate()
 
         If strError(0) = "false" Then
             Dim i As Int16
-            If TypeSource = True Then
+            If tipValidare = True Then
                 For i = 1 To strError.Length - 1 Step 2
-                    adaugaEroare("Avertizare", 1, strSource & " (" & strError(i + 1) & " din " & ExtractImmNamefromList(Int(strError(i))) & ")", strSource1)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & strError(i + 1) & " din " & ExtractImmNamefromList(Int(strError(i))) & ")", sugestie)
                 Next
             Else
                 For i = 1 To strError.Length - 1 Step 2
-                    adaugaEroare("Eroare", 0, strSource & " (" & strError(i + 1) & " din " & ExtractImmNamefromList(Int(strError(i))) & ")", strSource1)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & strError(i + 1) & " din " & ExtractImmNamefromList(Int(strError(i))) & ")", sugestie)
                 Next
             End If
         End If
@@ -142,22 +142,22 @@ Partial Public Class frmSalvare
     End Function
 
     Public Sub ERR43()
-        Dim TypeSource As Boolean = fValidariCp.Validari.Select("CodValidare='ERR43'")(0).Item("TipValidare")
-        Dim strSource As String = fValidariCp.Validari.Select("CodValidare='ERR43'")(0).Item("Mesaj")
-        Dim strSource1 As String = fValidariCp.Validari.Select("CodValidare='ERR43'")(0).Item("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR43'")(0).Item("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR43'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR43'")(0).Item("Sugestie")
 
         Dim strError() As String = validarePersoaneCNPCUI()
 
         If strError(0) = "false" Then
             Dim i As Int16
-            If TypeSource = True Then
+            If tipValidare = True Then
                 For i = 1 To strError.Length - 1 Step 2
                     ' Only the person's name is shown. PERSONID, at the odd index, is not used.
-                    adaugaEroare("Avertizare", 1, strSource & " (" & strError(i + 1) & ")", strSource1)
+                    adaugaEroare("Avertizare", 1, mesaj & " (" & strError(i + 1) & ")", sugestie)
                 Next
             Else
                 For i = 1 To strError.Length - 1 Step 2
-                    adaugaEroare("Eroare", 0, strSource & " (" & strError(i + 1) & ")", strSource1)
+                    adaugaEroare("Eroare", 0, mesaj & " (" & strError(i + 1) & ")", sugestie)
                 Next
             End If
         End If
@@ -180,21 +180,21 @@ Partial Public Class frmSalvare
     End Function
 
     Public Sub ERR44()
-        Dim TypeSource As Boolean = fValidariCp.Validari.Select("CodValidare='ERR44'")(0).Item("TipValidare")
-        Dim strSource As String = fValidariCp.Validari.Select("CodValidare='ERR44'")(0).Item("Mesaj")
-        Dim strSource1 As String = fValidariCp.Validari.Select("CodValidare='ERR44'")(0).Item("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR44'")(0).Item("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR44'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR44'")(0).Item("Sugestie")
 
         Dim strError() As String = RectificareHotar()
 
         If strError(0) = "false" Then
             Dim i As Int16
-            If TypeSource = True Then
+            If tipValidare = True Then
                 For i = 1 To strError.Length - 1 Step 2
-                    adaugaEroare("Avertizare", 1, strSource, strSource1)
+                    adaugaEroare("Avertizare", 1, mesaj, sugestie)
                 Next
             Else
                 For i = 1 To strError.Length - 1 Step 2
-                    adaugaEroare("Eroare", 0, strSource, strSource1)
+                    adaugaEroare("Eroare", 0, mesaj, sugestie)
                 Next
             End If
         End If
@@ -238,21 +238,21 @@ Partial Public Class frmSalvare
     End Function
 
     Public Sub ERR45()
-        Dim TypeSource As Boolean = fValidariCp.Validari.Select("CodValidare='ERR45'")(0).Item("TipValidare")
-        Dim strSource As String = fValidariCp.Validari.Select("CodValidare='ERR45'")(0).Item("Mesaj")
-        Dim strSource1 As String = fValidariCp.Validari.Select("CodValidare='ERR45'")(0).Item("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR45'")(0).Item("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR45'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR45'")(0).Item("Sugestie")
 
         Dim strError() As String = CheckNoIUinBuildings()
 
         If strError(0) = "false" Then
             Dim i As Int16
-            If TypeSource = True Then
+            If tipValidare = True Then
                 For i = 1 To strError.Length - 1
-                    adaugaEroare("Avertizare", 1, strSource, strSource1 & strError(i))
+                    adaugaEroare("Avertizare", 1, mesaj, sugestie & strError(i))
                 Next
             Else
                 For i = 1 To strError.Length - 1
-                    adaugaEroare("Eroare", 0, strSource, strSource1 & strError(i))
+                    adaugaEroare("Eroare", 0, mesaj, sugestie & strError(i))
                 Next
             End If
         End If
@@ -286,34 +286,34 @@ Partial Public Class frmSalvare
     End Function
 
     Public Sub ERR46()
-        Dim TypeSource As Boolean = fValidariCp.Validari.Select("CodValidare='ERR46'")(0).Item("TipValidare")
-        Dim strSource As String = fValidariCp.Validari.Select("CodValidare='ERR46'")(0).Item("Mesaj")
-        Dim strSource1 As String = fValidariCp.Validari.Select("CodValidare='ERR46'")(0).Item("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR46'")(0).Item("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR46'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR46'")(0).Item("Sugestie")
 
         ' Any file holding more than one IU row in total triggers this check, whichever buildings
         ' they belong to.
         If _cpfile.IU.Rows.Count > 1 Then
-            If TypeSource = True Then
-                adaugaEroare("Avertizare", 1, strSource, strSource1)
+            If tipValidare = True Then
+                adaugaEroare("Avertizare", 1, mesaj, sugestie)
             Else
-                adaugaEroare("Eroare", 0, strSource, strSource1)
+                adaugaEroare("Eroare", 0, mesaj, sugestie)
             End If
         End If
     End Sub
 
     Public Sub ERR47()
-        Dim TypeSource As Boolean = fValidariCp.Validari.Select("CodValidare='ERR47'")(0).Item("TipValidare")
-        Dim strSource As String = fValidariCp.Validari.Select("CodValidare='ERR47'")(0).Item("Mesaj")
-        Dim strSource1 As String = fValidariCp.Validari.Select("CodValidare='ERR47'")(0).Item("Sugestie")
+        Dim tipValidare As Boolean = fValidariCp.Validari.Select("CodValidare='ERR47'")(0).Item("TipValidare")
+        Dim mesaj As String = fValidariCp.Validari.Select("CodValidare='ERR47'")(0).Item("Mesaj")
+        Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR47'")(0).Item("Sugestie")
 
         ' Only the first parcel is checked for its own approval. With no parcels, the check fails
         ' only when there are no approvals at all.
         If _cpfile.Approval.Rows.Count = 0 OrElse _
           (_cpfile.Land.Rows.Count > 0 AndAlso _cpfile.Approval.Select("LANDID=" & _cpfile.Land(0).LANDID).Length = 0) Then
-            If TypeSource = True Then
-                adaugaEroare("Avertizare", 1, strSource, strSource1)
+            If tipValidare = True Then
+                adaugaEroare("Avertizare", 1, mesaj, sugestie)
             Else
-                adaugaEroare("Eroare", 0, strSource, strSource1)
+                adaugaEroare("Eroare", 0, mesaj, sugestie)
             End If
         End If
 
