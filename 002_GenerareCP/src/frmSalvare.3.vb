@@ -12,12 +12,12 @@ Partial Public Class frmSalvare
         Dim locator As PointLocator
         Dim landGeometry As Polygon
         Dim locationStatus As NetTopologySuite.Geometries.Location
-        Dim pcpt As CPXML.PointsRow
+        Dim punct As CPXML.PointsRow
         Dim building As CPXML.BuildingRow
         Dim booReturn As Boolean = True
         Dim i As Integer
         Dim j As Integer
-        Dim jj As Integer
+        Dim k As Integer
         Dim buildingRows() As DataRow
         Dim pointRows() As DataRow
         Dim land As CPXML.LandRow
@@ -38,23 +38,23 @@ Partial Public Class frmSalvare
 
                         pointRows = _cpfile.Points.Select("BUILDINGID=" & building.BUILDINGID)
 
-                        For jj = 0 To pointRows.Length - 1
-                            pcpt = pointRows(jj)
+                        For k = 0 To pointRows.Length - 1
+                            punct = pointRows(k)
                             locator = New PointLocator
                             ' Coordinates are rounded to three decimals before locating. Only
                             ' Exterior is reported, so a vertex lying exactly on the land boundary
                             ' passes.
-                            locationStatus = locator.Locate(New NetTopologySuite.Geometries.CoordinateZ(Math.Round(pcpt.X, 3), Math.Round(pcpt.Y, 3), 0), landGeometry)
+                            locationStatus = locator.Locate(New NetTopologySuite.Geometries.CoordinateZ(Math.Round(punct.X, 3), Math.Round(punct.Y, 3), 0), landGeometry)
                             If locationStatus = NetTopologySuite.Geometries.Location.Exterior Then
                                 If land.ISNEW Then
                                     ' (i + 1) is the 1-based position of the land in the Land
                                     ' table and serves as the property number in messages.
                                     booReturn = adaugaEroare("Eroare", 0, "Imobilul " & (i + 1) & " - nou. Constructia C" & building.BUILDNO & " nu se afla in interiorul terenului. " & _
-                                                             "Verificati/Modificati coordonatele punctului " & pcpt.NO & " al constructiei.", "Verificati coordonatele punctului " & pcpt.NO & " al cladirii.")
+                                                             "Verificati/Modificati coordonatele punctului " & punct.NO & " al constructiei.", "Verificati coordonatele punctului " & punct.NO & " al cladirii.")
 
                                 Else
                                     booReturn = adaugaEroare("Eroare", 0, "Imobilul " & (i + 1) & " - vechi. Constructia C" & building.BUILDNO & " nu se afla in interiorul terenului. " & _
-                                                             "Verificati/Modificati coordonatele punctului " & pcpt.NO & " al constructiei.", "Verificati coordonatele punctului " & pcpt.NO & " al cladirii.")
+                                                             "Verificati/Modificati coordonatele punctului " & punct.NO & " al constructiei.", "Verificati coordonatele punctului " & punct.NO & " al cladirii.")
                                 End If
 
                             End If
@@ -73,7 +73,7 @@ Partial Public Class frmSalvare
     Private Function validareBuildingOutsideLand() As Boolean
         Dim outPolygons As PolygonsGDI = CType(Me.Owner, frmMain).VIEWMAP.Elements
         Dim validareGeometrica As GeometryValidation
-        Dim resulQuery As DataTable
+        Dim cladiri As DataTable
         Dim strMsg As String
         Dim booReturn As Boolean = True
         Dim i As Integer, j As Integer
@@ -97,15 +97,15 @@ Partial Public Class frmSalvare
             If Not land Is Nothing Then
                 ' The filter and sort are applied to a copy, so the DefaultView of
                 ' _cpfile.Building itself stays unchanged.
-                resulQuery = _cpfile.Building.Copy()
-                resulQuery.DefaultView.RowFilter = "LANDID=" & CType(_cpfile.Land.Rows(i), CPXML.LandRow).LANDID
+                cladiri = _cpfile.Building.Copy()
+                cladiri.DefaultView.RowFilter = "LANDID=" & CType(_cpfile.Land.Rows(i), CPXML.LandRow).LANDID
                 ' Sorting by BUILDNO makes the messages come out in building-number order.
-                resulQuery.DefaultView.Sort = "BUILDNO"
-                For k = 0 To resulQuery.DefaultView.Count - 1
-                    Dim intBuildinId As Integer = resulQuery.DefaultView.Item(k)("BUILDINGID")
+                cladiri.DefaultView.Sort = "BUILDNO"
+                For k = 0 To cladiri.DefaultView.Count - 1
+                    Dim intBuildingId As Integer = cladiri.DefaultView.Item(k)("BUILDINGID")
                     building = Nothing
                     For j = 0 To outPolygons.Count - 1
-                        If CType(outPolygons.Item(j), PolygonGDI).ID = intBuildinId And CType(outPolygons.Item(j), PolygonGDI).Type = PolygonType.Cladire Then
+                        If CType(outPolygons.Item(j), PolygonGDI).ID = intBuildingId And CType(outPolygons.Item(j), PolygonGDI).Type = PolygonType.Cladire Then
                             building = CType(outPolygons.Item(j), PolygonGDI)
                             Exit For
                         Else
@@ -117,9 +117,9 @@ Partial Public Class frmSalvare
                         validareGeometrica = New GeometryValidation
                         If validareGeometrica.IsOutside(strMsg, land, building) Then
                             If CType(_cpfile.Land.Rows(i), CPXML.LandRow).ISNEW Then
-                                booReturn = adaugaEroare("Eroare", 1, "Imobilul " & (i + 1) & " - nou. Constructia C" & resulQuery.DefaultView.Item(k)("BUILDNO").ToString & " se afla in afara terenului." & vbNewLine, "Corectati coordonatele constructiei sau ale terenului")
+                                booReturn = adaugaEroare("Eroare", 1, "Imobilul " & (i + 1) & " - nou. Constructia C" & cladiri.DefaultView.Item(k)("BUILDNO").ToString & " se afla in afara terenului." & vbNewLine, "Corectati coordonatele constructiei sau ale terenului")
                             Else
-                                booReturn = adaugaEroare("Eroare", 1, "Imobilul " & (i + 1) & " - vechi. Constructia C" & resulQuery.DefaultView.Item(k)("BUILDNO").ToString & " se afla in afara terenului." & vbNewLine, "Corectati coordonatele constructiei sau ale terenului")
+                                booReturn = adaugaEroare("Eroare", 1, "Imobilul " & (i + 1) & " - vechi. Constructia C" & cladiri.DefaultView.Item(k)("BUILDNO").ToString & " se afla in afara terenului." & vbNewLine, "Corectati coordonatele constructiei sau ale terenului")
                             End If
                         End If
                     End If
@@ -137,7 +137,7 @@ Partial Public Class frmSalvare
         Dim k As Integer
         Dim land As PolygonGDI
         Dim building As PolygonGDI
-        Dim resulQuery As DataTable
+        Dim cladiri As DataTable
         For i = 0 To _cpfile.Land.Rows.Count - 1
             land = Nothing
             For j = 0 To outPolygons.Count - 1
@@ -162,13 +162,13 @@ Partial Public Class frmSalvare
 
 
             ' Buildings are checked even when their land has no map polygon.
-            resulQuery = _cpfile.Building.Copy()
-            resulQuery.DefaultView.RowFilter = "LANDID=" & CType(_cpfile.Land.Rows(i), CPXML.LandRow).LANDID
-            resulQuery.DefaultView.Sort = "BUILDNO"
-            For k = 0 To resulQuery.DefaultView.Count - 1
-                Dim intBuildinId As Integer = resulQuery.DefaultView.Item(k)("BUILDINGID")
+            cladiri = _cpfile.Building.Copy()
+            cladiri.DefaultView.RowFilter = "LANDID=" & CType(_cpfile.Land.Rows(i), CPXML.LandRow).LANDID
+            cladiri.DefaultView.Sort = "BUILDNO"
+            For k = 0 To cladiri.DefaultView.Count - 1
+                Dim intBuildingId As Integer = cladiri.DefaultView.Item(k)("BUILDINGID")
                 For j = 0 To outPolygons.Count - 1
-                    If CType(outPolygons.Item(j), PolygonGDI).ID = intBuildinId And CType(outPolygons.Item(j), PolygonGDI).Type = PolygonType.Cladire Then
+                    If CType(outPolygons.Item(j), PolygonGDI).ID = intBuildingId And CType(outPolygons.Item(j), PolygonGDI).Type = PolygonType.Cladire Then
                         building = CType(outPolygons.Item(j), PolygonGDI)
                         Exit For
                     Else
@@ -178,9 +178,9 @@ Partial Public Class frmSalvare
                 If Not building Is Nothing Then
                     If building.Area() = 0 And building.Points.Count > 2 Then
                         If CType(_cpfile.Land.Rows(i), CPXML.LandRow).ISNEW Then
-                            booReturn = adaugaEroare("Eroare", 1, "Imobilul " & (i + 1) & " - nou. Punctele constructiei C" & resulQuery.DefaultView(k)("BUILDNO").ToString & " sunt colineare.", "Corectati coordonatele pentru imobilul " & (i + 1) & " - nou. ")
+                            booReturn = adaugaEroare("Eroare", 1, "Imobilul " & (i + 1) & " - nou. Punctele constructiei C" & cladiri.DefaultView(k)("BUILDNO").ToString & " sunt colineare.", "Corectati coordonatele pentru imobilul " & (i + 1) & " - nou. ")
                         Else
-                            booReturn = adaugaEroare("Eroare", 1, "Imobilul " & (i + 1) & " - vechi. Punctele constructiei C" & resulQuery.DefaultView(k)("BUILDNO").ToString & " sunt colineare.", "Corectati coordonatele pentru imobilul " & (i + 1) & " - vechi. ")
+                            booReturn = adaugaEroare("Eroare", 1, "Imobilul " & (i + 1) & " - vechi. Punctele constructiei C" & cladiri.DefaultView(k)("BUILDNO").ToString & " sunt colineare.", "Corectati coordonatele pentru imobilul " & (i + 1) & " - vechi. ")
                         End If
 
                     End If
