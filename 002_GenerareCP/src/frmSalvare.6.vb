@@ -10,7 +10,7 @@ Partial Public Class frmSalvare
         Dim vect() As String
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR26'")(0)("Sugestie")
 
-        vect = validareProcentTotalLegalArtea()
+        vect = validareProcentTotalLegalArea()
 
         If vect(0) = "false" Then
             Dim i As Short
@@ -27,7 +27,7 @@ Partial Public Class frmSalvare
             End If
         End If
     End Sub
-    Private Function validareProcentTotalLegalArtea() As [String]()
+    Private Function validareProcentTotalLegalArea() As [String]()
         ' Slot 0 holds "true" or "false", and each later slot holds a land ID found failing. The
         ' flag stays "true" only when nothing was appended.
         Dim s(0) As String

@@ -14,7 +14,7 @@ Partial Public Class frmSalvare
 
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR34'")(0)("Sugestie")
 
-        valoriGasite = validareNrUIApartametare()
+        valoriGasite = validareNrUIApartamente()
 
         If valoriGasite(0) = "false" Then
             Dim i As Int16
@@ -33,7 +33,7 @@ Partial Public Class frmSalvare
 
     End Sub
 
-    Private Function validareNrUIApartametare() As String()
+    Private Function validareNrUIApartamente() As String()
         ' Index 0 holds "true" or "false", and each later element is one offending building
         ' number. The array grows by one for each finding.
         Dim valoriNetraduse(0) As String
@@ -78,7 +78,7 @@ Partial Public Class frmSalvare
 
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR35'")(0)("Sugestie")
 
-        valoriGasite = validareProcentTotalLegalArtea2()
+        valoriGasite = validareProcentTotalLegalArea2()
 
         ' Element 0 is only a flag, so reporting starts at index 1.
         If valoriGasite(0) = "false" Then
@@ -97,7 +97,7 @@ Partial Public Class frmSalvare
         End If
     End Sub
 
-    Private Function validareProcentTotalLegalArtea2() As String()
+    Private Function validareProcentTotalLegalArea2() As String()
         ' Index 0 is the overall flag, and later elements are LANDID values that ERR35 converts
         ' back with Int.
         Dim valoriNetraduse(0) As String
@@ -154,7 +154,7 @@ Partial Public Class frmSalvare
 
         Dim sugestie As String = fValidariCp.Validari.Select("CodValidare='ERR36'")(0)("Sugestie")
 
-        valoriGasite = validareProcentTotalLegalArtea3()
+        valoriGasite = validareProcentTotalLegalArea3()
 
 
         If valoriGasite(0) = "false" Then
@@ -173,7 +173,7 @@ Partial Public Class frmSalvare
         End If
     End Sub
 
-    Private Function validareProcentTotalLegalArtea3() As String()
+    Private Function validareProcentTotalLegalArea3() As String()
 
         Dim valoriNetraduse(0) As String
         valoriNetraduse(0) = "true"
