@@ -41,9 +41,9 @@ Partial Public Class frmSalvare
 
         Dim nrCorespondentiBD As Integer
 
-        For Each parcela As CPXML.LandRow In _cpfile.Land.Rows
-            Dim cladiriParcela() As DataRow = _cpfile.Building.Select("LANDID=" & parcela.LANDID)
-            For Each cladire As CPXML.BuildingRow In cladiriParcela
+        For Each teren As CPXML.LandRow In _cpfile.Land.Rows
+            Dim cladiriTeren() As DataRow = _cpfile.Building.Select("LANDID=" & teren.LANDID)
+            For Each cladire As CPXML.BuildingRow In cladiriTeren
                 If Not cladire.IsIUNONull Then
                     nrCorespondentiBD = _cpfile.IU.Select("BUILDINGID=" & cladire.BUILDINGID).Length
 
@@ -106,16 +106,16 @@ Partial Public Class frmSalvare
         Dim suprafataTotalaParcela As Double
         Dim liniiParcele() As DataRow
 
-        For Each parcela As DataRow In _cpfile.Land
+        For Each teren As DataRow In _cpfile.Land
             ' Land without a legal area is skipped, because the tolerance is a percentage of it.
-            If IsDBNull(parcela("PARCELLEGALAREA")) Then
+            If IsDBNull(teren("PARCELLEGALAREA")) Then
 
             Else
                 ' For existing land, the measured area is the sum of its parcel rows, and null
                 ' parcel areas are skipped. New land uses its own MEASUREDAREA instead.
-                If Not parcela("ISNEW") Then
+                If Not teren("ISNEW") Then
                     suprafataTotalaParcela = 0
-                    liniiParcele = _cpfile.Parcel.Select("LANDID=" & parcela("LANDID"))
+                    liniiParcele = _cpfile.Parcel.Select("LANDID=" & teren("LANDID"))
                     For Each linieParcela As CPXML.ParcelRow In liniiParcele
                         If Not linieParcela.IsMEASUREDAREANull Then suprafataTotalaParcela += linieParcela("MEASUREDAREA")
                     Next
@@ -123,16 +123,16 @@ Partial Public Class frmSalvare
                     ' DiferentaMaxima% of the legal area, both ends included. For example, with
                     ' legal area 1000, minimum 2 and maximum 5, a deviation from 20 up to 50 is
                     ' reported.
-                    If (fValidariCp.DiferenteSuprafete(0).DiferentaMinima / 100) * parcela("PARCELLEGALAREA") <= Math.Abs(suprafataTotalaParcela - parcela("PARCELLEGALAREA")) And Math.Abs(suprafataTotalaParcela - parcela("PARCELLEGALAREA")) <= (fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * parcela("PARCELLEGALAREA") Then
+                    If (fValidariCp.DiferenteSuprafete(0).DiferentaMinima / 100) * teren("PARCELLEGALAREA") <= Math.Abs(suprafataTotalaParcela - teren("PARCELLEGALAREA")) And Math.Abs(suprafataTotalaParcela - teren("PARCELLEGALAREA")) <= (fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * teren("PARCELLEGALAREA") Then
                         ReDim Preserve valoriNetraduse(valoriNetraduse.Length)
                         valoriNetraduse(0) = "false"
-                        valoriNetraduse(valoriNetraduse.Length - 1) = parcela("LANDID")
+                        valoriNetraduse(valoriNetraduse.Length - 1) = teren("LANDID")
                     End If
                 Else
-                    If Not IsDBNull(parcela("MEASUREDAREA")) AndAlso ((fValidariCp.DiferenteSuprafete(0).DiferentaMinima / 100) * parcela("PARCELLEGALAREA") <= Math.Abs(parcela("MEASUREDAREA") - parcela("PARCELLEGALAREA")) And Math.Abs(parcela("MEASUREDAREA") - parcela("PARCELLEGALAREA")) <= (fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * parcela("PARCELLEGALAREA")) Then
+                    If Not IsDBNull(teren("MEASUREDAREA")) AndAlso ((fValidariCp.DiferenteSuprafete(0).DiferentaMinima / 100) * teren("PARCELLEGALAREA") <= Math.Abs(teren("MEASUREDAREA") - teren("PARCELLEGALAREA")) And Math.Abs(teren("MEASUREDAREA") - teren("PARCELLEGALAREA")) <= (fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * teren("PARCELLEGALAREA")) Then
                         ReDim Preserve valoriNetraduse(valoriNetraduse.Length)
                         valoriNetraduse(0) = "false"
-                        valoriNetraduse(valoriNetraduse.Length - 1) = parcela("LANDID")
+                        valoriNetraduse(valoriNetraduse.Length - 1) = teren("LANDID")
                     End If
                 End If
             End If
@@ -181,28 +181,28 @@ Partial Public Class frmSalvare
         Dim suprafataTotalaParcela As Double
         Dim liniiParcele() As DataRow
 
-        For Each parcela As DataRow In _cpfile.Land
-            If IsDBNull(parcela("PARCELLEGALAREA")) Then
+        For Each teren As DataRow In _cpfile.Land
+            If IsDBNull(teren("PARCELLEGALAREA")) Then
 
             Else
-                If Not parcela("ISNEW") Then
+                If Not teren("ISNEW") Then
                     suprafataTotalaParcela = 0
-                    liniiParcele = _cpfile.Parcel.Select("LANDID=" & parcela("LANDID"))
+                    liniiParcele = _cpfile.Parcel.Select("LANDID=" & teren("LANDID"))
                     For Each linieParcela As CPXML.ParcelRow In liniiParcele
                         If Not linieParcela.IsMEASUREDAREANull Then suprafataTotalaParcela += linieParcela("MEASUREDAREA")
                     Next
                     ' Only a shortfall is checked here; an excess of any size passes. For example,
                     ' with legal area 1000 and maximum 5, a measured total below 950 is reported.
-                    If suprafataTotalaParcela - parcela("PARCELLEGALAREA") < (-fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * parcela("PARCELLEGALAREA") Then
+                    If suprafataTotalaParcela - teren("PARCELLEGALAREA") < (-fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * teren("PARCELLEGALAREA") Then
                         ReDim Preserve valoriNetraduse(valoriNetraduse.Length)
                         valoriNetraduse(0) = "false"
-                        valoriNetraduse(valoriNetraduse.Length - 1) = parcela("LANDID")
+                        valoriNetraduse(valoriNetraduse.Length - 1) = teren("LANDID")
                     End If
                 Else
-                    If Not IsDBNull(parcela("MEASUREDAREA")) AndAlso parcela("MEASUREDAREA") - parcela("PARCELLEGALAREA") < (-fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * parcela("PARCELLEGALAREA") Then
+                    If Not IsDBNull(teren("MEASUREDAREA")) AndAlso teren("MEASUREDAREA") - teren("PARCELLEGALAREA") < (-fValidariCp.DiferenteSuprafete(0).DiferentaMaxima / 100) * teren("PARCELLEGALAREA") Then
                         ReDim Preserve valoriNetraduse(valoriNetraduse.Length)
                         valoriNetraduse(0) = "false"
-                        valoriNetraduse(valoriNetraduse.Length - 1) = parcela("LANDID")
+                        valoriNetraduse(valoriNetraduse.Length - 1) = teren("LANDID")
                     End If
                 End If
             End If
