@@ -411,7 +411,7 @@ Partial Public Class frmSalvare
 
         Dim valoriNetraduse(0) As String
         ' Select runs on a copy of the dictionary table rather than on the table in _nomenclator.
-        Dim ds As DataTable = _nomenclator.Tables("Dictionary").Copy
+        Dim dtDictionar As DataTable = _nomenclator.Tables("Dictionary").Copy
         valoriNetraduse(0) = "true"
 
         For Each pc As CPXML.ParcelRow In _cpfile.Parcel.Rows
@@ -419,7 +419,7 @@ Partial Public Class frmSalvare
             ' The use category must match exactly one USECAT dictionary entry, so a missing entry
             ' and a duplicated entry are both reported. Single quotes are doubled so the value
             ' stays a literal inside the filter expression.
-            If ds.Select("DICTIONARYCODE= 'USECAT' AND DICTIONARYITEMCODE = '" & Replace(pc.USECATEGORY, "'", "''") & "'").Length <> 1 Then
+            If dtDictionar.Select("DICTIONARYCODE= 'USECAT' AND DICTIONARYITEMCODE = '" & Replace(pc.USECATEGORY, "'", "''") & "'").Length <> 1 Then
 
                 ReDim Preserve valoriNetraduse(valoriNetraduse.Length)
                 valoriNetraduse(0) = "false"
