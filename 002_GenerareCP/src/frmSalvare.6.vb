@@ -27,7 +27,7 @@ Partial Public Class frmSalvare
             End If
         End If
     End Sub
-    Private Function validareProcentTotalLegalArea() As [String]()
+    Private Function validareProcentTotalLegalArea() As String()
         ' Slot 0 holds "true" or "false", and each later slot holds a land ID found failing. The
         ' flag stays "true" only when nothing was appended.
         Dim s(0) As String
@@ -82,7 +82,7 @@ Partial Public Class frmSalvare
         End If
 
     End Sub
-    Private Function validareCladiriLegalArea() As [String]()
+    Private Function validareCladiriLegalArea() As String()
         Dim s(0) As String
         s(0) = "true"
         For Each r As DataRow In _cpfile.Land
@@ -121,7 +121,7 @@ Partial Public Class frmSalvare
         End If
 
     End Sub
-    Private Function validareNrApartamente() As [String]()
+    Private Function validareNrApartamente() As String()
         Dim s(0) As String
         s(0) = "true"
         For Each r As DataRow In _cpfile.Building.Rows
@@ -160,7 +160,7 @@ Partial Public Class frmSalvare
             End If
         End If
     End Sub
-    Private Function validareProvenientaAp() As [String]()
+    Private Function validareProvenientaAp() As String()
         Dim s(0) As String
         s(0) = "true"
         For Each r As DataRow In _cpfile.IU.Rows
@@ -201,7 +201,7 @@ Partial Public Class frmSalvare
         End If
 
     End Sub
-    Private Function validareUATConstUATImm() As [String]()
+    Private Function validareUATConstUATImm() As String()
         Dim s(0) As String
         s(0) = "true"
         For Each rLand As CPXML.LandRow In _cpfile.Land.Rows
@@ -245,7 +245,7 @@ Partial Public Class frmSalvare
             End If
         End If
     End Sub
-    Private Function validarePartiComune() As [String]()
+    Private Function validarePartiComune() As String()
         Dim s(0) As String
         s(0) = "true"
         For Each r As DataRow In _cpfile.Building.Rows
@@ -314,7 +314,7 @@ Partial Public Class frmSalvare
         End If
     End Sub
     ' 15.02.2016
-    Private Function validareIEParceleTeren() As [String]()
+    Private Function validareIEParceleTeren() As String()
         Dim s(0) As String
         s(0) = "true"
         For Each r As CPXML.LandRow In _cpfile.Land.Rows
