@@ -80,34 +80,34 @@ Partial Public Class frmSalvare
         Dim valoare As String()
         For Each rowIU As CPXML.IURow In _cpfile.IU
             ' Null or empty shares are skipped. A non-empty string's Length converts to True.
-            If Not rowIU.IsLANDINDIVISIONAREANull AndAlso rowIU.LANDINDIVISIONAREA.ToString.Length Then
+            If Not rowIU.IsLANDINDIVISIONAREANull AndAlso rowIU.LANDINDIVISIONAREA.Length Then
                 ' One part means no "/" and more than two means several. Only
                 ' "numerator/denominator" reaches the numeric checks.
-                If rowIU.LANDINDIVISIONAREA.ToString.Split("/").Length = 1 Then
+                If rowIU.LANDINDIVISIONAREA.Split("/").Length = 1 Then
                     ReDim Preserve rezultat(rezultat.Length + 1)
                     rezultat(0) = "false"
-                    rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                    rezultat(rezultat.Length - 2) = rowIU.APNO
                     rezultat(rezultat.Length - 1) = "Cota de teren indiviza trebuie sa contina cel putin un caracter '/'."
-                ElseIf rowIU.LANDINDIVISIONAREA.ToString.Split("/").Length > 2 Then
+                ElseIf rowIU.LANDINDIVISIONAREA.Split("/").Length > 2 Then
                     ReDim Preserve rezultat(rezultat.Length + 1)
                     rezultat(0) = "false"
-                    rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                    rezultat(rezultat.Length - 2) = rowIU.APNO
                     rezultat(rezultat.Length - 1) = "Cota de teren indiviza trebuie sa contina un singur caracter '/'."
                 Else
                     ' The numerator is checked before the denominator, so each share reports at
                     ' most one message even when both parts are wrong.
-                    If Not IsNumeric(rowIU.LANDINDIVISIONAREA.ToString.Split("/")(0)) Then
+                    If Not IsNumeric(rowIU.LANDINDIVISIONAREA.Split("/")(0)) Then
                         ReDim Preserve rezultat(rezultat.Length + 1)
                         rezultat(0) = "false"
-                        rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                        rezultat(rezultat.Length - 2) = rowIU.APNO
                         rezultat(rezultat.Length - 1) = "Numaratorul nu este o valoare numerica."
-                    ElseIf Not IsNumeric(rowIU.LANDINDIVISIONAREA.ToString.Split("/")(1)) Then
+                    ElseIf Not IsNumeric(rowIU.LANDINDIVISIONAREA.Split("/")(1)) Then
                         ReDim Preserve rezultat(rezultat.Length + 1)
                         rezultat(0) = "false"
-                        rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                        rezultat(rezultat.Length - 2) = rowIU.APNO
                         rezultat(rezultat.Length - 1) = "Numitorul nu este o valoare numerica."
                     Else
-                        valoare = rowIU.LANDINDIVISIONAREA.ToString.Split("/")
+                        valoare = rowIU.LANDINDIVISIONAREA.Split("/")
                         ' CInt rounds to the nearest integer, so any fractional part makes the
                         ' difference nonzero: "2.5" gives 2.5 - 2 = 0.5. A value such as "3.0"
                         ' gives 0 and passes as a whole number.
@@ -126,7 +126,7 @@ Partial Public Class frmSalvare
                             If cifreDupaVirguala1 > 0 Or cifreDupaVirguala2 > 0 Then
                                 ReDim Preserve rezultat(rezultat.Length + 1)
                                 rezultat(0) = "false"
-                                rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                                rezultat(rezultat.Length - 2) = rowIU.APNO
                                 rezultat(rezultat.Length - 1) = "Cota de teren indiviza contine valori zecimale"
                             End If
                         End If
@@ -135,27 +135,27 @@ Partial Public Class frmSalvare
             End If
             ' Common parts are checked independently of the land share, so one APNO can appear
             ' twice in the result.
-            If Not rowIU.IsCOMMONPARTSAREANull AndAlso rowIU.COMMONPARTSAREA.ToString.Length Then
+            If Not rowIU.IsCOMMONPARTSAREANull AndAlso rowIU.COMMONPARTSAREA.Length Then
                 If rowIU.COMMONPARTSAREA.Split("/").Length = 1 Then
                     ReDim Preserve rezultat(rezultat.Length + 1)
                     rezultat(0) = "false"
-                    rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                    rezultat(rezultat.Length - 2) = rowIU.APNO
                     rezultat(rezultat.Length - 1) = "Cota parti comune trebuie sa contina cel putin un caracter '/'."
                 ElseIf rowIU.COMMONPARTSAREA.Split("/").Length > 2 Then
                     ReDim Preserve rezultat(rezultat.Length + 1)
                     rezultat(0) = "false"
-                    rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                    rezultat(rezultat.Length - 2) = rowIU.APNO
                     rezultat(rezultat.Length - 1) = "Cota parti comune trebuie sa contina un singur caracter '/'."
                 Else
                     If Not IsNumeric(rowIU.COMMONPARTSAREA.Split("/")(0)) Then
                         ReDim Preserve rezultat(rezultat.Length + 1)
                         rezultat(0) = "false"
-                        rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                        rezultat(rezultat.Length - 2) = rowIU.APNO
                         rezultat(rezultat.Length - 1) = "Numaratorul nu este o valoare numerica."
                     ElseIf Not IsNumeric(rowIU.COMMONPARTSAREA.Split("/")(1)) Then
                         ReDim Preserve rezultat(rezultat.Length + 1)
                         rezultat(0) = "false"
-                        rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                        rezultat(rezultat.Length - 2) = rowIU.APNO
                         rezultat(rezultat.Length - 1) = "Numitorul nu este o valoare numerica."
                     Else
                         valoare = rowIU.COMMONPARTSAREA.Split("/")
@@ -171,7 +171,7 @@ Partial Public Class frmSalvare
                             If cifreDupaVirguala1 > 0 Or cifreDupaVirguala2 > 0 Then
                                 ReDim Preserve rezultat(rezultat.Length + 1)
                                 rezultat(0) = "false"
-                                rezultat(rezultat.Length - 2) = rowIU.APNO.ToString
+                                rezultat(rezultat.Length - 2) = rowIU.APNO
                                 rezultat(rezultat.Length - 1) = "Cota parti comune introdusa de dvs contine valori zecimale."
                             End If
                         End If
@@ -270,7 +270,7 @@ Partial Public Class frmSalvare
             Dim siPoly As PolygonGDI = Nothing
             'caut conturul in PolygonsGDI
             For it As Integer = 0 To _polys.Count - 1
-                If CType(_polys(it), PolygonGDI).ID = CLng(DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).LANDID) And CType(_polys(it), PolygonGDI).Type = PolygonType.Teren Then
+                If CType(_polys(it), PolygonGDI).ID = DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).LANDID And CType(_polys(it), PolygonGDI).Type = PolygonType.Teren Then
                     siPoly = CType(_polys(it), PolygonGDI)
                     Exit For
                 Else
@@ -346,7 +346,7 @@ Partial Public Class frmSalvare
             Dim siPoly As PolygonGDI = Nothing
             'caut conturul in PolygonsGDI
             For it As Integer = 0 To _polys.Count - 1
-                If CType(_polys(it), PolygonGDI).ID = CLng(DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).LANDID) And CType(_polys(it), PolygonGDI).Type = PolygonType.Teren Then
+                If CType(_polys(it), PolygonGDI).ID = DirectCast(_cpfile.Land.Rows(j), CPXML.LandRow).LANDID And CType(_polys(it), PolygonGDI).Type = PolygonType.Teren Then
                     siPoly = CType(_polys(it), PolygonGDI)
                     Exit For
                 Else

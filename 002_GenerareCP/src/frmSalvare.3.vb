@@ -198,7 +198,7 @@ Partial Public Class frmSalvare
         Dim booReturn As Boolean = True
         Dim eroare As ErrorGDI
         For Each eroare In frmMain.VIEWMAP.Errors
-            booReturn = adaugaEroare("Eroare", 0, eroare.Value.ToString(), "Corectati geometria imobilelor")
+            booReturn = adaugaEroare("Eroare", 0, eroare.Value, "Corectati geometria imobilelor")
         Next
         Return booReturn
     End Function

@@ -169,7 +169,7 @@ Partial Public Class frmSalvare
         For Each pers As CPXML.PersonRow In _cpfile.Person.Rows
             ' This is the negation of "has an ID code or is not RO". A person is reported only
             ' when IDCODE is empty and CITIZENSHIPCOUNTRY is exactly "RO".
-            If Not (pers.IDCODE.ToString.Length <> 0 OrElse pers.CITIZENSHIPCOUNTRY.ToString <> "RO") Then
+            If Not (pers.IDCODE.Length <> 0 OrElse pers.CITIZENSHIPCOUNTRY <> "RO") Then
                 ReDim Preserve strResult(strResult.Length + 1)
                 strResult(0) = "false"
                 strResult(strResult.Length - 1) = pers.FIRSTNAME & " " & pers.LASTNAME
