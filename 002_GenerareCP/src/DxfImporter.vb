@@ -21,14 +21,14 @@ Public Class DXFImport
     ' read teh dxf file and the entities
     Public Sub ImportDXF()
         Dim codes As String()
-        Dim IsPolyline, IsDrawing As Boolean
+        Dim isClosed, inLwPolyline As Boolean
         Dim oDxfEntity As New DXFEntity
-        Dim loadedentity, loadedPolyline As Boolean
+        Dim inEntities, inPolyline As Boolean
         Dim IsVertex As Boolean
-        Dim polygon As New PointsGDI
-        Dim poly2 As New PolygonGDI
+        Dim points As New PointsGDI
+        Dim shape As New PolygonGDI
         Dim polypoint As New PointGDI
-        Dim i As Object
+        Dim nrPunct As Object
 
         Dim sr As System.IO.StreamReader
         Try
@@ -39,11 +39,11 @@ Public Class DXFImport
             Exit Sub
         End Try
         'read the file
-        loadedentity = False
-        loadedPolyline = False
-        IsDrawing = False
+        inEntities = False
+        inPolyline = False
+        inLwPolyline = False
         IsVertex = False
-        i = 0
+        nrPunct = 0
 
         ' Raised only after the file has been opened successfully.
         RaiseEvent StartImport()
@@ -56,10 +56,10 @@ Public Class DXFImport
             If codes(0) = "0" And codes(1) = "SECTION" Then
                 codes = ReadCodes(sr)
                 If codes(0) = "2" And codes(1) = "ENTITIES" Then
-                    loadedentity = True
+                    inEntities = True
                 End If
             Else
-                If loadedentity Then
+                If inEntities Then
 
                     Select Case codes(0)
 
@@ -69,41 +69,41 @@ Public Class DXFImport
 
 
                             If codes(1) = "LWPOLYLINE" Then
-                                If loadedPolyline Then
+                                If inPolyline Then
                                     'close the previous drawing
-                                    loadedPolyline = False
+                                    inPolyline = False
                                     IsVertex = False
-                                    If IsPolyline Then
+                                    If isClosed Then
                                         ' The closed flag was set, so the first point is repeated
                                         ' at the end to make the ring explicit, e.g. a square of 4
                                         ' corners is stored as 5 points.
-                                        polygon.Add(polygon(0))
-                                        poly2.Points = polygon
-                                        oDxfEntity.Polygon = poly2
+                                        points.Add(points(0))
+                                        shape.Points = points
+                                        oDxfEntity.Polygon = shape
                                         m_Entities.Add(oDxfEntity)
                                     Else
                                         ' Without the closed flag a shape is kept only if it
                                         ' returns to its start and has more than two points, e.g.
                                         ' a triangle drawn as 4 points whose last equals its
                                         ' first.
-                                        If polygon(0).X = polygon(polygon.Count - 1).X And polygon(0).Y = polygon(polygon.Count - 1).Y And (polygon.Count > 2) Then
-                                            poly2.Points = polygon
-                                            oDxfEntity.Polygon = poly2
+                                        If points(0).X = points(points.Count - 1).X And points(0).Y = points(points.Count - 1).Y And (points.Count > 2) Then
+                                            shape.Points = points
+                                            oDxfEntity.Polygon = shape
                                             m_Entities.Add(oDxfEntity)
                                             RaiseEvent Importing()
                                         End If
                                     End If
-                                ElseIf IsDrawing Then
-                                    If IsPolyline Then
-                                        polygon.Add(polygon(0))
-                                        poly2.Points = polygon
-                                        oDxfEntity.Polygon = poly2
+                                ElseIf inLwPolyline Then
+                                    If isClosed Then
+                                        points.Add(points(0))
+                                        shape.Points = points
+                                        oDxfEntity.Polygon = shape
                                         m_Entities.Add(oDxfEntity)
                                         RaiseEvent Importing()
                                     Else
-                                        If polygon(0).X = polygon(polygon.Count - 1).X And polygon(0).Y = polygon(polygon.Count - 1).Y And (polygon.Count > 2) Then
-                                            poly2.Points = polygon
-                                            oDxfEntity.Polygon = poly2
+                                        If points(0).X = points(points.Count - 1).X And points(0).Y = points(points.Count - 1).Y And (points.Count > 2) Then
+                                            shape.Points = points
+                                            oDxfEntity.Polygon = shape
                                             m_Entities.Add(oDxfEntity)
                                             RaiseEvent Importing()
                                         End If
@@ -112,45 +112,45 @@ Public Class DXFImport
 
 
                                 'open new polyline
-                                i = 0
-                                IsDrawing = True
+                                nrPunct = 0
+                                inLwPolyline = True
                                 oDxfEntity = New DXFEntity
-                                polygon = New PointsGDI
-                                poly2 = New PolygonGDI
+                                points = New PointsGDI
+                                shape = New PolygonGDI
 
 
                             ElseIf codes(1) = "POLYLINE" Then
                                 'polyline found
-                                If loadedPolyline Then
+                                If inPolyline Then
                                     IsVertex = False
-                                    If IsPolyline Then
-                                        polygon.Add(polygon(0))
-                                        poly2.Points = polygon
-                                        oDxfEntity.Polygon = poly2
+                                    If isClosed Then
+                                        points.Add(points(0))
+                                        shape.Points = points
+                                        oDxfEntity.Polygon = shape
                                         m_Entities.Add(oDxfEntity)
                                         RaiseEvent Importing()
                                     Else
-                                        If polygon(0).X = polygon(polygon.Count - 1).X And polygon(0).Y = polygon(polygon.Count - 1).Y And (polygon.Count > 2) Then
-                                            poly2.Points = polygon
-                                            oDxfEntity.Polygon = poly2
+                                        If points(0).X = points(points.Count - 1).X And points(0).Y = points(points.Count - 1).Y And (points.Count > 2) Then
+                                            shape.Points = points
+                                            oDxfEntity.Polygon = shape
                                             m_Entities.Add(oDxfEntity)
                                             RaiseEvent Importing()
                                         End If
                                     End If
-                                ElseIf IsDrawing Then
+                                ElseIf inLwPolyline Then
                                     ' A classic POLYLINE ends the open LWPOLYLINE, so the
                                     ' light-polyline state is cleared before the new one starts.
-                                    IsDrawing = False
-                                    If IsPolyline Then
-                                        polygon.Add(polygon(0))
-                                        poly2.Points = polygon
-                                        oDxfEntity.Polygon = poly2
+                                    inLwPolyline = False
+                                    If isClosed Then
+                                        points.Add(points(0))
+                                        shape.Points = points
+                                        oDxfEntity.Polygon = shape
                                         m_Entities.Add(oDxfEntity)
                                         RaiseEvent Importing()
                                     Else
-                                        If polygon(0).X = polygon(polygon.Count - 1).X And polygon(0).Y = polygon(polygon.Count - 1).Y And (polygon.Count > 2) Then
-                                            poly2.Points = polygon
-                                            oDxfEntity.Polygon = poly2
+                                        If points(0).X = points(points.Count - 1).X And points(0).Y = points(points.Count - 1).Y And (points.Count > 2) Then
+                                            shape.Points = points
+                                            oDxfEntity.Polygon = shape
                                             m_Entities.Add(oDxfEntity)
                                             RaiseEvent Importing()
                                         End If
@@ -158,29 +158,29 @@ Public Class DXFImport
                                 End If
 
 
-                                i = 0
-                                loadedPolyline = True
-                                polygon = New PointsGDI
-                                poly2 = New PolygonGDI
+                                nrPunct = 0
+                                inPolyline = True
+                                points = New PointsGDI
+                                shape = New PolygonGDI
                                 oDxfEntity = New DXFEntity
                             ElseIf codes(1) = "VERTEX" Then
-                                If loadedPolyline Then
+                                If inPolyline Then
                                     IsVertex = True
                                 End If
 
                             ElseIf codes(1) = "ENDSEC" Then
                                 'end section
-                                If IsDrawing Or (loadedPolyline And IsVertex) Then
-                                    If IsPolyline Then
-                                        polygon.Add(polygon(0))
-                                        poly2.Points = polygon
-                                        oDxfEntity.Polygon = poly2
+                                If inLwPolyline Or (inPolyline And IsVertex) Then
+                                    If isClosed Then
+                                        points.Add(points(0))
+                                        shape.Points = points
+                                        oDxfEntity.Polygon = shape
                                         m_Entities.Add(oDxfEntity)
                                         RaiseEvent Importing()
                                     Else
-                                        If polygon(0).X = polygon(polygon.Count - 1).X And polygon(0).Y = polygon(polygon.Count - 1).Y And (polygon.Count > 2) Then
-                                            poly2.Points = polygon
-                                            oDxfEntity.Polygon = poly2
+                                        If points(0).X = points(points.Count - 1).X And points(0).Y = points(points.Count - 1).Y And (points.Count > 2) Then
+                                            shape.Points = points
+                                            oDxfEntity.Polygon = shape
                                             m_Entities.Add(oDxfEntity)
                                             RaiseEvent Importing()
                                         End If
@@ -196,18 +196,18 @@ Public Class DXFImport
                                 ' Any other entity type, such as the SEQEND that follows classic
                                 ' polyline vertices, finishes the shape in progress and clears all
                                 ' state flags.
-                                If IsDrawing Or (loadedPolyline And IsVertex) Then
+                                If inLwPolyline Or (inPolyline And IsVertex) Then
 
-                                    If IsPolyline Then
-                                        polygon.Add(polygon(0))
-                                        poly2.Points = polygon
-                                        oDxfEntity.Polygon = poly2
+                                    If isClosed Then
+                                        points.Add(points(0))
+                                        shape.Points = points
+                                        oDxfEntity.Polygon = shape
                                         m_Entities.Add(oDxfEntity)
                                         RaiseEvent Importing()
                                     Else
-                                        If polygon(0).X = polygon(polygon.Count - 1).X And polygon(0).Y = polygon(polygon.Count - 1).Y And (polygon.Count > 2) Then
-                                            poly2.Points = polygon
-                                            oDxfEntity.Polygon = poly2
+                                        If points(0).X = points(points.Count - 1).X And points(0).Y = points(points.Count - 1).Y And (points.Count > 2) Then
+                                            shape.Points = points
+                                            oDxfEntity.Polygon = shape
                                             m_Entities.Add(oDxfEntity)
                                             RaiseEvent Importing()
                                         End If
@@ -215,8 +215,8 @@ Public Class DXFImport
                                     End If
 
 
-                                    loadedPolyline = False
-                                    IsDrawing = False
+                                    inPolyline = False
+                                    inLwPolyline = False
                                     IsVertex = False
                                 End If
 
@@ -224,7 +224,7 @@ Public Class DXFImport
                         Case "8"
                             ' For a classic POLYLINE only the header's layer is taken, because
                             ' each VERTEX carries its own group 8 that would overwrite it.
-                            If IsDrawing Or (loadedPolyline And Not IsVertex) Then
+                            If inLwPolyline Or (inPolyline And Not IsVertex) Then
                                 'layer name
                                 oDxfEntity.LayerName = codes(1)
                             End If
@@ -232,35 +232,35 @@ Public Class DXFImport
                         ' point is added only once its Y has been read.
                         Case "10"
                             ' x coordinate
-                            If IsDrawing Or (loadedPolyline And IsVertex) Then
+                            If inLwPolyline Or (inPolyline And IsVertex) Then
                                 ' Points are numbered from 1 within each shape; the counter
                                 ' restarts whenever a new polyline opens.
-                                i = i + 1
+                                nrPunct = nrPunct + 1
                                 polypoint = New PointGDI
-                                polypoint.No = i
+                                polypoint.No = nrPunct
                                 ' Val reads only a period as decimal separator, independent of the
                                 ' current culture.
                                 polypoint.X = Val(codes(1))
                             End If
                         Case "20"
                             ' y coordinate
-                            If IsDrawing Or (loadedPolyline And IsVertex) Then
+                            If inLwPolyline Or (inPolyline And IsVertex) Then
                                 polypoint.Y = Val(codes(1))
-                                polygon.Add(polypoint)
+                                points.Add(polypoint)
                             End If
                         Case "70"
                             ' open or closed
-                            If IsDrawing And codes(1) = 1 Then
-                                IsPolyline = True
-                            ElseIf IsDrawing And codes(1) = 0 Then
-                                IsPolyline = False
+                            If inLwPolyline And codes(1) = 1 Then
+                                isClosed = True
+                            ElseIf inLwPolyline And codes(1) = 0 Then
+                                isClosed = False
                             End If
                             ' For a classic POLYLINE an odd flag value means closed; vertex flags
                             ' are ignored because each VERTEX has its own group 70.
-                            If loadedPolyline And Not IsVertex And codes(1) Mod 2 = 1 Then
-                                IsPolyline = True
-                            ElseIf loadedPolyline And Not IsVertex And codes(1) Mod 2 = 0 Then
-                                IsPolyline = False
+                            If inPolyline And Not IsVertex And codes(1) Mod 2 = 1 Then
+                                isClosed = True
+                            ElseIf inPolyline And Not IsVertex And codes(1) Mod 2 = 0 Then
+                                isClosed = False
                             End If
                     End Select
                 End If
