@@ -51,8 +51,8 @@ Public Class frmImportDXF
 
 
     Private Sub cmbLayers_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLayers.SelectedIndexChanged
-        Dim data_select() As Object
-        Dim found As Boolean
+        Dim parti() As Object
+        Dim blnAdd As Boolean
         Dim itm As ListItems
         Dim i, j As Integer
 
@@ -77,26 +77,26 @@ Public Class frmImportDXF
         'adaug constructii existente daca avem verificarile au fost facute
         For i = 0 To const_selected.Count - 1
             'creez data cu valorile din const_selected
-            data_select = Split(CStr(const_selected.Item(i)), "_")
+            parti = Split(CStr(const_selected.Item(i)), "_")
             itm = New ListItems
-            itm.Value = "C" & data_select(1)
-            itm.IndexCollection = data_select(0)
+            itm.Value = "C" & parti(1)
+            itm.IndexCollection = parti(0)
             lstEntities.Items.Add(itm)
         Next
 
         For i = 0 To data_import.DXFEntities.Count - 1
 
             If data_import.DXFEntities(i).LayerName = cmbLayers.SelectedItem Then
-                found = True
+                blnAdd = True
                 For j = 0 To lstEntities.Items.Count - 1
                     If CType(lstEntities.Items(j), ListItems).IndexCollection = i Then
-                        found = False
+                        blnAdd = False
                         Exit For
                     End If
 
                 Next
 
-                If found = True Then
+                If blnAdd = True Then
                     itm = New ListItems
                     itm.Value = "Polilinia " & i
                     ' IndexMap is the position in Map1.Elements. The list starts empty here, and
@@ -120,10 +120,10 @@ Public Class frmImportDXF
     End Sub
 
     Private Sub cmdAsociate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAsociate.Click
-        Dim data_select() As Object
+        Dim parti() As Object
         Dim found As Boolean
         Dim itm As ListItems
-        Dim i, a, j, ok As Integer
+        Dim i, a, j, raspuns As Integer
         If lstEntities2.SelectedIndex < 0 Then
             MsgBox("Selectati o polilinie din lista", CType(MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MsgBoxStyle), "Informatie")
             Exit Sub
@@ -138,16 +138,16 @@ Public Class frmImportDXF
 
         ' A building number may be used only once across const_selected.
         For i = 0 To const_selected.Count - 1
-            data_select = Split(CStr(const_selected.Item(i)), "_")
-            If CInt(data_select(1)) = CInt(txtNrConst.Text) Then
+            parti = Split(CStr(const_selected.Item(i)), "_")
+            If CInt(parti(1)) = CInt(txtNrConst.Text) Then
                 MsgBox("Numarul constructie nu poate fi asociat. Ati mai introdus aceasta valoare.", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Eroare")
                 Exit Sub
             End If
         Next
 
-        ok = MsgBox("Asociati polilinia la constructia cu numarul " & txtNrConst.Text, CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Info")
+        raspuns = MsgBox("Asociati polilinia la constructia cu numarul " & txtNrConst.Text, CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Info")
 
-        If ok = MsgBoxResult.Yes Then
+        If raspuns = MsgBoxResult.Yes Then
             ' The land polyline cannot also be a building.
             If teren_index = CType(lstEntities2.Items(lstEntities2.SelectedIndex), ListItems).IndexCollection Then
                 MsgBox("Polilinia este asociata terenului. Nu puteti asocia.", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Eroare")
@@ -155,12 +155,12 @@ Public Class frmImportDXF
             End If
 
             For i = 0 To const_selected.Count - 1
-                data_select = Split(CStr(const_selected.Item(i)), "_")
-                If data_select(0) = CType(lstEntities2.Items(lstEntities2.SelectedIndex), ListItems).IndexCollection Then
+                parti = Split(CStr(const_selected.Item(i)), "_")
+                If parti(0) = CType(lstEntities2.Items(lstEntities2.SelectedIndex), ListItems).IndexCollection Then
                     'am asociao constructie, o reasociem
-                    ok = MsgBox("Polilinia a mai fost asociata unei constructii. Vreti sa reasociati?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Info")
-                    If ok = MsgBoxResult.Yes Then
-                        const_selected.Item(i) = data_select(0) & "_" & txtNrConst.Text
+                    raspuns = MsgBox("Polilinia a mai fost asociata unei constructii. Vreti sa reasociati?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Info")
+                    If raspuns = MsgBoxResult.Yes Then
+                        const_selected.Item(i) = parti(0) & "_" & txtNrConst.Text
                         itm = New ListItems
                         j = -1
                         found = False
@@ -279,9 +279,9 @@ Public Class frmImportDXF
             For i = 0 To const_selected.Count - 1
 
                 'creez data cu valorile din const_selected
-                Dim data_select() As Object = Split(CStr(const_selected.Item(i)), "_")
-                data_selected.Add(data_import.DXFEntities(CInt(data_select(0))))
-                data_selected(i + 1).Polygon.Name = "C" & data_select(1)
+                Dim parti() As Object = Split(CStr(const_selected.Item(i)), "_")
+                data_selected.Add(data_import.DXFEntities(CInt(parti(0))))
+                data_selected(i + 1).Polygon.Name = "C" & parti(1)
             Next
             m_DXFEntities = data_selected
 
@@ -316,7 +316,7 @@ Public Class frmImportDXF
     ''' finish. Reordering the pages there shifts every Case number.
     ''' </summary>
     Private Sub WizardControl_BeforeSwitchPages(ByVal sender As Object, ByVal e As CustomControls.Wizard.BeforeSwitchPagesEventArgs) Handles WizardControl.BeforeSwitchPages
-        Dim ok As Integer
+        Dim raspuns As Integer
         If e.NewIndex > e.OldIndex Then ' Wizard in progress
             Select Case e.OldIndex
                 Case 0
@@ -333,13 +333,13 @@ Public Class frmImportDXF
                 Case 2
                     'verificam ca am selectat o polilinie, altfel nu continuam 
                     If lstEntities.SelectedIndex >= 0 Then
-                        ok = MsgBox("Atribuiti aceasta polilinie terenului?", MsgBoxStyle.YesNo, "Info")
-                        If ok = MsgBoxResult.Yes Then
+                        raspuns = MsgBox("Atribuiti aceasta polilinie terenului?", MsgBoxStyle.YesNo, "Info")
+                        If raspuns = MsgBoxResult.Yes Then
 
                             ' Asks before replacing a land polyline chosen on an earlier pass.
                             If teren_index > 0 Then
-                                ok = MsgBox("Ati mai atribuit alta polilinie terenului." & vbCr & "Doriti sa suprascrieti?", MsgBoxStyle.YesNo, "Info")
-                                If ok = MsgBoxResult.Yes Then
+                                raspuns = MsgBox("Ati mai atribuit alta polilinie terenului." & vbCr & "Doriti sa suprascrieti?", MsgBoxStyle.YesNo, "Info")
+                                If raspuns = MsgBoxResult.Yes Then
 
                                     teren_index = CType(lstEntities.Items(lstEntities.SelectedIndex), ListItems).IndexCollection
                                 Else
@@ -609,16 +609,16 @@ Public Class frmImportDXF
     End Sub
 
     ''' <summary>
-    ''' stepe is the wizard page index being entered; only pages 2, 3 and 4 have lists to fill.
+    ''' pagina is the wizard page index being entered; only pages 2, 3 and 4 have lists to fill.
     ''' </summary>
-    Private Sub StepSelect(ByVal stepe As Integer, Optional ByVal withmap As Boolean = True)
+    Private Sub StepSelect(ByVal pagina As Integer, Optional ByVal withmap As Boolean = True)
         Dim i As Integer
-        Dim found As Boolean
+        Dim blnAdd As Boolean
         Dim itm As ListItems
-        Dim data_select() As Object
+        Dim parti() As Object
         Dim j As Integer
 
-        Select Case stepe
+        Select Case pagina
             Case 2
                 lstEntities.Items.Clear()
                 cmbLayers.Items.Clear()
@@ -627,13 +627,13 @@ Public Class frmImportDXF
                 For i = 0 To data_import.DXFEntities.Count - 1
                     ' Builds the layer list with each layer name once, in order of first
                     ' appearance.
-                    found = True
+                    blnAdd = True
                     For j = 0 To cmbLayers.Items.Count - 1
                         If cmbLayers.Items(j) = data_import.DXFEntities(i).LayerName Then
-                            found = False
+                            blnAdd = False
                         End If
                     Next
-                    If found Then
+                    If blnAdd Then
                         cmbLayers.Items.Add(data_import.DXFEntities(i).LayerName)
                     End If
                 Next
@@ -662,24 +662,24 @@ Public Class frmImportDXF
                 End If
                 'inseram in list constructiile selectate (exista in const_selected)
                 For i = 0 To const_selected.Count - 1
-                    data_select = Split(CStr(const_selected.Item(i)), "_")
+                    parti = Split(CStr(const_selected.Item(i)), "_")
                     itm = New ListItems
-                    itm.Value = "C" & data_select(1)
-                    itm.IndexCollection = data_select(0)
-                    itm.IndexMap = Map2Index(CInt(data_select(0)))
+                    itm.Value = "C" & parti(1)
+                    itm.IndexCollection = parti(0)
+                    itm.IndexMap = Map2Index(CInt(parti(0)))
                     lstEntities2.Items.Add(itm)
                 Next
 
                 'adaugam toate poliliniile care nu au fost pana acum aduagate in constructii
                 For i = 0 To data_import.DXFEntities.Count - 1
-                    found = True
+                    blnAdd = True
                     For j = 0 To lstEntities2.Items.Count - 1
                         If CType(lstEntities2.Items(j), ListItems).IndexCollection = i Then
-                            found = False
+                            blnAdd = False
                             Exit For
                         End If
                     Next
-                    If found Then
+                    If blnAdd Then
                         itm = New ListItems
                         itm.Value = "Polilinia " & i
                         itm.IndexMap = Map2Index(i)
@@ -698,8 +698,8 @@ Public Class frmImportDXF
                 lstRaport.Items.Add("Terenul polilinia numarul " & CType(teren_index, String))
                 lstRaport.Items.Add("----------------------------")
                 For i = 0 To const_selected.Count - 1
-                    data_select = Split(CStr(const_selected.Item(i)), "_")
-                    lstRaport.Items.Add("Constructia C" & data_select(1) & " coresponde poliliniei " & data_select(0))
+                    parti = Split(CStr(const_selected.Item(i)), "_")
+                    lstRaport.Items.Add("Constructia C" & parti(1) & " coresponde poliliniei " & parti(0))
                 Next
 
 
@@ -741,25 +741,25 @@ Public Class frmImportDXF
         Dim i As Integer
         Dim j As Integer
 
-        Dim pointst As PointsGDI
+        Dim points As PointsGDI
 
         For i = 0 To data_import.DXFEntities.Count - 1
-            pointst = New PointsGDI
-            pointst.RemoveAll()
+            points = New PointsGDI
+            points.RemoveAll()
             For j = 0 To data_import.DXFEntities.Item(i).Polygon.Points.Count - 1
-                pointst.Add(data_import.DXFEntities.Item(i).Polygon.Points.Item(j))
+                points.Add(data_import.DXFEntities.Item(i).Polygon.Points.Item(j))
             Next
 
-            If (pointst.Item(pointst.Count - 1).X <> pointst.Item(0).X) Or (pointst.Item(pointst.Count - 1).Y <> pointst.Item(0).Y) Then
-                pointst.Add(pointst.Item(pointst.Count - 1))
-                pointst.Item(pointst.Count - 1).No = pointst.Count
+            If (points.Item(points.Count - 1).X <> points.Item(0).X) Or (points.Item(points.Count - 1).Y <> points.Item(0).Y) Then
+                points.Add(points.Item(points.Count - 1))
+                points.Item(points.Count - 1).No = points.Count
             End If
 
-            If pointst.Count > 2 Then
+            If points.Count > 2 Then
                 data_import.DXFEntities.Item(i).Polygon.Points.RemoveAll()
-                For j = 0 To pointst.Count - 1
-                    pointst.Item(j).No = CStr(j)
-                    data_import.DXFEntities.Item(i).Polygon.Points.Add(pointst.Item(j))
+                For j = 0 To points.Count - 1
+                    points.Item(j).No = CStr(j)
+                    data_import.DXFEntities.Item(i).Polygon.Points.Add(points.Item(j))
                 Next
                 'daca avem mai mult de 3 vertice adaugam in lista
                 data_selected.Add(data_import.DXFEntities.Item(i))
@@ -819,7 +819,7 @@ Public Class frmImportDXF
     ''' </summary>
     Private Sub Load_Map(ByVal map_index As Integer)
         Dim i, j As Integer
-        Dim data_select1() As Object
+        Dim parti() As Object
         If map_index = 0 Then
             Dim pgs1 As New PolygonsGDI
             'liniie
@@ -843,8 +843,8 @@ Public Class frmImportDXF
                     End If
                     'verificam daca sunt constructii sectate sa le modificam
                     For j = 0 To const_selected.Count - 1
-                        data_select1 = Split(CStr(const_selected.Item(j)), "_")
-                        If data_select1(0) = i Then
+                        parti = Split(CStr(const_selected.Item(j)), "_")
+                        If parti(0) = i Then
                             pg1.LineColor = Color.Blue
                             pg1.LineWidth = 2
                             Exit For
@@ -898,8 +898,8 @@ Public Class frmImportDXF
                         pg3.LineWidth = 2
                     End If
                     For j = 0 To const_selected.Count - 1
-                        data_select1 = Split(CStr(const_selected.Item(j)), "_")
-                        If data_select1(0) = i Then
+                        parti = Split(CStr(const_selected.Item(j)), "_")
+                        If parti(0) = i Then
                             pg3.LineColor = Color.Blue
                             pg3.LineWidth = 2
                             Exit For
@@ -958,16 +958,16 @@ Public Class frmImportDXF
     Private Sub sortare_constructii()
         Dim sorted As Boolean
         Dim i As Integer
-        Dim nb, na, aux As Object
+        Dim parti, partiUrmator, aux As Object
 
         sorted = False
 
         While Not sorted
             sorted = True
             For i = 0 To const_selected.Count - 2
-                na = Split(CStr(const_selected(i)), "_")
-                nb = Split(CStr(const_selected(i + 1)), "_")
-                If CInt(nb(1)) < CInt(na(1)) Then
+                parti = Split(CStr(const_selected(i)), "_")
+                partiUrmator = Split(CStr(const_selected(i + 1)), "_")
+                If CInt(partiUrmator(1)) < CInt(parti(1)) Then
                     aux = const_selected(i)
                     const_selected(i) = const_selected(i + 1)
                     const_selected(i + 1) = aux
@@ -1054,15 +1054,15 @@ Public Class frmImportDXF
 
         ' For technical approval and judicial expertise files, the list shows "Receptie tehnica
         ' n". Other files show each land as new or old.
-        Dim withtech As Integer
+        Dim cuNouVechi As Integer
         If _cpfile.FileDescription(0).OPERATIONTYPE = "TECH_APPROVAL" OrElse _
            _cpfile.FileDescription(0).OPERATIONTYPE = "JUDICIAL_EXPERTISE" Then
-            withtech = 0
+            cuNouVechi = 0
         Else
-            withtech = 1
+            cuNouVechi = 1
         End If
 
-        If withtech Then
+        If cuNouVechi Then
             For i As Integer = 0 To _cpfile.Land.Count - 1
                 Dim dtr As DataRow = dt.NewRow
                 dtr.Item("ID") = CType(_cpfile.Land.Rows(i), CPXML.LandRow).LANDID
