@@ -19,8 +19,8 @@ Public Class frmImportDXFApproval
     Dim ms_x, ms_y
 
     Private Sub cmbLayers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLayers.SelectedIndexChanged
-        Dim found As Boolean
-        Dim stringa
+        Dim blnAdd As Boolean
+        Dim parti
         Dim i As Int32
 
         const_selected = New ArrayList
@@ -30,38 +30,38 @@ Public Class frmImportDXFApproval
 
         If teren_index > 0 Then
             If data_import.DXFEntities(teren_index).LayerName = cmbLayers.Items(cmbLayers.SelectedIndex) Then
-                Dim m_item As New ListItems
-                m_item.Value = "TEREN"
-                m_item.IndexCollection = teren_index
-                lstEntities.Items.Add(m_item)
+                Dim itm As New ListItems
+                itm.Value = "TEREN"
+                itm.IndexCollection = teren_index
+                lstEntities.Items.Add(itm)
             End If
         End If
         For i = 0 To const_selected.Count - 1
-            stringa = Split(const_selected(i), "_")
-            Dim m_item As New ListItems
-            m_item.Value = "C" & stringa(1)
-            m_item.IndexCollection = stringa(0)
-            lstEntities.Items.Add(m_item)
+            parti = Split(const_selected(i), "_")
+            Dim itm As New ListItems
+            itm.Value = "C" & parti(1)
+            itm.IndexCollection = parti(0)
+            lstEntities.Items.Add(itm)
         Next
 
         For k = 0 To data_import.DXFEntities.Count - 1
             If data_import.DXFEntities(k).LayerName = cmbLayers.SelectedItem Then
-                found = True
+                blnAdd = True
                 ' An entity already in the list is not added a second time.
                 For i = 0 To lstEntities.Items.Count - 1
                     If CType(lstEntities.Items(i), ListItems).IndexCollection = k Then
-                        found = False
+                        blnAdd = False
                         Exit For
                     End If
                 Next
-                If found Then
-                    Dim m_item As New ListItems
-                    m_item.Value = "Polilinia " & k
+                If blnAdd Then
+                    Dim itm As New ListItems
+                    itm.Value = "Polilinia " & k
                     ' IndexMap is the list position. Load_Map adds the same layer's entities in
                     ' the same order, so it also indexes Map1.Elements.
-                    m_item.IndexMap = lstEntities.Items.Count
-                    m_item.IndexCollection = k
-                    lstEntities.Items.Add(m_item)
+                    itm.IndexMap = lstEntities.Items.Count
+                    itm.IndexCollection = k
+                    lstEntities.Items.Add(itm)
                 End If
             End If
             ' Lets the form repaint while a large file's entities are scanned.
@@ -134,7 +134,7 @@ Public Class frmImportDXFApproval
     End Sub
 
     Private Sub WizardControl_BeforeSwitchPages(ByVal sender As Object, ByVal e As CustomControls.Wizard.BeforeSwitchPagesEventArgs) Handles WizardControl.BeforeSwitchPages
-        Dim lClicked As Integer
+        Dim raspuns As Integer
         ' Only forward moves are checked. Pages 0 and 1 turn Next off so the next page must
         ' re-enable it.
         If e.NewIndex > e.OldIndex Then
@@ -146,11 +146,11 @@ Public Class frmImportDXFApproval
                 Case 2
                     If Not lstEntities.SelectedIndex < 0 Then
                         ' Style 4 is Yes/No, and a result of 6 is Yes.
-                        lClicked = MsgBox("Atribuiti aceasta polilinie lucrarii tehnice?", 4, "Info")
-                        If lClicked = 6 Then
+                        raspuns = MsgBox("Atribuiti aceasta polilinie lucrarii tehnice?", 4, "Info")
+                        If raspuns = 6 Then
                             If teren_index > 0 Then
-                                lClicked = MsgBox("Ati mai atribuit alta polilinie lucrarii tehnice." & Chr(13) & "Doriti sa suprascrieti?", 4, "Info")
-                                If lClicked = 6 Then
+                                raspuns = MsgBox("Ati mai atribuit alta polilinie lucrarii tehnice." & Chr(13) & "Doriti sa suprascrieti?", 4, "Info")
+                                If raspuns = 6 Then
                                     teren_index = CType(lstEntities.Items(lstEntities.SelectedIndex), ListItems).IndexCollection
                                 Else
                                     e.Cancel = True
@@ -181,8 +181,8 @@ Public Class frmImportDXFApproval
                     Exit Sub
                 End If
                 ' Style 36 is Yes/No with a question icon.
-                Dim message As Microsoft.VisualBasic.MsgBoxResult = MsgBox("Sunteti sigur ca vreti sa inlocuiti lucrarea tehnica selectata?" & Chr(13) & Chr(10) & "Toate datele asociate lucrarii tehnice vor fi pierdute.", 36, "Import fisier CP v1.0")
-                If message = vbNo Then
+                Dim del_answer As Microsoft.VisualBasic.MsgBoxResult = MsgBox("Sunteti sigur ca vreti sa inlocuiti lucrarea tehnica selectata?" & Chr(13) & Chr(10) & "Toate datele asociate lucrarii tehnice vor fi pierdute.", 36, "Import fisier CP v1.0")
+                If del_answer = vbNo Then
                     e.Cancel = True
                     Exit Sub
                 End If
@@ -251,8 +251,8 @@ Public Class frmImportDXFApproval
         Dim point As CPXML.PointsRow
         Dim i As Integer
         Dim j As Integer
-        Dim bui As CPXML.BuildingRow
-        Dim pointplaces As CPXML.PointsRow
+        Dim buildingRow As CPXML.BuildingRow
+        Dim pointRowBuild As CPXML.PointsRow
         booExtentOK = True
         ' Every vertex must have X within 100000..1000000 and Y within 200000..1100000, the range
         ' the message calls Romania's domain. The first vertex outside it aborts before any row is
@@ -310,22 +310,22 @@ Public Class frmImportDXFApproval
 
         ' Entity 0 is always the land; any further entities are written as buildings of that land.
         For j = 1 To m_DXFEntities.Count - 1
-            bui = _cpfile.Building.NewBuildingRow
-            bui.LANDID = land.LANDID
+            buildingRow = _cpfile.Building.NewBuildingRow
+            buildingRow.LANDID = land.LANDID
             ' Every "C" is removed after upper-casing, so "c12" gives "12" and "CC3" gives "3".
-            bui.BUILDNO = Replace(UCase(m_DXFEntities(j).Polygon.Name), "C", "")
-            _cpfile.Building.AddBuildingRow(bui)
+            buildingRow.BUILDNO = Replace(UCase(m_DXFEntities(j).Polygon.Name), "C", "")
+            _cpfile.Building.AddBuildingRow(buildingRow)
             For i = 0 To m_DXFEntities(j).Polygon.Points.Count - 1
                 If i > 0 Then
                     If CType(m_DXFEntities(j).Polygon.Points(i), PointGDI).X = CType(m_DXFEntities(j).Polygon.Points(i - 1), PointGDI).X And _
             CType(m_DXFEntities(j).Polygon.Points(i), PointGDI).Y = CType(m_DXFEntities(j).Polygon.Points(i - 1), PointGDI).Y Then
                     Else
-                        pointplaces = _cpfile.Points.NewPointsRow
-                        pointplaces.NO = CType(m_DXFEntities(j).Polygon.Points(i), PointGDI).No
-                        pointplaces.X = CType(m_DXFEntities(j).Polygon.Points(i), PointGDI).X
-                        pointplaces.Y = CType(m_DXFEntities(j).Polygon.Points(i), PointGDI).Y
-                        pointplaces.BUILDINGID = bui.BUILDINGID
-                        _cpfile.Points.AddPointsRow(pointplaces)
+                        pointRowBuild = _cpfile.Points.NewPointsRow
+                        pointRowBuild.NO = CType(m_DXFEntities(j).Polygon.Points(i), PointGDI).No
+                        pointRowBuild.X = CType(m_DXFEntities(j).Polygon.Points(i), PointGDI).X
+                        pointRowBuild.Y = CType(m_DXFEntities(j).Polygon.Points(i), PointGDI).Y
+                        pointRowBuild.BUILDINGID = buildingRow.BUILDINGID
+                        _cpfile.Points.AddPointsRow(pointRowBuild)
                     End If
                 End If
             Next
@@ -378,8 +378,8 @@ Public Class frmImportDXFApproval
     ''' Only step 2, the entity page, has work. It rebuilds the distinct layer list from the loaded
     ''' entities.
     ''' </summary>
-    Private Sub StepSelect(ByVal stepe As Integer, Optional ByVal withmap As Boolean = True)
-        Select Case stepe
+    Private Sub StepSelect(ByVal pagina As Integer, Optional ByVal withmap As Boolean = True)
+        Select Case pagina
 
 
             Case 2
@@ -388,15 +388,15 @@ Public Class frmImportDXFApproval
                 last_sel = 0
                 For j = 0 To data_import.DXFEntities.Count - 1
 
-                    Dim found As Boolean = True
+                    Dim blnAdd As Boolean = True
 
                     For m = 0 To cmbLayers.Items.Count - 1
                         If cmbLayers.Items(m) = data_import.DXFEntities(j).LayerName Then
-                            found = False
+                            blnAdd = False
                         End If
                     Next
 
-                    If found Then
+                    If blnAdd Then
                         cmbLayers.Items.Add(data_import.DXFEntities(j).LayerName)
                     End If
 
@@ -509,9 +509,9 @@ Public Class frmImportDXFApproval
                         poligon_importedc.LineWidth = 2
                     End If
                     For i As Integer = 0 To const_selected.Count - 1
-                        Dim stringa
-                        stringa = Split(const_selected(i), "_")
-                        If stringa(0) = j Then
+                        Dim parti
+                        parti = Split(const_selected(i), "_")
+                        If parti(0) = j Then
                             poligon_importedc.LineColor = Color.Blue
                             poligon_importedc.LineWidth = 2
                             Exit Sub
@@ -543,21 +543,21 @@ Public Class frmImportDXFApproval
     End Sub
 
     Private Sub sortare_constructii()
-        Dim schimb As Boolean = False
-        ' schimb is True only after a pass with no swap, which ends the sort.
-        While Not schimb
-            schimb = True
+        Dim sorted As Boolean = False
+        ' sorted is True only after a pass with no swap, which ends the sort.
+        While Not sorted
+            sorted = True
             For i = 0 To const_selected.Count - 2
-                Dim stringa, stringa1
-                stringa = Split(const_selected(i), "_")
-                stringa1 = Split(const_selected(i + 1), "_")
+                Dim parti, partiUrmator
+                parti = Split(const_selected(i), "_")
+                partiUrmator = Split(const_selected(i + 1), "_")
                 ' The parts come from Split and compare as text, so "10" sorts before "9".
-                If stringa1(1) < stringa(1) Then
+                If partiUrmator(1) < parti(1) Then
                     Dim aux
                     aux = const_selected(i)
                     const_selected(i) = const_selected(i + 1)
                     const_selected(i + 1) = aux
-                    schimb = False
+                    sorted = False
                 End If
             Next
         End While
@@ -601,24 +601,24 @@ Public Class frmImportDXFApproval
         Dim tbl As New DataTable
 
         Dim idcol As New DataColumn("ID")
-        Dim n As Integer
+        Dim cuNouVechi As Integer
 
-        Dim furnId As New DataColumn("NUMAR_TIP")
+        Dim nrtipCol As New DataColumn("NUMAR_TIP")
 
         tbl.Columns.Add(idcol)
-        tbl.Columns.Add(furnId)
+        tbl.Columns.Add(nrtipCol)
 
 
         ' For these two operation types the list shows plain numbered entries. Otherwise each
         ' entry shows whether the land is new or old.
         If _cpfile.FileDescription(0).OPERATIONTYPE = "TECH_APPROVAL" OrElse _cpfile.FileDescription(0).OPERATIONTYPE = "JUDICIAL_EXPERTISE" Then
-            n = 0
+            cuNouVechi = 0
         Else
-            n = 1
+            cuNouVechi = 1
         End If
 
-        ' n is used as a Boolean: 1 gives the new/old captions.
-        If n Then
+        ' cuNouVechi is used as a Boolean: 1 gives the new/old captions.
+        If cuNouVechi Then
             Dim i As Integer
             Dim row As DataRow
             For i = 0 To _cpfile.Land.Count - 1
