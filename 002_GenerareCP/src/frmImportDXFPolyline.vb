@@ -39,7 +39,7 @@ Public Class frmImportDXFPolyline
     Private Sub cmbLayers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLayers.SelectedIndexChanged
 
         Dim blnAdd As Boolean
-        Dim objConstr As Object
+        Dim parti As Object
         Dim i, j As Integer
         Dim liConstructii As ListItems
         Dim liTeren As ListItems
@@ -70,11 +70,11 @@ Public Class frmImportDXFPolyline
         For i = 0 To const_selected.Count - 1
             ' Each entry reads as "index_number": part 0 is the index into DXFEntities, part 1 the
             ' number shown after "C".
-            objConstr = Split(const_selected.Item(i), "_")
+            parti = Split(const_selected.Item(i), "_")
             liConstructii = New ListItems
 
-            liConstructii.Value = "C" & objConstr(1)
-            liConstructii.IndexCollection = objConstr(0)
+            liConstructii.Value = "C" & parti(1)
+            liConstructii.IndexCollection = parti(0)
 
             ' Add Item to List Box
             lstEntities.Items.Add(liConstructii)
@@ -317,10 +317,10 @@ Public Class frmImportDXFPolyline
         StepSelect(0)
     End Sub
 
-    Private Sub StepSelect(ByVal stepe As Integer, Optional ByVal withmap As Boolean = True)
+    Private Sub StepSelect(ByVal pagina As Integer, Optional ByVal withmap As Boolean = True)
         Dim i, j As Integer
         Dim blnadd As Boolean
-        Select Case stepe
+        Select Case pagina
             Case 2
 
                 lstEntities.Items.Clear()
@@ -386,25 +386,25 @@ Public Class frmImportDXFPolyline
 
         Dim i, j As Integer
         Dim m_DXFEntities As New DXFEntities
-        Dim col_points As PointsGDI
+        Dim points As PointsGDI
 
         For i = 0 To data_import.DXFEntities.Count - 1
-            col_points = New PointsGDI
-            col_points.RemoveAll()
+            points = New PointsGDI
+            points.RemoveAll()
             For j = 0 To data_import.DXFEntities.Item(i).Polygon.Points.Count - 1
-                col_points.Add(data_import.DXFEntities(i).Polygon.Points(j))
+                points.Add(data_import.DXFEntities(i).Polygon.Points(j))
             Next
-            If col_points(col_points.Count - 1).X <> col_points(0).X Or col_points(col_points.Count - 1).Y <> col_points(0).Y Then
-                col_points.Add(col_points(col_points.Count - 1))
-                col_points(col_points.Count - 1).No = col_points.Count
+            If points(points.Count - 1).X <> points(0).X Or points(points.Count - 1).Y <> points(0).Y Then
+                points.Add(points(points.Count - 1))
+                points(points.Count - 1).No = points.Count
             End If
 
             ' Entities with two points or fewer are dropped from data_import.
-            If col_points.Count > 2 Then
+            If points.Count > 2 Then
                 data_import.DXFEntities(i).Polygon.Points.RemoveAll()
-                For j = 0 To col_points.Count - 1
-                    col_points.Item(j).No = CStr(j)
-                    data_import.DXFEntities(i).Polygon.Points.Add(col_points(j))
+                For j = 0 To points.Count - 1
+                    points.Item(j).No = CStr(j)
+                    data_import.DXFEntities(i).Polygon.Points.Add(points(j))
                 Next j
                 m_DXFEntities.Add(data_import.DXFEntities(i))
             End If
@@ -466,7 +466,7 @@ Public Class frmImportDXFPolyline
     Private Sub Load_Map(Optional ByVal map_index As Integer = 0)
 
         Dim i, j As Integer
-        Dim objConstr As Object
+        Dim parti As Object
         Dim polygons As PolygonsGDI
         Dim polygon As PolygonGDI
 
@@ -495,8 +495,8 @@ Public Class frmImportDXFPolyline
                     End If
 
                     For j = 0 To const_selected.Count - 1
-                        objConstr = Split(const_selected.Item(j), "_")
-                        If objConstr(0) = i Then
+                        parti = Split(const_selected.Item(j), "_")
+                        If parti(0) = i Then
                             polygon.LineColor = Color.Blue
                             polygon.LineWidth = 2
                             Exit Sub
@@ -536,7 +536,7 @@ Public Class frmImportDXFPolyline
     Private Sub sortare_constructii()
 
         Dim i As Integer
-        Dim temp, objconstr1, objconstr2 As Object
+        Dim aux, parti, partiUrmator As Object
 
         Dim ordonat As Boolean
 
@@ -544,13 +544,13 @@ Public Class frmImportDXFPolyline
         Do While ordonat = False
             ordonat = True
             For i = 0 To const_selected.Count - 2
-                objconstr1 = Split(const_selected.Item(i), "_")
-                objconstr2 = Split(const_selected.Item(i + 1), "_")
+                parti = Split(const_selected.Item(i), "_")
+                partiUrmator = Split(const_selected.Item(i + 1), "_")
                 ' Split yields strings, so this compares text and "10" sorts before "9".
-                If objconstr2(1) < objconstr1(1) Then
-                    temp = const_selected.Item(i)
+                If partiUrmator(1) < parti(1) Then
+                    aux = const_selected.Item(i)
                     const_selected.Item(i) = const_selected.Item(i + 1)
-                    const_selected.Item(i + 1) = temp
+                    const_selected.Item(i + 1) = aux
                     ordonat = False
                 End If
             Next
