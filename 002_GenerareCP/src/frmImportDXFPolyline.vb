@@ -8,7 +8,7 @@ Public Class frmImportDXFPolyline
     ''' <summary>
     ''' -1 means no polyline chosen as parcel; reset for each new file.
     ''' </summary>
-    Dim teren_index As Integer = -1
+    Dim polilinie_index As Integer = -1
     Dim const_selected As New ArrayList
     Dim open_file As String
 
@@ -50,14 +50,14 @@ Public Class frmImportDXFPolyline
         ToolStrip1.Enabled = True
 
         'adaugare entitate pentru teren
-        If teren_index >= 0 Then
-            If data_import.DXFEntities.Item(teren_index).LayerName = cmbLayers.Items.Item(cmbLayers.SelectedIndex) Then
+        If polilinie_index >= 0 Then
+            If data_import.DXFEntities.Item(polilinie_index).LayerName = cmbLayers.Items.Item(cmbLayers.SelectedIndex) Then
                 ' Add Item to List Box
                 liTeren = New ListItems
                 liTeren.Value = "TEREN"
-                liTeren.IndexCollection = teren_index
+                liTeren.IndexCollection = polilinie_index
                 liTeren.IndexMap = 0
-                For j = 0 To teren_index - 1
+                For j = 0 To polilinie_index - 1
                     If data_import.DXFEntities.Item(j).LayerName = cmbLayers.SelectedItem Then
                         liTeren.IndexMap = liTeren.IndexMap + 1
                     End If
@@ -142,7 +142,7 @@ Public Class frmImportDXFPolyline
         nr_const = 1
         const_selected = New ArrayList
 
-        teren_index = -1
+        polilinie_index = -1
     End Sub
 
     Private Sub WizardControl_AfterSwitchPages(ByVal sender As System.Object, ByVal e As CustomControls.Wizard.AfterSwitchPagesEventArgs) Handles WizardControl.AfterSwitchPages
@@ -182,9 +182,9 @@ Public Class frmImportDXFPolyline
                         If iResult = MsgBoxResult.Yes Then
                             ' Only this one entity goes into m_DXFEntities; ImportDXFToCPXML reads
                             ' element 0 alone.
-                            teren_index = CType(lstEntities.Items(lstEntities.SelectedIndex), ListItems).IndexCollection
+                            polilinie_index = CType(lstEntities.Items(lstEntities.SelectedIndex), ListItems).IndexCollection
                             m_DXFEntities = New DXFEntities
-                            m_DXFEntities.Add(data_import.DXFEntities(teren_index))
+                            m_DXFEntities.Add(data_import.DXFEntities(polilinie_index))
                         Else
                             ' Cancelling the switch keeps the user on the selection page with the
                             ' choice unchanged.
@@ -411,7 +411,7 @@ Public Class frmImportDXFPolyline
         Next
 
         ' Rebuilding the collection shifts indices, so entity indices stored earlier in
-        ' teren_index or const_selected no longer match after this runs.
+        ' polilinie_index or const_selected no longer match after this runs.
         data_import.DXFEntities.RemoveAll()
 
         For j = 0 To m_DXFEntities.Count - 1
@@ -489,7 +489,7 @@ Public Class frmImportDXFPolyline
                     polygon.PointColor = Brushes.Blue
 
                     ' The polyline already chosen as parcel is drawn green and thicker.
-                    If teren_index = i Then
+                    If polilinie_index = i Then
                         polygon.LineColor = Color.Green
                         polygon.LineWidth = 2
                     End If
