@@ -135,7 +135,7 @@ Public Class frmImportCP
             ' The address row is added before the land row, which stores its ADDRESSID.
             _cpfile.Address.AddAddressRow(adr)
 
-            Dim nimovabil As cpxml.LandRow = _cpfile.Land.NewLandRow
+            Dim imobil As cpxml.LandRow = _cpfile.Land.NewLandRow
 
             'inventariat = true -> imobil nou
             'inventariat = false -> imobil vechi
@@ -144,36 +144,36 @@ Public Class frmImportCP
             If oldlandid <> 0 Then
                 ' LANDID is assigned only when overwriting. A new immovable keeps the id given by
                 ' NewLandRow.
-                nimovabil.LANDID = oldlandid
-                nimovabil.ISNEW = isnew
-                nimovabil.PAPERCADNO = oldcad
-                nimovabil.PAPERLANDBOOKNO = oldcf
-                nimovabil.TOPONO = oldtopo
+                imobil.LANDID = oldlandid
+                imobil.ISNEW = isnew
+                imobil.PAPERCADNO = oldcad
+                imobil.PAPERLANDBOOKNO = oldcf
+                imobil.TOPONO = oldtopo
             Else
-                nimovabil.ISNEW = CBool(cmbImmovabletype.SelectedValue)
+                imobil.ISNEW = CBool(cmbImmovabletype.SelectedValue)
                 ' A new immovable stores no paper cadastral, land book or topo numbers.
                 If Not cmbImmovabletype.SelectedValue Then
                     'inventariat = false -> imobil vechi -> trebuie introdus ocf, ccf
-                    nimovabil.TOPONO = txtTopoNo.Text
-                    nimovabil.PAPERCADNO = txtCadastralNumber.Text
-                    nimovabil.PAPERLANDBOOKNO = txtLandbookNumber.Text
+                    imobil.TOPONO = txtTopoNo.Text
+                    imobil.PAPERCADNO = txtCadastralNumber.Text
+                    imobil.PAPERLANDBOOKNO = txtLandbookNumber.Text
                 End If
             End If
-            If oldlandid <> 0 Then nimovabil.LANDID = oldlandid
+            If oldlandid <> 0 Then imobil.LANDID = oldlandid
             With .Filestruct
-                nimovabil.PARCELLEGALAREA = CDbl(.TotalParcelsLarea)
-                nimovabil.BUILDINGLEGALAREA = CDbl(.TotalBuildingsLarea)
+                imobil.PARCELLEGALAREA = CDbl(.TotalParcelsLarea)
+                imobil.BUILDINGLEGALAREA = CDbl(.TotalBuildingsLarea)
                 ' The measured area is rounded to a whole number with banker's rounding, e.g.
                 ' 123.6 gives 124 and 122.5 gives 122.
-                nimovabil.MEASUREDAREA = Math.Round(Convert.ToDouble(.TotalParcelsMarea), 0)
+                imobil.MEASUREDAREA = Math.Round(Convert.ToDouble(.TotalParcelsMarea), 0)
             End With
-            nimovabil.ADDRESSID = adr.ADDRESSID
+            imobil.ADDRESSID = adr.ADDRESSID
             ' The land is tied to the first FileDescription row, so at least one must exist.
-            nimovabil.FILEID = CType(_cpfile.FileDescription.Rows(0), cpxml.FileDescriptionRow).FILEID
+            imobil.FILEID = CType(_cpfile.FileDescription.Rows(0), cpxml.FileDescriptionRow).FILEID
 
             ' The land row is added before the buildings, parcels and points, which all copy
-            ' nimovabil.LANDID.
-            _cpfile.Land.AddLandRow(nimovabil)
+            ' imobil.LANDID.
+            _cpfile.Land.AddLandRow(imobil)
 
             ' The header counts drive these loops, so a count of zero imports none of that kind.
             For i As Integer = 0 To .Filestruct.BuildingsNumber - 1
@@ -191,7 +191,7 @@ Public Class frmImportCP
                 constructie.MEASUREDAREA = CDbl(.Buildings(i).MeasuredArea)
                 constructie.NOTES = .Buildings(i).Comments
 
-                constructie.LANDID = nimovabil.LANDID
+                constructie.LANDID = imobil.LANDID
                 _cpfile.Building.AddBuildingRow(constructie)
             Next
 
@@ -201,7 +201,7 @@ Public Class frmImportCP
                 ' Every parcel takes the intravilan flag of the address.
                 parcela.INTRAVILAN = adr.INTRAVILAN
 
-                parcela.LANDID = nimovabil.LANDID
+                parcela.LANDID = imobil.LANDID
                 parcela.NUMBER = .Parcels(i).No
 
                 parcela.MEASUREDAREA = CDbl(.Parcels(i).MeasuredArea)
@@ -216,12 +216,12 @@ Public Class frmImportCP
 
                 ' The name check ignores case, so "teren" also marks a land boundary point.
                 If UCase(.Points(i).Name) = "TEREN" Then
-                    punct.IMMOVABLEID = nimovabil.LANDID
+                    punct.IMMOVABLEID = imobil.LANDID
                 Else
                     ' Any point not named TEREN is taken as a building label such as "C2", giving
                     ' BUILDNO 2 on this land. The buildings are added above, before the points, so
                     ' this lookup can find them. With no match, indexing (0) throws.
-                    punct.BUILDINGID = CType(_cpfile.Building.Select("BUILDNO=" & Replace(UCase(.Points(i).Name), "C", "") & " and LANDID=" & nimovabil.LANDID)(0), cpxml.BuildingRow).BUILDINGID
+                    punct.BUILDINGID = CType(_cpfile.Building.Select("BUILDNO=" & Replace(UCase(.Points(i).Name), "C", "") & " and LANDID=" & imobil.LANDID)(0), cpxml.BuildingRow).BUILDINGID
                 End If
                 punct.NO = .Points(i).No
                 punct.X = .Points(i).X
@@ -283,12 +283,12 @@ Public Class frmImportCP
 
             Dim adrString As String = "ADRESA" & vbNewLine
             Dim locality As String
-            Dim locid As Integer
+            Dim uatId As Integer
             Dim adminunit As String
             If .Filestruct.IE = 1 Then
                 locality = CStr(_nomenclator.Tables("LOCALITY").Select("SIRUTA=" & CStr(.Filestruct.SIRUTA))(0)("NAME"))
-                locid = CInt(_nomenclator.Tables("LOCALITY").Select("SIRUTA=" & CStr(.Filestruct.SIRUTA))(0)("ADMINISTRATIVEUNITID"))
-                adminunit = CStr(_nomenclator.Tables("ADMINISTRATIVEUNIT").Select("ADMINISTRATIVEUNITID=" & CStr(locid))(0)("NAME"))
+                uatId = CInt(_nomenclator.Tables("LOCALITY").Select("SIRUTA=" & CStr(.Filestruct.SIRUTA))(0)("ADMINISTRATIVEUNITID"))
+                adminunit = CStr(_nomenclator.Tables("ADMINISTRATIVEUNIT").Select("ADMINISTRATIVEUNITID=" & CStr(uatId))(0)("NAME"))
                 adrString += "UAT " & adminunit & ", Loc. " & locality & ", intravilan"
             Else
                 ' For extravilan the SIRUTA is matched directly in ADMINISTRATIVEUNIT, as in
@@ -347,12 +347,12 @@ Public Class frmImportCP
         dtImmovables.Columns.Add(dcNumber)
 
         Dim drImmovable As DataRow
-        Dim maxCount As Integer
-        ' For TECH_APPROVAL and JUDICIAL_EXPERTISE, maxCount is 0 and the list shows numbered
+        Dim cuNouVechi As Integer
+        ' For TECH_APPROVAL and JUDICIAL_EXPERTISE, cuNouVechi is 0 and the list shows numbered
         ' technical receptions. Otherwise each land is shown as new or old.
-        If _cpfile.FileDescription(0).OPERATIONTYPE = "TECH_APPROVAL" OrElse _cpfile.FileDescription(0).OPERATIONTYPE = "JUDICIAL_EXPERTISE" Then maxCount = 0 Else maxCount = 1
+        If _cpfile.FileDescription(0).OPERATIONTYPE = "TECH_APPROVAL" OrElse _cpfile.FileDescription(0).OPERATIONTYPE = "JUDICIAL_EXPERTISE" Then cuNouVechi = 0 Else cuNouVechi = 1
 
-        If maxCount Then
+        If cuNouVechi Then
             For i As Integer = 0 To _cpfile.Land.Count - 1
                 drImmovable = dtImmovables.NewRow
                 drImmovable("ID") = CType(_cpfile.Land.Rows(i), cpxml.LandRow).LANDID
@@ -383,20 +383,20 @@ Public Class frmImportCP
     End Sub
     Private Sub PopulateDictionaries()
         Dim dtImmovableType As New DataTable
-        Dim drImmovavletype As DataRow
+        Dim drImmovableType As DataRow
         Dim dcType As New DataColumn("Tip", GetType(String))
         Dim dcValue As New DataColumn("Valoare", GetType(Boolean))
         dtImmovableType.Columns.Add(dcType)
         dtImmovableType.Columns.Add(dcValue)
 
-        drImmovavletype = dtImmovableType.NewRow
-        drImmovavletype("Tip") = "Imobil nou"
-        drImmovavletype("Valoare") = True
-        dtImmovableType.Rows.Add(drImmovavletype)
-        drImmovavletype = dtImmovableType.NewRow
-        drImmovavletype("Tip") = "Imobil vechi"
-        drImmovavletype("Valoare") = False
-        dtImmovableType.Rows.Add(drImmovavletype)
+        drImmovableType = dtImmovableType.NewRow
+        drImmovableType("Tip") = "Imobil nou"
+        drImmovableType("Valoare") = True
+        dtImmovableType.Rows.Add(drImmovableType)
+        drImmovableType = dtImmovableType.NewRow
+        drImmovableType("Tip") = "Imobil vechi"
+        drImmovableType("Valoare") = False
+        dtImmovableType.Rows.Add(drImmovableType)
 
         cmbImmovabletype.DisplayMember = "Tip"
         cmbImmovabletype.ValueMember = "Valoare"
