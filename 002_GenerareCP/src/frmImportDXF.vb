@@ -723,13 +723,13 @@ Public Class frmImportDXF
                 lblNote.ForeColor = Color.Red
                 fnt = lblNote.Font
                 lblNote.Font = New Font(fnt.FontFamily, fnt.Size, (FontStyle.Bold), fnt.Unit)
-                lblNote.Text = "Nota:" & Chr(13) & Chr(10) & "Nu s-au gasit entitati de tip polilinie in fisierul selectat !"
+                lblNote.Text = "Nota:" & vbCrLf & "Nu s-au gasit entitati de tip polilinie in fisierul selectat !"
                 WizardControl.NextEnabled = False
             Else
                 lblNote.ForeColor = Color.Black
                 fnt = lblNote.Font
                 lblNote.Font = New Font(fnt.FontFamily, fnt.Size, (FontStyle.Regular), fnt.Unit)
-                lblNote.Text = "Nota:" & Chr(13) & Chr(10) & "Au fost gasite entitati de tip polilinie in fisierul selectat !"
+                lblNote.Text = "Nota:" & vbCrLf & "Au fost gasite entitati de tip polilinie in fisierul selectat !"
                 WizardControl.NextEnabled = True
             End If
         End If

@@ -145,12 +145,11 @@ Public Class frmImportDXFApproval
                     WizardControl.NextEnabled = False
                 Case 2
                     If Not lstEntities.SelectedIndex < 0 Then
-                        ' Style 4 is Yes/No, and a result of 6 is Yes.
-                        raspuns = MsgBox("Atribuiti aceasta polilinie lucrarii tehnice?", 4, "Info")
-                        If raspuns = 6 Then
+                        raspuns = MsgBox("Atribuiti aceasta polilinie lucrarii tehnice?", MsgBoxStyle.YesNo, "Info")
+                        If raspuns = MsgBoxResult.Yes Then
                             If teren_index > 0 Then
-                                raspuns = MsgBox("Ati mai atribuit alta polilinie lucrarii tehnice." & Chr(13) & "Doriti sa suprascrieti?", 4, "Info")
-                                If raspuns = 6 Then
+                                raspuns = MsgBox("Ati mai atribuit alta polilinie lucrarii tehnice." & vbCr & "Doriti sa suprascrieti?", MsgBoxStyle.YesNo, "Info")
+                                If raspuns = MsgBoxResult.Yes Then
                                     teren_index = CType(lstEntities.Items(lstEntities.SelectedIndex), ListItems).IndexCollection
                                 Else
                                     e.Cancel = True
@@ -176,12 +175,11 @@ Public Class frmImportDXFApproval
         e.OldIndex = WizardControl.Pages.IndexOf(pgSelectImm) Then
             If rdOverwrite.Checked Then
                 If lstImmovables.SelectedIndex < 0 Then
-                    MsgBox("Selectati o lucrare tehnica din lista pentru a suprascrie.", 64, "Import fisier CP v 1.0")
+                    MsgBox("Selectati o lucrare tehnica din lista pentru a suprascrie.", MsgBoxStyle.Information, "Import fisier CP v 1.0")
                     e.Cancel = True
                     Exit Sub
                 End If
-                ' Style 36 is Yes/No with a question icon.
-                Dim del_answer As Microsoft.VisualBasic.MsgBoxResult = MsgBox("Sunteti sigur ca vreti sa inlocuiti lucrarea tehnica selectata?" & Chr(13) & Chr(10) & "Toate datele asociate lucrarii tehnice vor fi pierdute.", 36, "Import fisier CP v1.0")
+                Dim del_answer As Microsoft.VisualBasic.MsgBoxResult = MsgBox("Sunteti sigur ca vreti sa inlocuiti lucrarea tehnica selectata?" & vbCrLf & "Toate datele asociate lucrarii tehnice vor fi pierdute.", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Import fisier CP v1.0")
                 If del_answer = vbNo Then
                     e.Cancel = True
                     Exit Sub
@@ -432,7 +430,7 @@ Public Class frmImportDXFApproval
             lblNote.Font = New System.Drawing.Font(lblFont.FontFamily, lblFont.Size, _
             System.Drawing.FontStyle.Bold, lblFont.Unit)
 
-            lblNote.Text = "Nota:" & Chr(13) & Chr(10) & "Nu s-au gasit entitati de tip polilinie in fisierul selectat !"
+            lblNote.Text = "Nota:" & vbCrLf & "Nu s-au gasit entitati de tip polilinie in fisierul selectat !"
 
             WizardControl.NextEnabled = False
 
@@ -445,7 +443,7 @@ Public Class frmImportDXFApproval
             lblNote.Font = New System.Drawing.Font(lblFont.FontFamily, lblFont.Size, _
             System.Drawing.FontStyle.Regular, lblFont.Unit)
 
-            lblNote.Text = "Nota:" & Chr(13) & Chr(10) & "Au fost gasite entitati de tip polilinie in fisierul selectat !"
+            lblNote.Text = "Nota:" & vbCrLf & "Au fost gasite entitati de tip polilinie in fisierul selectat !"
 
             WizardControl.NextEnabled = True
 
