@@ -125,13 +125,13 @@ Public Class frmImportDXF
         Dim itm As ListItems
         Dim i, a, j, raspuns As Integer
         If lstEntities2.SelectedIndex < 0 Then
-            MsgBox("Selectati o polilinie din lista", CType(MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MsgBoxStyle), "Informatie")
+            MsgBox("Selectati o polilinie din lista", MsgBoxStyle.Information, "Informatie")
             Exit Sub
         End If
 
         ' Empty, non-numeric and "0" values are refused before the duplicate check.
         If Not IsNumeric(txtNrConst.Text) Or txtNrConst.Text = "" Or txtNrConst.Text = "0" Then
-            MsgBox("Numarul constructiei nu poate fi asociat. Introduceti o valoare valida (exemplu 1,2,3).", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Eroare")
+            MsgBox("Numarul constructiei nu poate fi asociat. Introduceti o valoare valida (exemplu 1,2,3).", MsgBoxStyle.Critical, "Eroare")
             txtNrConst.Text = ""
             Exit Sub
         End If
@@ -140,17 +140,17 @@ Public Class frmImportDXF
         For i = 0 To const_selected.Count - 1
             parti = Split(CStr(const_selected.Item(i)), "_")
             If CInt(parti(1)) = CInt(txtNrConst.Text) Then
-                MsgBox("Numarul constructie nu poate fi asociat. Ati mai introdus aceasta valoare.", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Eroare")
+                MsgBox("Numarul constructie nu poate fi asociat. Ati mai introdus aceasta valoare.", MsgBoxStyle.Critical, "Eroare")
                 Exit Sub
             End If
         Next
 
-        raspuns = MsgBox("Asociati polilinia la constructia cu numarul " & txtNrConst.Text, CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Info")
+        raspuns = MsgBox("Asociati polilinia la constructia cu numarul " & txtNrConst.Text, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Info")
 
         If raspuns = MsgBoxResult.Yes Then
             ' The land polyline cannot also be a building.
             If teren_index = CType(lstEntities2.Items(lstEntities2.SelectedIndex), ListItems).IndexCollection Then
-                MsgBox("Polilinia este asociata terenului. Nu puteti asocia.", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Eroare")
+                MsgBox("Polilinia este asociata terenului. Nu puteti asocia.", MsgBoxStyle.Critical, "Eroare")
                 Exit Sub
             End If
 
@@ -158,7 +158,7 @@ Public Class frmImportDXF
                 parti = Split(CStr(const_selected.Item(i)), "_")
                 If parti(0) = CType(lstEntities2.Items(lstEntities2.SelectedIndex), ListItems).IndexCollection Then
                     'am asociao constructie, o reasociem
-                    raspuns = MsgBox("Polilinia a mai fost asociata unei constructii. Vreti sa reasociati?", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Question, MsgBoxStyle), "Info")
+                    raspuns = MsgBox("Polilinia a mai fost asociata unei constructii. Vreti sa reasociati?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Info")
                     If raspuns = MsgBoxResult.Yes Then
                         const_selected.Item(i) = parti(0) & "_" & txtNrConst.Text
                         itm = New ListItems
@@ -372,13 +372,13 @@ Public Class frmImportDXF
         If e.NewIndex = WizardControl.Pages.IndexOf(pgFinish) And e.OldIndex = WizardControl.Pages.IndexOf(pgSelectImm) Then
             If rdOverwrite.Checked Then 'Overwrite
                 If lstImmovables.SelectedIndex < 0 Then
-                    MsgBox("Selectati un imobil din lista pentru a suprascrie.", CType(MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MsgBoxStyle), "Import fisier CP v 1.0")
+                    MsgBox("Selectati un imobil din lista pentru a suprascrie.", MsgBoxStyle.Information, "Import fisier CP v 1.0")
                     e.Cancel = True
                     Exit Sub
                 End If
 
 
-                Dim del_answer As MsgBoxResult = MsgBox("Sunteti sigur ca vreti sa inlocuiti imobilul selectat?" & vbNewLine & "Toate datele asociate imobilului vor fi pierdute.", CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle), "Import fisier CP v1.0")
+                Dim del_answer As MsgBoxResult = MsgBox("Sunteti sigur ca vreti sa inlocuiti imobilul selectat?" & vbNewLine & "Toate datele asociate imobilului vor fi pierdute.", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Import fisier CP v1.0")
 
                 If del_answer = MsgBoxResult.No Then
                     e.Cancel = True
@@ -427,14 +427,14 @@ Public Class frmImportDXF
 
             ElseIf rdNewImmovable.Checked Then
                 If CType(cmbImmovabletype.SelectedIndex, Integer) < 0 Then
-                    MsgBox("Selectati tipul imobilului.", CType(MsgBoxStyle.Information + MsgBoxStyle.OkOnly, MsgBoxStyle), "Import fisier CP v 1.0")
+                    MsgBox("Selectati tipul imobilului.", MsgBoxStyle.Information, "Import fisier CP v 1.0")
                     e.Cancel = True
                     Exit Sub
                 End If
                 ' Only an old immovable (SelectedValue False) needs a cadastral or a topographic
                 ' number, and either one is enough.
                 If Trim(txtCadastralNumber.Text) = "" And cmbImmovabletype.SelectedValue = False And Trim(txtTopoNo.Text) = "" Then
-                    MsgBox("Completati numarul cadastral sau topografic al imobilului vechi.", CType(MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, MsgBoxStyle), "Import fisier CP v 1.0")
+                    MsgBox("Completati numarul cadastral sau topografic al imobilului vechi.", MsgBoxStyle.Exclamation, "Import fisier CP v 1.0")
                     e.Cancel = True
                     Exit Sub
                 End If
@@ -477,7 +477,7 @@ Public Class frmImportDXF
             ' Building vertices are not checked.
             If m_DXFEntities(0).Polygon.Points.Item(i).X < 100000 Or m_DXFEntities(0).Polygon.Points.Item(i).X > 1000000 Or _
                 m_DXFEntities(0).Polygon.Points.Item(i).Y < 200000 Or m_DXFEntities(0).Polygon.Points.Item(i).Y > 1100000 Then
-                MsgBox("Coordonatele introduse pentru aceasta entitate grafica sunt in afara domeniului de definire al Romaniei", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Input incorect")
+                MsgBox("Coordonatele introduse pentru aceasta entitate grafica sunt in afara domeniului de definire al Romaniei", MsgBoxStyle.Critical, "Input incorect")
                 booExtentOK = False
                 Exit Sub
             End If
