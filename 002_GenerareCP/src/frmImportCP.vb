@@ -286,14 +286,14 @@ Public Class frmImportCP
             Dim uatId As Integer
             Dim adminunit As String
             If .Filestruct.IE = 1 Then
-                locality = CStr(_nomenclator.Tables("LOCALITY").Select("SIRUTA=" & CStr(.Filestruct.SIRUTA))(0)("NAME"))
-                uatId = CInt(_nomenclator.Tables("LOCALITY").Select("SIRUTA=" & CStr(.Filestruct.SIRUTA))(0)("ADMINISTRATIVEUNITID"))
-                adminunit = CStr(_nomenclator.Tables("ADMINISTRATIVEUNIT").Select("ADMINISTRATIVEUNITID=" & CStr(uatId))(0)("NAME"))
+                locality = CStr(_nomenclator.Tables("LOCALITY").Select("SIRUTA=" & .Filestruct.SIRUTA)(0)("NAME"))
+                uatId = CInt(_nomenclator.Tables("LOCALITY").Select("SIRUTA=" & .Filestruct.SIRUTA)(0)("ADMINISTRATIVEUNITID"))
+                adminunit = CStr(_nomenclator.Tables("ADMINISTRATIVEUNIT").Select("ADMINISTRATIVEUNITID=" & uatId)(0)("NAME"))
                 adrString += "UAT " & adminunit & ", Loc. " & locality & ", intravilan"
             Else
                 ' For extravilan the SIRUTA is matched directly in ADMINISTRATIVEUNIT, as in
                 ' ConvertCPToCPXML.
-                adminunit = CStr(_nomenclator.Tables("ADMINISTRATIVEUNIT").Select("SIRUTA=" & CStr(.Filestruct.SIRUTA))(0)("NAME"))
+                adminunit = CStr(_nomenclator.Tables("ADMINISTRATIVEUNIT").Select("SIRUTA=" & .Filestruct.SIRUTA)(0)("NAME"))
                 adrString += "UAT " & adminunit & ", extravilan"
             End If
             If .Filestruct.DistrictType <> "" Then adrString += ", " & LCase(.Filestruct.DistrictType) & " " & .Filestruct.DistrictName

@@ -426,7 +426,7 @@ Public Class frmImportDXF
                 e.Cancel = False
 
             ElseIf rdNewImmovable.Checked Then
-                If CType(cmbImmovabletype.SelectedIndex, Integer) < 0 Then
+                If cmbImmovabletype.SelectedIndex < 0 Then
                     MsgBox("Selectati tipul imobilului.", MsgBoxStyle.Information, "Import fisier CP v 1.0")
                     e.Cancel = True
                     Exit Sub
@@ -525,7 +525,7 @@ Public Class frmImportDXF
                     pointRow = _cpfile.Points.NewPointsRow
                     ' Points are numbered per land in write order. With three points already
                     ' stored for this LANDID, the next one gets NO 4.
-                    pointRow.NO = _cpfile.Points.Select("IMMOVABLEID=" & CStr(landRow.LANDID)).Length + 1
+                    pointRow.NO = _cpfile.Points.Select("IMMOVABLEID=" & landRow.LANDID).Length + 1
                     ' Coordinates are rounded to three decimals, so 412345.67891 is stored as
                     ' 412345.679.
                     pointRow.X = Math.Round(CType(m_DXFEntities(0).Polygon.Points.Item(j).X, Double), 3)
@@ -695,7 +695,7 @@ Public Class frmImportDXF
 
             Case 4
                 lstRaport.Items.Clear()
-                lstRaport.Items.Add("Terenul polilinia numarul " & CType(teren_index, String))
+                lstRaport.Items.Add("Terenul polilinia numarul " & teren_index)
                 lstRaport.Items.Add("----------------------------")
                 For i = 0 To const_selected.Count - 1
                     parti = Split(CStr(const_selected.Item(i)), "_")
@@ -825,8 +825,7 @@ Public Class frmImportDXF
             'liniie
             For i = 0 To data_import.DXFEntities.Count - 1
                 If data_import.DXFEntities.Item(i).LayerName = cmbLayers.SelectedItem Then
-                    Dim pg1 As New PolygonGDI
-                    pg1 = data_import.DXFEntities.Item(i).Polygon
+                    Dim pg1 As PolygonGDI = data_import.DXFEntities.Item(i).Polygon
                     pg1.LineColor = Color.Black
                     pg1.LineWidth = 1
                     pg1.HighLightColor = Color.LightGreen
@@ -862,8 +861,7 @@ Public Class frmImportDXF
             Dim pgs2 As New PolygonsGDI
             'daca avem teren aduagat - adaugam
             If teren_index >= 0 Then
-                Dim pg2 As New PolygonGDI
-                pg2 = data_import.DXFEntities.Item(teren_index).Polygon
+                Dim pg2 As PolygonGDI = data_import.DXFEntities.Item(teren_index).Polygon
                 pg2.LineColor = Color.Green
                 pg2.LineWidth = 2
                 pg2.HighLightColor = Color.LightGreen
@@ -882,8 +880,7 @@ Public Class frmImportDXF
                 ' The land was added first, so when one is chosen it always sits at element 0 in
                 ' Map2.
                 If teren_index <> i Then
-                    Dim pg3 As New PolygonGDI
-                    pg3 = data_import.DXFEntities.Item(i).Polygon
+                    Dim pg3 As PolygonGDI = data_import.DXFEntities.Item(i).Polygon
                     pg3.LineColor = Color.Black
                     pg3.LineWidth = 1
                     pg3.HighLightColor = Color.LightGreen

@@ -295,7 +295,7 @@ Public Class frmImportDXFApproval
                     point = _cpfile.Points.NewPointsRow
                     ' Numbers run on from the points already stored for this land. With 4 stored,
                     ' the next point gets NO 5.
-                    point.NO = _cpfile.Points.Select("IMMOVABLEID=" & CType(land.LANDID, String)).Length + 1
+                    point.NO = _cpfile.Points.Select("IMMOVABLEID=" & land.LANDID).Length + 1
                     ' Land vertices are rounded to 3 decimals and renumbered. Building vertices
                     ' below keep their own No and are not rounded.
                     point.X = Math.Round(CType(m_DXFEntities(0).Polygon.Points(i), PointGDI).X, 3)
@@ -489,8 +489,7 @@ Public Class frmImportDXFApproval
             For j = 0 To data_import.DXFEntities.Count - 1
                 If data_import.DXFEntities(j).LayerName = cmbLayers.SelectedItem Then
 
-                    Dim poligon_importedc As New PolygonGDI
-                    poligon_importedc = data_import.DXFEntities(j).Polygon
+                    Dim poligon_importedc As PolygonGDI = data_import.DXFEntities(j).Polygon
                     poligon_importedc.LineColor = Color.Black
                     poligon_importedc.LineWidth = 1
                     poligon_importedc.HighLightColor = Color.LightGreen

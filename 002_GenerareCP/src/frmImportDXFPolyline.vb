@@ -475,7 +475,6 @@ Public Class frmImportDXFPolyline
 
             For i = 0 To data_import.DXFEntities.Count - 1
                 If data_import.DXFEntities.Item(i).LayerName = cmbLayers.SelectedItem Then
-                    polygon = New PolygonGDI
                     polygon = data_import.DXFEntities.Item(i).Polygon
                     polygon.LineColor = Color.Black
                     polygon.LineWidth = 1
