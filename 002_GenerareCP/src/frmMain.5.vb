@@ -1,10 +1,6 @@
-Imports GenerareCP.Loaders
 Imports NetTopologySuite
-Imports GenerareCP.Common.Utils
 Imports NetTopologySuite.IO
-Imports GenerareCP.cpMapInfo
 Imports GenerareCP.CPXML
-Imports GenerareCP.Common.Intersection
 Imports GenerareCP.Common
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
