@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>frmMain's menus, toolbars and controls that had no handler (issue 7), used as a user would.</summary>
+''' <summary>frmMain's menus, toolbars and controls, used as a user would.</summary>
 Public Class MainEventsTests
 
     Private Const NonPublic As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
