@@ -24,9 +24,9 @@ Partial Public Class frmMain
         ' addimm, so a call with both set runs only the switch check there. Every False after a
         ' file is loaded comes after at least one message box. Some Yes answers below change the
         ' Land rows before returning.
-        Dim oneimmvecchi As Boolean
+        Dim imobilNou As Boolean
         Dim needchangelandtoold As Boolean
-        Dim needchangelandtonew As MsgBoxResult
+        Dim raspunsNou As MsgBoxResult
         Dim answer As MsgBoxResult
 
         ' With no file loaded, the function returns the Boolean default False and shows no
@@ -118,11 +118,11 @@ Partial Public Class frmMain
 
                     If needchangelandtoold Then
                         MsgBox("Imobilele pentru operatiunea cadastrala selectata trebuie sa fie noi.", MsgBoxStyle.Exclamation, "Validare operatiune")
-                        needchangelandtonew = MsgBox("Vreti sa schimbati tipul imobilului/imobilelor in NOU pentru a schimba operatiunea cadastrala ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Schimbare operatiune")
+                        raspunsNou = MsgBox("Vreti sa schimbati tipul imobilului/imobilelor in NOU pentru a schimba operatiunea cadastrala ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Schimbare operatiune")
                         ' On Yes every old row is switched to new in place, so the Land table then
                         ' holds only new properties. No leaves the rows unchanged and refuses the
                         ' switch.
-                        If needchangelandtonew = MsgBoxResult.Yes Then
+                        If raspunsNou = MsgBoxResult.Yes Then
                             'change land to new
                             For Each imm As LandRow In _cpfile.Land
                                 If imm.ISNEW = False Then imm.ISNEW = True
@@ -321,17 +321,17 @@ Partial Public Class frmMain
 
                         Return False
                     End If
-                    ' After the count check the table holds zero or one row. oneimmvecchi ends
+                    ' After the count check the table holds zero or one row. imobilNou ends
                     ' True only when that row is new, so the conversion block runs only for a
                     ' single new property.
-                    oneimmvecchi = False
+                    imobilNou = False
 
                     For Each imm As LandRow In _cpfile.Land
-                        If imm.ISNEW Then oneimmvecchi = True
+                        If imm.ISNEW Then imobilNou = True
                     Next
 
                     'verifica imobilul singur daca este vechi
-                    If oneimmvecchi Then
+                    If imobilNou Then
                         If _cpfile.Land.Rows(0).ISNEW Then
                             MsgBox("Imobilul/Imobilele pentru operatiunea cadastrala selectata trebuie sa fie vechi. ", MsgBoxStyle.Exclamation, "Validare operatiune")
                             answer = MsgBox("Vreti sa schimbati tipul imobilului/imobilelor in VECHI pentru a schimba operatiunea cadastrala ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Schimbare operatiune")
