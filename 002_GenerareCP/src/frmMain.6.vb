@@ -94,13 +94,13 @@ Partial Public Class frmMain
 
 
     Private Sub ImportDXFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportDXFToolStripMenuItem.Click
-        Dim intOperationTypeCounter As Integer = 0
+        Dim importComplet As Integer = 0
         ' Both values are always compared, because And does not short-circuit. Any operation type
         ' other than these two uses the full DXF import, which also recomputes building areas.
         If (cmbOperationType.SelectedValue <> "JUDICIAL_EXPERTISE") And (cmbOperationType.SelectedValue <> "TECH_APPROVAL") Then
-            intOperationTypeCounter = 1
+            importComplet = 1
         End If
-        If intOperationTypeCounter = 1 Then
+        If importComplet = 1 Then
             Dim importdxf As New frmImportDXF()
             If importdxf.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 For Each _Land As CPXML.LandRow In _cpfile.Land
@@ -121,8 +121,8 @@ Partial Public Class frmMain
             ' Runs whether or not the import dialog was confirmed.
             RefreshAll()
         Else
-            Dim _fPoints As New frmImportDXFApproval()
-            If _fPoints.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            Dim importDxfAviz As New frmImportDXFApproval()
+            If importDxfAviz.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 For Each _Land As CPXML.LandRow In _cpfile.Land
                     If _cpfile.Points.Select("IMMOVABLEID=" & _Land.LANDID).Length >= 3 Then
                         _Land.MEASUREDAREA = LandArea(_Land.LANDID)
@@ -161,11 +161,11 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub InverseazaXToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InverseazaXToolStripMenuItem.Click
         Dim iPoint As Integer
-        Dim dY As Double
+        Dim dX As Double
         For iPoint = 0 To _cpfile.Points.Rows.Count - 1
-            dY = CDbl(_cpfile.Points.Rows(iPoint).Item("X"))
+            dX = CDbl(_cpfile.Points.Rows(iPoint).Item("X"))
             _cpfile.Points.Rows(iPoint).Item("X") = _cpfile.Points.Rows(iPoint).Item("Y")
-            _cpfile.Points.Rows(iPoint).Item("Y") = dY
+            _cpfile.Points.Rows(iPoint).Item("Y") = dX
         Next
         RefreshAll()
     End Sub
@@ -497,28 +497,28 @@ Partial Public Class frmMain
     ''' </summary>
     Function Area(ByVal x As ArrayList, ByVal y As ArrayList) As Double
         ' Nothing assigned to a Double is 0, so the sum starts at zero.
-        Dim dblA As Double = Nothing
+        Dim suma As Double = Nothing
         Dim dblArea As Double
         Dim iCounter As Integer
-        Dim geometries(,) As Double = New Double(0, 0) {}
+        Dim coordonate(,) As Double = New Double(0, 0) {}
 
         Try
             ' Column 0 is never used. Row 0 holds the last vertex and rows 1..n hold the vertices
             ' in order, so the loop below closes the ring without wrapping an index.
-            ReDim geometries(x.Count, 2)
+            ReDim coordonate(x.Count, 2)
 
             For iCounter = x.Count - 1 To 0 Step -1
-                geometries(iCounter + 1, 1) = CDbl(x(iCounter))
-                geometries(iCounter + 1, 2) = CDbl(y(iCounter))
+                coordonate(iCounter + 1, 1) = CDbl(x(iCounter))
+                coordonate(iCounter + 1, 2) = CDbl(y(iCounter))
             Next
-            geometries(0, 1) = CDbl(x(x.Count - 1))
-            geometries(0, 2) = CDbl(y(y.Count - 1))
+            coordonate(0, 1) = CDbl(x(x.Count - 1))
+            coordonate(0, 2) = CDbl(y(y.Count - 1))
             ' Pairs row i with row i+1, so the first term is the closing edge (last, first). If
             ' the last point repeats the first, that term is zero and the area is unchanged.
             For iCounter = 0 To x.Count - 1
-                dblA = dblA + (geometries(iCounter, 1) * geometries(iCounter + 1, 2) - geometries(iCounter + 1, 1) * geometries(iCounter, 2))
+                suma = suma + (coordonate(iCounter, 1) * coordonate(iCounter + 1, 2) - coordonate(iCounter + 1, 1) * coordonate(iCounter, 2))
             Next
-            dblArea = Math.Round(Math.Abs((dblA / 2)), 0)
+            dblArea = Math.Round(Math.Abs((suma / 2)), 0)
         Catch ex As Exception
             dblArea = 0
         End Try
@@ -533,16 +533,16 @@ Partial Public Class frmMain
     Function CalculateBuildingTotalArea() As Double
         Dim mybuilding As DataRow
         Dim mybuildings() As DataRow = _cpfile.Building.Select("LANDID=" & currentlandid)
-        Dim placeholder As Double = 0
+        Dim total As Double = 0
         Dim i As Integer
         For i = 0 To mybuildings.Length - 1
             mybuilding = mybuildings(i)
             If _cpfile.Points.Select("BUILDINGID=" & mybuilding.Item("BUILDINGID")).Length > 2 Then
                 CType(mybuilding, CPXML.BuildingRow).MEASUREDAREA = Math.Round(BuildingArea(CType(mybuilding, CPXML.BuildingRow).BUILDINGID), 0)
-                placeholder = placeholder + (CType(mybuilding, CPXML.BuildingRow).MEASUREDAREA)
+                total = total + (CType(mybuilding, CPXML.BuildingRow).MEASUREDAREA)
             End If
         Next
-        Return placeholder
+        Return total
     End Function
     ''' <summary>
     ''' Sums the stored parcel areas without recomputing them from points.
@@ -550,32 +550,32 @@ Partial Public Class frmMain
     Function CalculateParcelTotalArea() As Double
         Dim myparcel As DataRow
         Dim myparcels() As DataRow = _cpfile.Parcel.Select("LANDID=" & currentlandid)
-        Dim placeholder As Double = 0
+        Dim total As Double = 0
         Dim i As Integer
         For i = 0 To myparcels.Length - 1
             myparcel = myparcels(i)
-            placeholder = placeholder + (CType(myparcel, CPXML.ParcelRow).MEASUREDAREA)
+            total = total + (CType(myparcel, CPXML.ParcelRow).MEASUREDAREA)
         Next
-        Return placeholder
+        Return total
     End Function
     ''' <summary>
     ''' Covers every building in the file, not only those of the current land.
     ''' </summary>
     Function GetTotalTaxesValue() As Double
         Dim i As Integer
-        Dim placeholder As Double = 0
+        Dim total As Double = 0
         For i = 0 To _cpfile.Building.Rows.Count - 1
-            placeholder = placeholder + (CType(_cpfile.Building.Rows(i), CPXML.BuildingRow).TAXVALUE)
+            total = total + (CType(_cpfile.Building.Rows(i), CPXML.BuildingRow).TAXVALUE)
         Next
-        Return placeholder
+        Return total
     End Function
     Function GetTotalMeasuredArea() As Double
         Dim i As Integer
-        Dim placeholder As Double = 0
+        Dim total As Double = 0
         For i = 0 To _cpfile.Building.Rows.Count - 1
-            placeholder = placeholder + (CType(_cpfile.Building.Rows(i), CPXML.BuildingRow).MEASUREDAREA)
+            total = total + (CType(_cpfile.Building.Rows(i), CPXML.BuildingRow).MEASUREDAREA)
         Next
-        Return placeholder
+        Return total
     End Function
 
 End Class
