@@ -317,10 +317,9 @@ Partial Public Class frmMain
         Me.txtLicensedName.Text = _setari.NumeAutorizat
         Me.txtLicenseNumber.Text = _setari.SerieLicenta
 
-        Dim OpTDV As DataTable = New DataTable
         ' Copies are filtered so that each combo gets its own view and the shared _nomenclator
         ' table keeps an unfiltered DefaultView.
-        OpTDV = _nomenclator.Tables("Dictionary").Copy
+        Dim OpTDV As DataTable = _nomenclator.Tables("Dictionary").Copy
         OpTDV.DefaultView.Sort = "DICTIONARYITEMNAME"
         OpTDV.DefaultView.RowFilter = "DICTIONARYCODE = 'OT_CAD'"
 
@@ -409,15 +408,15 @@ Partial Public Class frmMain
                     ' Stored area divided by 10000 and rounded to two decimals, so 25340 becomes
                     ' 2.53.
                     txtTechArea.Text = Math.Round(_cpfile.Land.FindByLANDID(currentlandid).MEASUREDAREA / 10000, 2).ToString
-                    txtTechBeneficiary.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).BENEFICIARY.ToString
+                    txtTechBeneficiary.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).BENEFICIARY
                     If Not _cpfile.Approval.FindByAPPROVALID(lngApprovalID).IsAPPROVALDATENull Then
                         txtTechApprovalDate.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).APPROVALDATE.ToString("dd.MM.yyyy")
                     End If
-                    txtTechApprovalNo.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).APPROVALNO.ToString
+                    txtTechApprovalNo.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).APPROVALNO
                     txtTechIssuedBy.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).Item("APPROVALISSUEDBY").ToString
-                    txtTechExecutant.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).EXECUTANT.ToString
-                    txtTechName.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).NAME.ToString
-                    txtTechPurpose.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).PURPOSE.ToString
+                    txtTechExecutant.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).EXECUTANT
+                    txtTechName.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).NAME
+                    txtTechPurpose.Text = _cpfile.Approval.FindByAPPROVALID(lngApprovalID).PURPOSE
 
 
                 Else
@@ -496,8 +495,7 @@ Partial Public Class frmMain
     ''' result. Any exception, such as y holding fewer items than x, returns 0.
     ''' </summary>
     Function Area(ByVal x As ArrayList, ByVal y As ArrayList) As Double
-        ' Nothing assigned to a Double is 0, so the sum starts at zero.
-        Dim suma As Double = Nothing
+        Dim suma As Double
         Dim dblArea As Double
         Dim iCounter As Integer
         Dim coordonate(,) As Double = New Double(0, 0) {}
