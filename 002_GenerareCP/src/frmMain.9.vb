@@ -122,15 +122,15 @@ Partial Public Class frmMain
             Dim rows() As DataRow
             rows = _cpfile.Building.Select("LANDID=" & currentlandid)
             For i As Integer = 0 To rows.Length - 1
-                Dim nrcad As Integer
-                Dim buil As CPXML.BuildingRow
-                buil = rows(i)
-                nrcad = buil.BUILDINGID
+                Dim idCladire As Integer
+                Dim cladire As CPXML.BuildingRow
+                cladire = rows(i)
+                idCladire = cladire.BUILDINGID
                 xcoords = New ArrayList
                 ycoords = New ArrayList
                 'ATENTIE la noul mod de calcul al coordonatelor
-                Me.CoordinatesPairsStereo(xcoords, ycoords, 0, nrcad)
-                If xcoords.Count > 0 And (entitate = "" Or entitate = "C" & buil.BUILDNO) Then dxfo.WritePolylineDXF(xcoords, ycoords, True, "constructii", 200)
+                Me.CoordinatesPairsStereo(xcoords, ycoords, 0, idCladire)
+                If xcoords.Count > 0 And (entitate = "" Or entitate = "C" & cladire.BUILDNO) Then dxfo.WritePolylineDXF(xcoords, ycoords, True, "constructii", 200)
             Next
 
 
