@@ -40,14 +40,14 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btAddBuilding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAddBuilding.Click, AdaugaConstructieToolStripMenuItem.Click
-        Dim newCladire As New frmCladire()
-        newCladire.ShowDialog(Me)
-        If newCladire.DialogResult = Windows.Forms.DialogResult.OK Then
-            _cpfile.Building.AddBuildingRow(newCladire.currentBuilding)
+        Dim frmBuilding As New frmCladire()
+        frmBuilding.ShowDialog(Me)
+        If frmBuilding.DialogResult = Windows.Forms.DialogResult.OK Then
+            _cpfile.Building.AddBuildingRow(frmBuilding.currentBuilding)
             PopulateElementsList()
             ' The new building is reselected by its grid label, "C" plus BUILDNO, e.g. "C2" for
             ' BUILDNO 2.
-            selecteazaRand(dgBuildings, "C" & newCladire.currentBuilding.BUILDNO.ToString, 0)
+            selecteazaRand(dgBuildings, "C" & frmBuilding.currentBuilding.BUILDNO.ToString, 0)
         End If
     End Sub
 
@@ -57,7 +57,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
         If dgBuildings.SelectedRows.Count = 1 Then
-            Dim newCladire As New frmCladire()
+            Dim frmBuilding As New frmCladire()
             ' A building without its own address gets a separate copy of the land's address, so
             ' later edits to the building address leave the land's row untouched. Each
             ' Select(...)(0) here needs the land and the building to exist, or indexing the empty
@@ -75,11 +75,11 @@ Partial Public Class frmMain
             End If
             ' The grid shows buildings as "C" plus BUILDNO, so removing "C" gives the number: "C3"
             ' selects BUILDNO=3 on the current land.
-            newCladire.currentBuilding = _cpfile.Building.Select("LANDID=" & currentlandid & " and BUILDNO=" & Replace(dgBuildings.SelectedRows(0).Cells(0).Value, "C", ""))(0)
-            newCladire.ShowDialog(Me)
-            If newCladire.DialogResult = Windows.Forms.DialogResult.OK Then
+            frmBuilding.currentBuilding = _cpfile.Building.Select("LANDID=" & currentlandid & " and BUILDNO=" & Replace(dgBuildings.SelectedRows(0).Cells(0).Value, "C", ""))(0)
+            frmBuilding.ShowDialog(Me)
+            If frmBuilding.DialogResult = Windows.Forms.DialogResult.OK Then
                 PopulateElementsList()
-                selecteazaRand(dgBuildings, "C" & newCladire.currentBuilding.BUILDNO.ToString, 0)
+                selecteazaRand(dgBuildings, "C" & frmBuilding.currentBuilding.BUILDNO.ToString, 0)
                 ' The map is rebuilt because the edited building may change what is drawn.
                 VIEWMAP.Elements = RepopulateGraphic(VIEWMAP.Errors)
             End If
@@ -132,10 +132,10 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btAddParcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAddParcel.Click
-        Dim newParcel As New frmParcela()
-        newParcel.ShowDialog(Me)
-        If newParcel.DialogResult = Windows.Forms.DialogResult.OK Then
-            _cpfile.Parcel.AddParcelRow(newParcel.currentParcel)
+        Dim frmParcel As New frmParcela()
+        frmParcel.ShowDialog(Me)
+        If frmParcel.DialogResult = Windows.Forms.DialogResult.OK Then
+            _cpfile.Parcel.AddParcelRow(frmParcel.currentParcel)
             dgParcels.AutoGenerateColumns = False
             ' The grid is bound to a copy of the parcel table, filtered to the current land and
             ' sorted by NUMBER. Later changes to _cpfile.Parcel appear only after the grid is
@@ -144,19 +144,19 @@ Partial Public Class frmMain
             viewParcels.DefaultView.RowFilter = "LANDID = " & currentlandid
             viewParcels.DefaultView.Sort = "NUMBER"
             dgParcels.DataSource = viewParcels
-            selecteazaRand(dgParcels, newParcel.currentParcel.NUMBER, 0)
+            selecteazaRand(dgParcels, frmParcel.currentParcel.NUMBER, 0)
         End If
         SumParcels()
     End Sub
 
     Private Sub btEditParcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btEditParcel.Click
         If dgParcels.SelectedRows.Count = 1 Then
-            Dim newParcel As New frmParcela()
-            newParcel.currentParcel = _cpfile.Parcel.Select("LANDID=" & currentlandid & " and NUMBER=" & dgParcels.SelectedRows(0).Cells(0).Value)(0)
-            newParcel.ShowDialog(Me)
-            If newParcel.DialogResult = Windows.Forms.DialogResult.OK Then
+            Dim frmParcel As New frmParcela()
+            frmParcel.currentParcel = _cpfile.Parcel.Select("LANDID=" & currentlandid & " and NUMBER=" & dgParcels.SelectedRows(0).Cells(0).Value)(0)
+            frmParcel.ShowDialog(Me)
+            If frmParcel.DialogResult = Windows.Forms.DialogResult.OK Then
                 PopulateParcels()
-                selecteazaRand(dgParcels, newParcel.currentParcel.NUMBER, 0)
+                selecteazaRand(dgParcels, frmParcel.currentParcel.NUMBER, 0)
             End If
         End If
         SumParcels()
@@ -204,11 +204,11 @@ Partial Public Class frmMain
         'Verifica daca se trimit adaugiri pentru mai multe cladiri (doar pentru fluxuri CREATE_UI, RECREATE_UI) -> blocare operare
         If cmbOperationType.SelectedValue = "CREATE_UI" Or cmbOperationType.SelectedValue = "RECREATE_UI" Then
             Dim sMessage As String = "Pentru fluxul '" & cmbOperationType.Text & "' trebuie sa introduceti apartamente doar pentru o singura constructie."
-            For Each drUI As CPXML.BuildingRow In _cpfile.Building.Rows
+            For Each drCladire As CPXML.BuildingRow In _cpfile.Building.Rows
                 ' The filter matches only a building other than the selected one that already has
                 ' units. With building 7 selected and building 3 holding 2 units, building 3
                 ' yields 2 rows and the add is refused, while building 7 itself never matches.
-                If _cpfile.IU.Select("BUILDINGID = " & drUI.BUILDINGID & " AND BUILDINGID <> " & CType(_cpfile.Building.Select("BUILDINGID=" & lstBuildings.SelectedValue)(0), CPXML.BuildingRow).BUILDINGID).Length > 0 Then
+                If _cpfile.IU.Select("BUILDINGID = " & drCladire.BUILDINGID & " AND BUILDINGID <> " & CType(_cpfile.Building.Select("BUILDINGID=" & lstBuildings.SelectedValue)(0), CPXML.BuildingRow).BUILDINGID).Length > 0 Then
                     MsgBox(sMessage, MsgBoxStyle.Exclamation, "Input incorect")
                     Exit Sub
                 End If
@@ -216,13 +216,13 @@ Partial Public Class frmMain
         End If
         '[/v.7.38]
 
-        Dim newIndUnit As New frmApartament()
+        Dim frmIndUnit As New frmApartament()
         ' The dialog gets the building id, and the unit row is added to the file only when it
         ' closes with OK.
-        newIndUnit.currentBuildingID = lstBuildings.SelectedValue
-        newIndUnit.ShowDialog(Me)
-        If newIndUnit.DialogResult = Windows.Forms.DialogResult.OK Then
-            _cpfile.IU.AddIURow(newIndUnit.currentIndunit)
+        frmIndUnit.currentBuildingID = lstBuildings.SelectedValue
+        frmIndUnit.ShowDialog(Me)
+        If frmIndUnit.DialogResult = Windows.Forms.DialogResult.OK Then
+            _cpfile.IU.AddIURow(frmIndUnit.currentIndunit)
             PopulateIndUnits()
         End If
     End Sub
@@ -244,11 +244,11 @@ Partial Public Class frmMain
         End If
 
         If dgIndividualUnit.SelectedRows.Count = 1 Then
-            Dim newIndUnit As New frmApartament()
-            newIndUnit.currentIndunit = _cpfile.IU.Select("BUILDINGID=" & lstBuildings.SelectedValue.ToString & " and IDENTIFIER=" & dgIndividualUnit.SelectedRows(0).Cells(0).Value)(0)
-            newIndUnit.currentBuildingID = lstBuildings.SelectedValue
-            newIndUnit.ShowDialog(Me)
-            If newIndUnit.DialogResult = Windows.Forms.DialogResult.OK Then
+            Dim frmIndUnit As New frmApartament()
+            frmIndUnit.currentIndunit = _cpfile.IU.Select("BUILDINGID=" & lstBuildings.SelectedValue.ToString & " and IDENTIFIER=" & dgIndividualUnit.SelectedRows(0).Cells(0).Value)(0)
+            frmIndUnit.currentBuildingID = lstBuildings.SelectedValue
+            frmIndUnit.ShowDialog(Me)
+            If frmIndUnit.DialogResult = Windows.Forms.DialogResult.OK Then
                 PopulateIndUnits()
             End If
         End If
@@ -298,10 +298,10 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        Dim lstCommonParts As New frmPartiComune()
-        lstCommonParts.currentBuildingID = lstBuildings.SelectedValue
-        lstCommonParts.ShowDialog(Me)
-        If lstCommonParts.DialogResult = Windows.Forms.DialogResult.OK Then
+        Dim frmCommonParts As New frmPartiComune()
+        frmCommonParts.currentBuildingID = lstBuildings.SelectedValue
+        frmCommonParts.ShowDialog(Me)
+        If frmCommonParts.DialogResult = Windows.Forms.DialogResult.OK Then
             PopulateCommonParts()
         End If
     End Sub
