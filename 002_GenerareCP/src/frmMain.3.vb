@@ -167,9 +167,9 @@ Partial Public Class frmMain
             MsgBox("Pentru a sterge o parcela trebuie mai intai sa o selectezi", MsgBoxStyle.Information, "Selectie lipsa")
             Exit Sub
         End If
-        Dim ans As Int16 = MsgBox("Esti sigur ca vrei sa stergi parcela selectata", MsgBoxStyle.OkCancel, "Confirmare stergere")
-        ' With OkCancel, MsgBox returns 1 for OK; Cancel leaves the parcel in place.
-        If ans = 1 Then
+        Dim ans As MsgBoxResult = MsgBox("Esti sigur ca vrei sa stergi parcela selectata", MsgBoxStyle.OkCancel, "Confirmare stergere")
+        ' Cancel leaves the parcel in place.
+        If ans = MsgBoxResult.Ok Then
             _cpfile.Parcel.Rows.Remove(_cpfile.Parcel.Select("LANDID=" & currentlandid & " and NUMBER=" & dgParcels.SelectedRows(0).Cells(0).Value)(0))
         End If
         PopulateElementsList()
