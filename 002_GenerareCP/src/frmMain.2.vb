@@ -4,10 +4,8 @@ Partial Public Class frmMain
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If _cpfile.Land.Rows.Count > 0 Then
             Dim valuser As MsgBoxResult
-            ' OkCancel (1) Or AbortRetryIgnore (2) gives style 3, which is YesNoCancel, so the box
-            ' shows Yes, No and Cancel. No falls through both branches and lets the form close
-            ' without saving.
-            valuser = MsgBox("Salvati datele inainte de inchiderea aplicatiei?", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question, "Salvare la iesire")
+            ' No falls through both branches and lets the form close without saving.
+            valuser = MsgBox("Salvati datele inainte de inchiderea aplicatiei?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, "Salvare la iesire")
             If valuser = MsgBoxResult.Yes Then
                 ' The title still equals strFrmText only when no file name has been appended to
                 ' it: a new file is offered the name "<series>_<year>_<counter>.cpxml", e.g.
