@@ -300,15 +300,15 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btAddImmovable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAddImmovable.Click
-        Dim modAvizareLucrare As Integer
+        Dim esteAvizare As Integer
         ' FileDescription must hold at least one row. For these two operation types a land is
         ' added without the land dialog, and only when CheckbyOperation returns True.
         If _cpfile.FileDescription(0).OPERATIONTYPE = "TECH_APPROVAL" OrElse _cpfile.FileDescription(0).OPERATIONTYPE = "JUDICIAL_EXPERTISE" Then
-            modAvizareLucrare = 1
+            esteAvizare = 1
         Else
-            modAvizareLucrare = 0
+            esteAvizare = 0
         End If
-        If modAvizareLucrare Then
+        If esteAvizare Then
             If CheckbyOperation(True, True, False) = True Then
                 Dim newland = _cpfile.Land.NewLandRow
                 newland.ISNEW = True
@@ -339,13 +339,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btEditImmovable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btEditImmovable.Click
-        Dim modAvizareLucrare As Integer
+        Dim esteAvizare As Integer
         If _cpfile.FileDescription(0).OPERATIONTYPE = "TECH_APPROVAL" OrElse _cpfile.FileDescription(0).OPERATIONTYPE = "JUDICIAL_EXPERTISE" Then
-            modAvizareLucrare = 1
+            esteAvizare = 1
         Else
-            modAvizareLucrare = 0
+            esteAvizare = 0
         End If
-        If modAvizareLucrare Then
+        If esteAvizare Then
             Dim frmAtest As New frmApproval
             ' Only the first approval of the current land is edited.
             If _cpfile.Approval.Select("LANDID=" & currentlandid).Length > 0 Then
