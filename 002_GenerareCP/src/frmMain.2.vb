@@ -422,9 +422,7 @@ Partial Public Class frmMain
                 ' allowed.
                 Dim dataApp As DataRow() = _cpfile.Approval.Select("LANDID=" & intIdImobil)
                 For item As Integer = 0 To dataApp.Length - 1
-                    Dim r As Data.DataRow = dataApp(item)
-                    Dim currApproval As CPXML.ApprovalRow = r
-                    _cpfile.Approval.RemoveApprovalRow(currApproval)
+                    _cpfile.Approval.RemoveApprovalRow(dataApp(item))
                 Next
             End If
         End If
