@@ -221,7 +221,7 @@ Partial Public Class frmMain
         Dim cp As Data.DataTable
         Dim i As Integer
         Dim myline As String
-        Dim lungime As Integer
+        Dim nrRand As Integer
 
         ' This works on the shared table, so the filter stays on _cpfile.BuildingCommonParts after
         ' this call.
@@ -232,14 +232,14 @@ Partial Public Class frmMain
         cp.DefaultView.Sort = "COMMONPARTTYPE"
 
         myline = ""
-        lungime = 1
+        nrRand = 1
         For i = 0 To cp.DefaultView.Count - 1
             myline = myline + cp.DefaultView(i).Item("COMMONPARTTYPE").ToString + ", "
             ' A line break is added once the text passes twice the current multiple of 100. For
             ' example, the first break comes at 200 characters, the next at 400. The trailing ", "
             ' is kept.
-            If Int(CDbl(Len(myline)) / CDbl(lungime * 100)) > 1 Then
-                lungime = lungime + 1
+            If Int(CDbl(Len(myline)) / CDbl(nrRand * 100)) > 1 Then
+                nrRand = nrRand + 1
                 myline += Chr(13) + Chr(10)
             End If
         Next
@@ -302,7 +302,7 @@ Partial Public Class frmMain
         Dim mybuildingrow As CPXML.BuildingRow
         Dim rows_p() As Data.DataRow
         Dim pointrow As CPXML.PointsRow
-        Dim rows_b() As Data.DataRow
+        Dim rows_cp() As Data.DataRow
         Dim commonpartrow As CPXML.BuildingCommonPartsRow
         Dim rows_i() As Data.DataRow
         Dim irow As CPXML.IURow
@@ -321,8 +321,8 @@ Partial Public Class frmMain
             Next
 
             'stergem partile comune
-            rows_b = _cpfile.BuildingCommonParts.Select("BUILDINGID=" + mybuildingrow.BUILDINGID.ToString)
-            For Each commonpartrow In rows_b
+            rows_cp = _cpfile.BuildingCommonParts.Select("BUILDINGID=" + mybuildingrow.BUILDINGID.ToString)
+            For Each commonpartrow In rows_cp
                 _cpfile.BuildingCommonParts.RemoveBuildingCommonPartsRow(commonpartrow)
             Next
 
