@@ -240,7 +240,7 @@ Partial Public Class frmMain
             ' is kept.
             If Int(CDbl(Len(myline)) / CDbl(nrRand * 100)) > 1 Then
                 nrRand = nrRand + 1
-                myline += Chr(13) + Chr(10)
+                myline += vbCrLf
             End If
         Next
         txtCommonParts.Text = myline
@@ -388,7 +388,7 @@ Partial Public Class frmMain
                 ' The 255-character limit applies to the file's name. When it is exceeded nothing
                 ' is written and the counter is not advanced.
                 If Path.GetFileName(mydlg.FileName).Length > 255 Then
-                    MsgBox("Numele fisierului este prea mare. Maximul de caractere este 255." & Chr(13) & Chr(10) & "Modificati numele fisierului.", MsgBoxStyle.Exclamation, "Input incorect")
+                    MsgBox("Numele fisierului este prea mare. Maximul de caractere este 255." & vbCrLf & "Modificati numele fisierului.", MsgBoxStyle.Exclamation, "Input incorect")
                     Me.DialogResult = System.Windows.Forms.DialogResult.Abort
                 Else
                     ' Every save needs exactly one FileDescription row at index 0. It is stamped
