@@ -238,7 +238,7 @@ Partial Public Class frmMain
             ' A line break is added once the text passes twice the current multiple of 100. For
             ' example, the first break comes at 200 characters, the next at 400. The trailing ", "
             ' is kept.
-            If Int(CDbl(Len(myline)) / CDbl(nrRand * 100)) > 1 Then
+            If Int(Len(myline) / (nrRand * 100)) > 1 Then
                 nrRand = nrRand + 1
                 myline += vbCrLf
             End If
@@ -394,7 +394,7 @@ Partial Public Class frmMain
                     ' Every save needs exactly one FileDescription row at index 0. It is stamped
                     ' with the name, version, operation type and licence details before writing.
                     CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILENAME = Path.GetFileName(mydlg.FileName)
-                    CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILEVERSION = Application.ProductVersion.ToString
+                    CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILEVERSION = Application.ProductVersion
                     CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).OPERATIONTYPE = cmbOperationType.SelectedValue
                     CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).LICENSEDNAME = _setari.NumeAutorizat
                     CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).LICENSENUMBER = _setari.SerieLicenta
@@ -416,7 +416,7 @@ Partial Public Class frmMain
             End If
         Else
             CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILENAME = Path.GetFileName(filename)
-            CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILEVERSION = Application.ProductVersion.ToString
+            CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILEVERSION = Application.ProductVersion
             CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).OPERATIONTYPE = cmbOperationType.SelectedValue
             CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).LICENSEDNAME = _setari.NumeAutorizat
             CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).LICENSENUMBER = _setari.SerieLicenta
