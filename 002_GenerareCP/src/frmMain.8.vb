@@ -17,7 +17,7 @@ Partial Public Class frmMain
         Dim buildingspoint() As DataRow
         Dim buildings() As DataRow
         Dim i, j, k As Integer
-        Dim tpoly, tpoly1, tpoly2 As NetTopologySuite.Geometries.Polygon
+        Dim geomTeren, geomTerenAnterior, geomCladireAnterioara As NetTopologySuite.Geometries.Polygon
         Dim err, err1 As ErrorGDI
 
         _errors = New ErrorsGDI
@@ -29,7 +29,7 @@ Partial Public Class frmMain
         For i = 0 To _cpfile.Land.Rows.Count - 1
             poly = New PolygonGDI
             points = New PointsGDI
-            tpoly = Nothing
+            geomTeren = Nothing
             landpoint = _cpfile.Points.Select("IMMOVABLEID=" & CType(_cpfile.Land.Rows(i), CPXML.LandRow).LANDID)
             If landpoint.Length > 0 Then
                 For k = 0 To landpoint.Length - 1
@@ -63,12 +63,12 @@ Partial Public Class frmMain
                 poly.ID = CType(_cpfile.Land.Rows(i), CPXML.LandRow).LANDID
                 poly.IsNew = CType(_cpfile.Land.Rows(i), CPXML.LandRow).ISNEW
                 polys.Add(poly)
-                tpoly = clsTopology.createNTSGeometryfromXML(_cpfile.Land(i).LANDID, 0)
+                geomTeren = clsTopology.createNTSGeometryfromXML(_cpfile.Land(i).LANDID, 0)
                 If CType(_cpfile.Land.Rows(i), CPXML.LandRow).ISNEW Then
-                    err = clsTopology.IsSelfIntersectPolygon(tpoly, "Imobilul " & i + 1 & " - nou. Poligonul Teren" & vbCrLf)
+                    err = clsTopology.IsSelfIntersectPolygon(geomTeren, "Imobilul " & i + 1 & " - nou. Poligonul Teren" & vbCrLf)
                     If Not err Is Nothing Then _errors.Add(err)
                 Else
-                    err1 = clsTopology.IsSelfIntersectPolygon(tpoly, "Imobilul " & i + 1 & " - vechi. Poligonul Teren" & vbCrLf)
+                    err1 = clsTopology.IsSelfIntersectPolygon(geomTeren, "Imobilul " & i + 1 & " - vechi. Poligonul Teren" & vbCrLf)
                     If Not err1 Is Nothing Then _errors.Add(err1)
                 End If
                 ' Each pair of parcels is compared once, with j < i. Only parcels with the same
@@ -76,11 +76,11 @@ Partial Public Class frmMain
                 For j = 0 To i - 1
                     If _cpfile.Points.Select("IMMOVABLEID=" & CType(_cpfile.Land.Rows(j), CPXML.LandRow).LANDID).Length > 0 Then
                         If CType(_cpfile.Land.Rows(j), CPXML.LandRow).ISNEW = CType(_cpfile.Land.Rows(i), CPXML.LandRow).ISNEW Then
-                            tpoly1 = clsTopology.createNTSGeometryfromXML(_cpfile.Land(j).LANDID, 0)
+                            geomTerenAnterior = clsTopology.createNTSGeometryfromXML(_cpfile.Land(j).LANDID, 0)
                             If CType(_cpfile.Land.Rows(i), CPXML.LandRow).ISNEW Then
-                                err = clsTopology.Overlap(tpoly1, "terenului Imobilul " & j + 1 & " - nou", tpoly, "terenului Imobilul " & i + 1 & " - nou")
+                                err = clsTopology.Overlap(geomTerenAnterior, "terenului Imobilul " & j + 1 & " - nou", geomTeren, "terenului Imobilul " & i + 1 & " - nou")
                             Else
-                                err = clsTopology.Overlap(tpoly1, "terenului Imobilul " & j + 1 & " - vechi", tpoly, "terenului Imobilul " & i + 1 & " - vechi")
+                                err = clsTopology.Overlap(geomTerenAnterior, "terenului Imobilul " & j + 1 & " - vechi", geomTeren, "terenului Imobilul " & i + 1 & " - vechi")
                             End If
                             If Not err Is Nothing Then _errors.Add(err)
                         End If
@@ -116,24 +116,24 @@ Partial Public Class frmMain
                     ' building row.
                     poly.IsNew = CType(_cpfile.Land.Rows(i), CPXML.LandRow).ISNEW
                     polys.Add(poly)
-                    Dim tpoly3 As NetTopologySuite.Geometries.Polygon
+                    Dim geomCladire As NetTopologySuite.Geometries.Polygon
                     ' The second argument is 0 for land ids and 1 for building ids, as in the
                     ' other calls here.
-                    tpoly3 = clsTopology.createNTSGeometryfromXML(CType(buildings(j).Item("BUILDINGID"), Integer), 1)
+                    geomCladire = clsTopology.createNTSGeometryfromXML(CType(buildings(j).Item("BUILDINGID"), Integer), 1)
                     If CType(_cpfile.Land.Rows(i), CPXML.LandRow).ISNEW Then
-                        err = clsTopology.IsSelfIntersectPolygon(tpoly3, "Imobilul " & i + 1 & " - nou." & vbCrLf & "Poligonul constructiei C" & buildings(j).Item("BUILDNO").ToString & vbCrLf)
+                        err = clsTopology.IsSelfIntersectPolygon(geomCladire, "Imobilul " & i + 1 & " - nou." & vbCrLf & "Poligonul constructiei C" & buildings(j).Item("BUILDNO").ToString & vbCrLf)
                         If Not err Is Nothing Then _errors.Add(err)
-                        If Not tpoly Is Nothing Then
-                            err = clsTopology.IsNotContainedBy(tpoly, "imobilului teren " & i + 1 & " - nou", tpoly3, "constructiei C" & buildings(j).Item("BUILDNO").ToString)
+                        If Not geomTeren Is Nothing Then
+                            err = clsTopology.IsNotContainedBy(geomTeren, "imobilului teren " & i + 1 & " - nou", geomCladire, "constructiei C" & buildings(j).Item("BUILDNO").ToString)
                             If Not err Is Nothing Then _errors.Add(err)
                         End If
 
                     Else
-                        err1 = clsTopology.IsSelfIntersectPolygon(tpoly3, "Imobilul " & i + 1 & " - vechi." & vbCrLf & "Poligonul constructiei C" & buildings(j).Item("BUILDNO").ToString & vbCrLf)
+                        err1 = clsTopology.IsSelfIntersectPolygon(geomCladire, "Imobilul " & i + 1 & " - vechi." & vbCrLf & "Poligonul constructiei C" & buildings(j).Item("BUILDNO").ToString & vbCrLf)
                         If Not err1 Is Nothing Then _errors.Add(err1)
 
-                        If Not tpoly Is Nothing Then
-                            err1 = clsTopology.IsNotContainedBy(tpoly, "imobilului teren " & i + 1 & " - vechi", tpoly3, "constructiei C" & buildings(j).Item("BUILDNO").ToString)
+                        If Not geomTeren Is Nothing Then
+                            err1 = clsTopology.IsNotContainedBy(geomTeren, "imobilului teren " & i + 1 & " - vechi", geomCladire, "constructiei C" & buildings(j).Item("BUILDNO").ToString)
                             If Not err1 Is Nothing Then _errors.Add(err1)
                         End If
                     End If
@@ -141,9 +141,9 @@ Partial Public Class frmMain
                     ' Building overlap is checked once per pair, with k < j, and only among
                     ' buildings of the same parcel.
                     For k = 0 To j - 1
-                        tpoly2 = clsTopology.createNTSGeometryfromXML(CType(buildings(k).Item("BUILDINGID"), Integer), 1)
-                        If Not tpoly2 Is Nothing Then
-                            err = clsTopology.Overlap(tpoly2, "constructiei C" & buildings(k).Item("BUILDNO").ToString, tpoly3, "constructiei C" & buildings(j).Item("BUILDNO").ToString)
+                        geomCladireAnterioara = clsTopology.createNTSGeometryfromXML(CType(buildings(k).Item("BUILDINGID"), Integer), 1)
+                        If Not geomCladireAnterioara Is Nothing Then
+                            err = clsTopology.Overlap(geomCladireAnterioara, "constructiei C" & buildings(k).Item("BUILDNO").ToString, geomCladire, "constructiei C" & buildings(j).Item("BUILDNO").ToString)
                             If Not err Is Nothing Then _errors.Add(err)
                         End If
                     Next
@@ -162,7 +162,7 @@ Partial Public Class frmMain
     End Function
 
     Sub RefreshAll()
-        Dim tp As MapControl.ButtonsType
+        Dim oldButton As MapControl.ButtonsType
 
         PopulatePerson()
         PopulateDeed()
@@ -196,11 +196,11 @@ Partial Public Class frmMain
         VIEWMAP.Elements = RepopulateGraphic(VIEWMAP.Errors)
         ' Save the user's current map tool, run ZoomExtent once to fit the rebuilt polygons, then
         ' restore the saved tool.
-        tp = VIEWMAP.ButtonIndex
+        oldButton = VIEWMAP.ButtonIndex
 
         VIEWMAP.ButtonIndex = MapControl.ButtonsType.ZoomExtent
         VIEWMAP.ButtonSelect(0)
-        VIEWMAP.ButtonIndex = tp
+        VIEWMAP.ButtonIndex = oldButton
     End Sub
 
     Sub clearAll()
@@ -323,11 +323,11 @@ Partial Public Class frmMain
                 txtLegalParcelsArea.Text = ""
                 txtLegalParcelsArea.Focus()
             Else
-                Dim s As String
-                Dim o As Double
-                s = Replace(Me.txtLegalParcelsArea.Text, System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator, System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, 1, -1, CompareMethod.Binary)
-                o = Convert.ToDouble(s)
-                _cpfile.Land.FindByLANDID(currentlandid).PARCELLEGALAREA = o
+                Dim strSuprafata As String
+                Dim suprafata As Double
+                strSuprafata = Replace(Me.txtLegalParcelsArea.Text, System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator, System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, 1, -1, CompareMethod.Binary)
+                suprafata = Convert.ToDouble(strSuprafata)
+                _cpfile.Land.FindByLANDID(currentlandid).PARCELLEGALAREA = suprafata
             End If
         Else
             _cpfile.Land.FindByLANDID(currentlandid).SetPARCELLEGALAREANull()
