@@ -18,7 +18,7 @@ Partial Public Class frmMain
         Dim buildings() As DataRow
         Dim i, j, k As Integer
         Dim geomTeren, geomTerenAnterior, geomCladireAnterioara As NetTopologySuite.Geometries.Polygon
-        Dim err, err1 As ErrorGDI
+        Dim err As ErrorGDI
 
         _errors = New ErrorsGDI
         VIEWMAP.Filtered = False
@@ -68,8 +68,8 @@ Partial Public Class frmMain
                     err = clsTopology.IsSelfIntersectPolygon(geomTeren, "Imobilul " & i + 1 & " - nou. Poligonul Teren" & vbCrLf)
                     If Not err Is Nothing Then _errors.Add(err)
                 Else
-                    err1 = clsTopology.IsSelfIntersectPolygon(geomTeren, "Imobilul " & i + 1 & " - vechi. Poligonul Teren" & vbCrLf)
-                    If Not err1 Is Nothing Then _errors.Add(err1)
+                    err = clsTopology.IsSelfIntersectPolygon(geomTeren, "Imobilul " & i + 1 & " - vechi. Poligonul Teren" & vbCrLf)
+                    If Not err Is Nothing Then _errors.Add(err)
                 End If
                 ' Each pair of parcels is compared once, with j < i. Only parcels with the same
                 ' ISNEW value are compared, so new parcels are never checked against old ones.
@@ -129,12 +129,12 @@ Partial Public Class frmMain
                         End If
 
                     Else
-                        err1 = clsTopology.IsSelfIntersectPolygon(geomCladire, "Imobilul " & i + 1 & " - vechi." & vbCrLf & "Poligonul constructiei C" & buildings(j).Item("BUILDNO").ToString & vbCrLf)
-                        If Not err1 Is Nothing Then _errors.Add(err1)
+                        err = clsTopology.IsSelfIntersectPolygon(geomCladire, "Imobilul " & i + 1 & " - vechi." & vbCrLf & "Poligonul constructiei C" & buildings(j).Item("BUILDNO").ToString & vbCrLf)
+                        If Not err Is Nothing Then _errors.Add(err)
 
                         If Not geomTeren Is Nothing Then
-                            err1 = clsTopology.IsNotContainedBy(geomTeren, "imobilului teren " & i + 1 & " - vechi", geomCladire, "constructiei C" & buildings(j).Item("BUILDNO").ToString)
-                            If Not err1 Is Nothing Then _errors.Add(err1)
+                            err = clsTopology.IsNotContainedBy(geomTeren, "imobilului teren " & i + 1 & " - vechi", geomCladire, "constructiei C" & buildings(j).Item("BUILDNO").ToString)
+                            If Not err Is Nothing Then _errors.Add(err)
                         End If
                     End If
 
