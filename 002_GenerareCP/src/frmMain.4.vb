@@ -115,22 +115,22 @@ Partial Public Class frmMain
                 If InStr(UCase(lstEntities.SelectedItem.ToString), "TEREN") > 0 Then
                     ' Saving replaces the entity's stored points: existing rows for this land or
                     ' building are removed before the grid is written back.
-                    Dim d() As DataRow = _cpfile.Points.Select("IMMOVABLEID = " & currentlandid)
+                    Dim puncte() As DataRow = _cpfile.Points.Select("IMMOVABLEID = " & currentlandid)
 
-                    For ai As Integer = 0 To d.Length - 1
-                        _cpfile.Points.Rows.Remove(d(ai))
+                    For k As Integer = 0 To puncte.Length - 1
+                        _cpfile.Points.Rows.Remove(puncte(k))
                     Next
                 Else
                     ' The building is found by LANDID and BUILDNO, where BUILDNO is the list text
                     ' up to its first space with every "C" removed, so "C12 Casa" gives "12 ". The
                     ' item text must contain a space, and Select must return at least one row, or
                     ' indexing with (0) throws.
-                    Dim d() As DataRow = _cpfile.Points.Select("BUILDINGID = " & _
+                    Dim puncte() As DataRow = _cpfile.Points.Select("BUILDINGID = " & _
                     DirectCast(_cpfile.Building.Select("LANDID=" & currentlandid & " AND BUILDNO=" & _
                         Replace(Strings.Left(lstEntities.SelectedItem, InStr(lstEntities.SelectedItem, " ")), "C", ""))(0), CPXML.BuildingRow).BUILDINGID)
 
-                    For ai As Integer = 0 To d.Length - 1
-                        _cpfile.Points.Rows.Remove(d(ai))
+                    For k As Integer = 0 To puncte.Length - 1
+                        _cpfile.Points.Rows.Remove(puncte(k))
                     Next
                 End If
 
@@ -139,7 +139,7 @@ Partial Public Class frmMain
                 for i = 0 to dgCoords.rows.count - 1
                     if not dgcoords.rows(i).isnewrow then
 
-                        dim l as Boolean = False
+                        dim egalCuUrmatorul as Boolean = False
 
                         ' A row equal to the next row is not written, so its number is missing
                         ' from the saved sequence: points 1, 2, 3 with 2 equal to 3 are saved as 1
@@ -147,11 +147,11 @@ Partial Public Class frmMain
                         If Not i = dgCoords.Rows.Count - 1 Then
                             If dgCoords.Rows(i).Cells(1).Value = dgCoords.Rows(i + 1).Cells(1).Value And _
                                 dgCoords.Rows(i).Cells(2).Value = dgCoords.Rows(i + 1).Cells(2).Value Then
-                                l = True
+                                egalCuUrmatorul = True
                             End If
                         End If
 
-                        If l = False then
+                        If egalCuUrmatorul = False then
 
                             dim row as CPXML.PointsRow = _cpfile.Points.NewPointsRow()
 
@@ -279,10 +279,10 @@ Partial Public Class frmMain
 
                     ' Only the points are deleted; the land row and its MEASUREDAREA stay
                     ' unchanged.
-                    Dim d() As DataRow = _cpfile.Points.Select("IMMOVABLEID = " & currentlandid)
+                    Dim puncte() As DataRow = _cpfile.Points.Select("IMMOVABLEID = " & currentlandid)
 
-                    For ai As Integer = 0 To d.Length - 1
-                        _cpfile.Points.Rows.Remove(d(ai))
+                    For k As Integer = 0 To puncte.Length - 1
+                        _cpfile.Points.Rows.Remove(puncte(k))
                     Next
 
                     PopulateElementsList()
@@ -296,11 +296,11 @@ Partial Public Class frmMain
                     Dim row As CPXML.BuildingRow = DirectCast(_cpfile.Building.Select("LANDID=" & currentlandid & " AND BUILDNO=" & Replace(Strings.Left(lstEntities.SelectedItem, InStr(lstEntities.SelectedItem, " ")), "C", ""))(0), CPXML.BuildingRow)
 
                     ' 2. punctele de cladire
-                    Dim d() As DataRow = _cpfile.Points.Select("BUILDINGID=" & row.BUILDINGID)
+                    Dim puncte() As DataRow = _cpfile.Points.Select("BUILDINGID=" & row.BUILDINGID)
 
                     ' Select returns an array, so removing rows from the table while looping over
                     ' it does not alter the loop.
-                    For Each pointRow As DataRow In d
+                    For Each pointRow As DataRow In puncte
                         _cpfile.Points.RemovePointsRow(CType(pointRow, CPXML.PointsRow))
                     Next
 
