@@ -359,12 +359,12 @@ Partial Public Class frmMain
     ''' in dgCoords reads back.
     ''' </summary>
     Private Sub mnuCopiazaCoor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCopiazaCoor.Click
-        Dim str As String = ""
+        Dim textClipboard As String = ""
         For Each row As DataGridViewRow In dgCoords.Rows
-            If Not row.IsNewRow Then str = str & row.Cells(1).Value & vbTab & row.Cells(2).Value & vbCrLf
+            If Not row.IsNewRow Then textClipboard = textClipboard & row.Cells(1).Value & vbTab & row.Cells(2).Value & vbCrLf
         Next
         ' The clipboard takes no empty text.
-        If str <> "" Then Clipboard.SetText(str)
+        If textClipboard <> "" Then Clipboard.SetText(textClipboard)
     End Sub
 
     Private Sub mnuStergePctCoor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStergePctCoor.Click
@@ -389,12 +389,11 @@ Partial Public Class frmMain
                     If Clipboard.ContainsText Then
 
                         Dim i As Integer
-                        Dim str As String
-                        Dim arr() As String
-                        Dim newrow() As String
-                        Dim arr1() As String
+                        Dim textClipboard As String
+                        Dim bucati() As String
+                        Dim randNou() As String
 
-                        str = Clipboard.GetText 'Obtine informatia din clipboard
+                        textClipboard = Clipboard.GetText 'Obtine informatia din clipboard
                         ' Pasted lines are inserted starting at this index in the rebuilt grid,
                         ' pushing existing rows down. With the cursor on row 2 of 5 and three
                         ' lines pasted, they land at 2 to 4 and old rows 2 to 4 move to 5 to 7. If
@@ -402,7 +401,7 @@ Partial Public Class frmMain
                         ' paste with a message.
                         i = dgCoords.CurrentRow.Index 'incepe adaugarea de la randul corespunzator pozitiei curent selectate
 
-                        Dim tab As New ArrayList  'COnserva valorile text ale dgv
+                        Dim randuriVechi As New ArrayList  'COnserva valorile text ale dgv
 
                         '*** Salveaza in arraylist datele existente in datagridview
 
@@ -421,32 +420,32 @@ Partial Public Class frmMain
                                         row(c) = Format(CDbl(dgCoords.Rows(r).Cells(c).Value), "#####0.000")
                                     End If
                                 Next
-                                tab.Add(row)
+                                randuriVechi.Add(row)
                             End If
                         Next
 
                         ' Clipboard text without a carriage return is not pasted by this handler.
-                        If InStr(str, Chr(13)) > 0 Then
+                        If InStr(textClipboard, Chr(13)) > 0 Then
 
                             ' A trailing CRLF gives an empty last element, which the blank-line
                             ' check skips.
-                            Dim rws() As String = Split(str, vbCrLf)
+                            Dim linii() As String = Split(textClipboard, vbCrLf)
 
                             '*** resetare datagridview
 
                             dgCoords.DataSource = Nothing
                             dgCoords.Rows.Clear()
 
-                            For r As Integer = 0 To tab.Count - 1
-                                Dim row() As String = CType(tab(r), String())
+                            For r As Integer = 0 To randuriVechi.Count - 1
+                                Dim row() As String = CType(randuriVechi(r), String())
                                 dgCoords.Rows.Add(row)
                             Next
 
                             Dim separator As String = ""
 
-                            For r = 0 To rws.Length - 1
+                            For r = 0 To linii.Length - 1
 
-                                If Trim(rws(r)) <> "" Then
+                                If Trim(linii(r)) <> "" Then
 
                                     ' The separator is the first entry of _setari.Delimitatori
                                     ' found in the first non-blank line, and it is reused for
@@ -454,29 +453,29 @@ Partial Public Class frmMain
                                     ' and detection retries on the next line.
                                     If separator = "" Then
                                         For Each s As String In _setari.Delimitatori
-                                            If InStr(rws(r), s) > 0 Then
-                                                arr = Split(rws(r), s)
+                                            If InStr(linii(r), s) > 0 Then
+                                                bucati = Split(linii(r), s)
 
-                                                Dim tab2 As New ArrayList
+                                                Dim valori As New ArrayList
 
-                                                For k = 0 To arr.Length - 1
+                                                For k = 0 To bucati.Length - 1
                                                     ' Empty pieces are dropped, so a run of separators
                                                     ' counts as one: "423567.10   345678.20" split on a
                                                     ' space gives two values.
-                                                    If Not arr(k) = "" Then
-                                                        tab2.Add(arr(k))
+                                                    If Not bucati(k) = "" Then
+                                                        valori.Add(bucati(k))
                                                     End If
                                                 Next
 
                                                 ' Cell 0 is left empty because RowsAdded renumbers
                                                 ' it. Only the first two pieces become X and Y;
                                                 ' extra columns are ignored.
-                                                newrow = New String(2) {}
-                                                For k = 0 To tab2.Count - 1
-                                                    If k < 2 Then newrow(1 + k) = CStr(tab2(k))
+                                                randNou = New String(2) {}
+                                                For k = 0 To valori.Count - 1
+                                                    If k < 2 Then randNou(1 + k) = CStr(valori(k))
                                                 Next
 
-                                                dgCoords.Rows.Insert(i, newrow)
+                                                dgCoords.Rows.Insert(i, randNou)
                                                 i = i + 1
 
                                                 separator = s
@@ -488,22 +487,22 @@ Partial Public Class frmMain
                                         ' Later lines are split only on the chosen separator. A
                                         ' line that lacks it yields one piece, which goes to X and
                                         ' leaves Y empty.
-                                        arr1 = Split(rws(r), separator)
+                                        bucati = Split(linii(r), separator)
 
-                                        Dim tab2 As New ArrayList
+                                        Dim valori As New ArrayList
 
-                                        For k = 0 To arr1.Length - 1
-                                            If Not arr1(k) = "" Then
-                                                tab2.Add(arr1(k))
+                                        For k = 0 To bucati.Length - 1
+                                            If Not bucati(k) = "" Then
+                                                valori.Add(bucati(k))
                                             End If
                                         Next
 
-                                        newrow = New String(2) {}
-                                        For k = 0 To tab2.Count - 1
-                                            If k < 2 Then newrow(1 + k) = CStr(tab2(k))
+                                        randNou = New String(2) {}
+                                        For k = 0 To valori.Count - 1
+                                            If k < 2 Then randNou(1 + k) = CStr(valori(k))
                                         Next
 
-                                        dgCoords.Rows.Insert(i, newrow)
+                                        dgCoords.Rows.Insert(i, randNou)
                                         i = i + 1
                                     End If
                                 End If
