@@ -425,7 +425,7 @@ Partial Public Class frmMain
                         Next
 
                         ' Clipboard text without a carriage return is not pasted by this handler.
-                        If InStr(textClipboard, Chr(13)) > 0 Then
+                        If InStr(textClipboard, vbCr) > 0 Then
 
                             ' A trailing CRLF gives an empty last element, which the blank-line
                             ' check skips.
