@@ -216,8 +216,6 @@ Partial Public Class frmMain
                     polyg.LineColor = Color.Blue
                     polyg.ID = CType(_cpfile.Building.Select("LANDID=" & currentlandid & " AND BUILDNO=" & Replace(Strings.Left(lstEntities.SelectedItem, InStr(lstEntities.SelectedItem, " ")), "C", ""))(0), CPXML.BuildingRow).BUILDINGID
 
-                    Dim ok As Boolean = False
-
                     polyg.Type = PolygonType.Cladire
                     ' Building polygons take ISNEW from the land row, not from the building row.
                     polyg.IsNew = _cpfile.Land.FindByLANDID(currentlandid).ISNEW
