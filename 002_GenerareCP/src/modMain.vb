@@ -84,15 +84,15 @@ Public Module modMain
         _nomenclator.Tables.Add(tblDict)
 
         'populam datasetul
-        Dim columnType1 As Type = GetType(System.String)
-        Dim columnType2 As Type = GetType(System.Boolean)
+        Dim tipText As Type = GetType(System.String)
+        Dim tipBool As Type = GetType(System.Boolean)
         'tabel care spune daca persoana e fizica sau juridica
         tblPersType = New DataTable("Persontype")
         With tblPersType
-            Dim dataCol01 As DataColumn = New DataColumn("Denumire", columnType1)
-            Dim dataCol02 As DataColumn = New DataColumn("Valoare", columnType2)
-            .Columns.Add(dataCol01)
-            .Columns.Add(dataCol02)
+            Dim colDenumire As DataColumn = New DataColumn("Denumire", tipText)
+            Dim colValoare As DataColumn = New DataColumn("Valoare", tipBool)
+            .Columns.Add(colDenumire)
+            .Columns.Add(colValoare)
             'setez randurile
             Dim newRow As DataRow
             ' Valoare is True for Fizica and False for Juridica.
@@ -113,7 +113,7 @@ Public Module modMain
 
     Public Sub SaveOptions()
         Dim xml As New Xml.XmlDocument()
-        Dim xmlnode01, xmlnode02 As Xml.XmlElement
+        Dim nod As Xml.XmlElement
         Dim xmldecl As Xml.XmlDeclaration
         'se creeaza un fisier xml de configurararea aplicatiei 
         xmldecl = xml.CreateXmlDeclaration("1.0", "UTF-8", "yes")
@@ -122,31 +122,31 @@ Public Module modMain
         Dim xmlelem As Xml.XmlElement
 
         xmlelem = xml.CreateElement("GenerareCP")
-        xmlnode01 = xml.CreateElement("NumeAutorizat")
-        xmlnode01.InnerText = _setari.NumeAutorizat
-        xmlelem.AppendChild(xmlnode01)
+        nod = xml.CreateElement("NumeAutorizat")
+        nod.InnerText = _setari.NumeAutorizat
+        xmlelem.AppendChild(nod)
         ' The tag is SerieAutorizat while the field is SerieLicenta. GetSettings reads this same
         ' tag name, so both must change together.
-        xmlnode02 = xml.CreateElement("SerieAutorizat")
-        xmlnode02.InnerText = _setari.SerieLicenta
-        xmlelem.AppendChild(xmlnode02)
-        xmlnode02 = xml.CreateElement("NumarLucrare")
-        xmlnode02.InnerText = _setari.NumarLucrare
-        xmlelem.AppendChild(xmlnode02)
-        xmlnode02 = xml.CreateElement("Delimitatori")
-        xmlnode02.InnerText = SaveDelimitatori()
-        xmlelem.AppendChild(xmlnode02)
-        xmlnode02 = xml.CreateElement("ShowTips")
-        xmlnode02.InnerText = _setari.ShowTips
-        xmlelem.AppendChild(xmlnode02)
+        nod = xml.CreateElement("SerieAutorizat")
+        nod.InnerText = _setari.SerieLicenta
+        xmlelem.AppendChild(nod)
+        nod = xml.CreateElement("NumarLucrare")
+        nod.InnerText = _setari.NumarLucrare
+        xmlelem.AppendChild(nod)
+        nod = xml.CreateElement("Delimitatori")
+        nod.InnerText = SaveDelimitatori()
+        xmlelem.AppendChild(nod)
+        nod = xml.CreateElement("ShowTips")
+        nod.InnerText = _setari.ShowTips
+        xmlelem.AppendChild(nod)
         xml.AppendChild(xmlelem)
-        xmlnode02 = xml.CreateElement("VersionsFileFTPLocation")
-        xmlnode02.InnerText = _setari.VersionsFileFTPLocation
-        xmlelem.AppendChild(xmlnode02)
+        nod = xml.CreateElement("VersionsFileFTPLocation")
+        nod.InnerText = _setari.VersionsFileFTPLocation
+        xmlelem.AppendChild(nod)
         xml.AppendChild(xmlelem)
-        xmlnode02 = xml.CreateElement("AutoUpdate")
-        xmlnode02.InnerText = _setari.AutoUpdate
-        xmlelem.AppendChild(xmlnode02)
+        nod = xml.CreateElement("AutoUpdate")
+        nod.InnerText = _setari.AutoUpdate
+        xmlelem.AppendChild(nod)
         xml.AppendChild(xmlelem)
         ' A read-only file cannot be overwritten, so its attributes are replaced with Archive
         ' alone before writing.
@@ -181,13 +181,13 @@ Public Module modMain
         ' =========================================================================
         Dim xtr As Xml.XmlTextReader
         Dim intPosition As Integer = -1
-        Dim strNumeAutorizat, strSerieAutorizat, strNumarLucrare, strDelimitatori, strShowTips, strAutoTest, strVersionsFileFTPLocation As String
+        Dim strNumeAutorizat, strSerieAutorizat, strNumarLucrare, strDelimitatori, strShowTips, strAutoUpdate, strVersionsFileFTPLocation As String
         strNumeAutorizat = ""
         strSerieAutorizat = ""
         strNumarLucrare = ""
         strDelimitatori = ""
         strShowTips = "1"
-        strAutoTest = "1"
+        strAutoUpdate = "1"
         strVersionsFileFTPLocation = ""
 
         xtr = New Xml.XmlTextReader(Application.StartupPath & "\config.xml")
@@ -230,7 +230,7 @@ Public Module modMain
                         ElseIf intPosition = 5 Then
                             strVersionsFileFTPLocation = xtr.Value
                         ElseIf intPosition = 6 Then
-                            strAutoTest = xtr.Value
+                            strAutoUpdate = xtr.Value
                         End If
                 End Select
             End While
@@ -247,7 +247,7 @@ Public Module modMain
         End If
         _setari.ShowTips = strShowTips
         _setari.VersionsFileFTPLocation = strVersionsFileFTPLocation
-        _setari.AutoUpdate = strAutoTest
+        _setari.AutoUpdate = strAutoUpdate
         Call PopulateDelimitatori(strDelimitatori)
         ' =========================================================================
     End Sub
