@@ -60,7 +60,7 @@ Public Class AutoUpdateTests
     End Sub
 
     <Fact>
-    Public Sub VersionsCompareWithoutTheirDots()
+    Public Sub ALastPartOf10IsNewerThan9()
         StartServer()
         Assert.Equal("Aplicatia se va actualiza in urmatoarele momente!", Check(Location(), True, False, "VersionInfo.mht=1.0.9"))
         Assert.Equal({"VersionInfo.mht", "Versions.xml"}, Downloaded())
