@@ -5,14 +5,14 @@ Module modAutoUpdate
         Dim progForm As Form = Nothing
         Try
             If _setari.VersionsFileFTPLocation.ToString = "" Then Throw New Exception("Nu este configurata locatia de update")
-            Dim Path As String = Application.StartupPath & "\Update\"
+            Dim dosarUpdate As String = Application.StartupPath & "\Update\"
 
             If Not CheckInternetConnection(_setari.VersionsFileFTPLocation) Then
                 Throw New Exception("Nu s-a putut realiza conexiunea cu serverul de actualizari!")
             End If
             Dim myDownload As New FileDownloadControl
             Dim Actualizat As Boolean = False
-            If Not IO.Directory.Exists(Path) Then IO.Directory.CreateDirectory(Path)
+            If Not IO.Directory.Exists(dosarUpdate) Then IO.Directory.CreateDirectory(dosarUpdate)
 
             progForm = New Form
             progForm.StartPosition = FormStartPosition.CenterScreen
@@ -22,29 +22,29 @@ Module modAutoUpdate
             myDownload.Dock = DockStyle.Fill
             progForm.Controls.Add(myDownload)
             progForm.Show()
-            myDownload.Download(_setari.VersionsFileFTPLocation, Path & "Versions.xml", "", "")
+            myDownload.Download(_setari.VersionsFileFTPLocation, dosarUpdate & "Versions.xml", "", "")
 
             Dim fVersions As New FileVersions
-            fVersions.ReadXml(Path & "Versions.xml")
+            fVersions.ReadXml(dosarUpdate & "Versions.xml")
 
             If IO.File.Exists(Application.StartupPath & "\Versions.xml") Then
 
                 Dim fVersionsLocal As New FileVersions
                 fVersionsLocal.ReadXml(Application.StartupPath & "\Versions.xml")
 
-                For Each Version As DataRow In fVersionsLocal.Tables("Version").Rows
-                    If Version("Module").ToString <> "" Then
+                For Each versiuneLocala As DataRow In fVersionsLocal.Tables("Version").Rows
+                    If versiuneLocala("Module").ToString <> "" Then
 
-                        For Each V2 As DataRow In fVersions.Tables("Version").Rows
-                            If UCase(V2("Module").ToString) = UCase(Version("Module").ToString) Then
-                                If VersiuneMaiNoua(V2("Version").ToString, Version("Version").ToString) Then
+                        For Each versiuneServer As DataRow In fVersions.Tables("Version").Rows
+                            If UCase(versiuneServer("Module").ToString) = UCase(versiuneLocala("Module").ToString) Then
+                                If VersiuneMaiNoua(versiuneServer("Version").ToString, versiuneLocala("Version").ToString) Then
                                     Try
                                         If CuActualizare Then
-                                            myDownload.Download(V2("FTP_LOCATION").ToString & "/" & V2("Module").ToString, CaleInDosar(Path, V2("Module").ToString), "", "")
+                                            myDownload.Download(versiuneServer("FTP_LOCATION").ToString & "/" & versiuneServer("Module").ToString, CaleInDosar(dosarUpdate, versiuneServer("Module").ToString), "", "")
                                         End If
                                         Actualizat = True
                                     Catch ex As Exception
-                                        Throw New Exception("Eroare de update pentru fisierul " & V2("Module").ToString)
+                                        Throw New Exception("Eroare de update pentru fisierul " & versiuneServer("Module").ToString)
                                     End Try
                                 End If
                                 Exit For
@@ -54,17 +54,17 @@ Module modAutoUpdate
                     End If
                 Next
             Else
-                For Each Version As DataRow In fVersions.Tables("Version").Rows
-                    If Version("Module").ToString <> "" AndAlso Version("FTP_LOCATION").ToString <> "" Then
+                For Each versiuneServer As DataRow In fVersions.Tables("Version").Rows
+                    If versiuneServer("Module").ToString <> "" AndAlso versiuneServer("FTP_LOCATION").ToString <> "" Then
                         Try
                             If CuActualizare Then
-                                myDownload.Download(Version("FTP_LOCATION").ToString & "/" & Version("Module").ToString, CaleInDosar(Path, Version("Module").ToString), "", "")
+                                myDownload.Download(versiuneServer("FTP_LOCATION").ToString & "/" & versiuneServer("Module").ToString, CaleInDosar(dosarUpdate, versiuneServer("Module").ToString), "", "")
                             End If
                             Actualizat = True
                         Catch ex As Exception
                             'la update se ignora fisierele care nu sunt pe ftp
                             If InStr(ex.Message, "(550)") = 0 Then
-                                Throw New Exception("Eroare de update pentru fisierul " & Version("Module").ToString & vbNewLine & ex.Message.ToString)
+                                Throw New Exception("Eroare de update pentru fisierul " & versiuneServer("Module").ToString & vbNewLine & ex.Message.ToString)
                             End If
                         End Try
                     End If
@@ -94,7 +94,7 @@ Module modAutoUpdate
 
                 Dim start As New Diagnostics.ProcessStartInfo
                 start.FileName = Autoupdate
-                start.Arguments = """" & Path.TrimEnd("\"c) & """"
+                start.Arguments = """" & dosarUpdate.TrimEnd("\"c) & """"
                 start.UseShellExecute = True
                 Dim p As Process = System.Diagnostics.Process.Start(start)
                 p.Close()
