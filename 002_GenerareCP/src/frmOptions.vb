@@ -10,53 +10,53 @@ Public Class frmOptions
     Private _autoupdate As String = "1"
     Private _versionsFileFTPLocation As String = ""
     Private Sub frmOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim xmlreader As XmlTextReader = New XmlTextReader(Application.StartupPath & "\config.xml")
+        Dim xtr As XmlTextReader = New XmlTextReader(Application.StartupPath & "\config.xml")
         ' With no resolver, external DTDs and entities referenced by the file are not fetched.
-        xmlreader.XmlResolver = Nothing
+        xtr.XmlResolver = Nothing
         ' tag holds the last recognised element, and the next text node goes to its field. It is
         ' not reset on end tags or unknown elements. A missing element leaves the default, which
         ' is "1" for ShowTips and AutoUpdate and "" otherwise.
         Dim tag As Integer = -1
         Try
-            Do While (xmlreader.Read())
-                Select Case xmlreader.NodeType
+            Do While (xtr.Read())
+                Select Case xtr.NodeType
                     Case XmlNodeType.Element
-                        If xmlreader.Name = "NumeAutorizat" Then
+                        If xtr.Name = "NumeAutorizat" Then
                             tag = 0
-                        ElseIf xmlreader.Name = "SerieAutorizat" Then
+                        ElseIf xtr.Name = "SerieAutorizat" Then
                             tag = 1
-                        ElseIf xmlreader.Name = "NumarLucrare" Then
+                        ElseIf xtr.Name = "NumarLucrare" Then
                             tag = 2
-                        ElseIf xmlreader.Name = "Delimitatori" Then
+                        ElseIf xtr.Name = "Delimitatori" Then
                             tag = 3
-                        ElseIf xmlreader.Name = "ShowTips" Then
+                        ElseIf xtr.Name = "ShowTips" Then
                             tag = 4
-                        ElseIf xmlreader.Name = "VersionsFileFTPLocation" Then
+                        ElseIf xtr.Name = "VersionsFileFTPLocation" Then
                             tag = 5
-                        ElseIf xmlreader.Name = "AutoUpdate" Then
+                        ElseIf xtr.Name = "AutoUpdate" Then
                             tag = 6
                         End If
                     Case XmlNodeType.Text
                         If tag = 0 Then
-                            _numeautorizat = xmlreader.Value
+                            _numeautorizat = xtr.Value
                         ElseIf tag = 1 Then
-                            _serieautorizat = xmlreader.Value
+                            _serieautorizat = xtr.Value
                         ElseIf tag = 2 Then
-                            _numarlucrare = xmlreader.Value
+                            _numarlucrare = xtr.Value
                         ElseIf tag = 3 Then
-                            _delimitatori = xmlreader.Value
+                            _delimitatori = xtr.Value
                         ElseIf tag = 4 Then
-                            _showtips = xmlreader.Value
+                            _showtips = xtr.Value
                         ElseIf tag = 5 Then
-                            _versionsFileFTPLocation = xmlreader.Value
+                            _versionsFileFTPLocation = xtr.Value
                         ElseIf tag = 6 Then
-                            _autoupdate = xmlreader.Value
+                            _autoupdate = xtr.Value
                         End If
                 End Select
             Loop
         Finally
-            If Not (xmlreader Is Nothing) Then
-                xmlreader.Close()
+            If Not (xtr Is Nothing) Then
+                xtr.Close()
             End If
         End Try
 
@@ -70,39 +70,39 @@ Public Class frmOptions
         ' Delimitatori is stored as comma-separated ASCII codes, and a multi-character delimiter
         ' joins its codes with "&". For example "9,59,32&45" lists '{Tab}', ';' and ' -'. Each
         ' piece goes through Chr, so every piece must be numeric.
-        Dim da() As String = Split(delimitatori, ",", , CompareMethod.Binary)
+        Dim coduri() As String = Split(delimitatori, ",", , CompareMethod.Binary)
         lstDelimiters.Items.Clear()
 
-        Dim temp As String
-        For i As Integer = 0 To da.Length - 1
-            If da(i) = "" Then Continue For
+        Dim afisat As String
+        For i As Integer = 0 To coduri.Length - 1
+            If coduri(i) = "" Then Continue For
             ' Each entry is wrapped in single quotes so spaces stay visible. SaveOptions strips
             ' exactly the first and last character.
-            temp = "'"
-            If Split(da(i), "&").Length > 1 Then
-                For j As Integer = 0 To Split(da(i), "&").Length - 1
-                    temp += Chr(Split(da(i), "&")(j))
+            afisat = "'"
+            If Split(coduri(i), "&").Length > 1 Then
+                For j As Integer = 0 To Split(coduri(i), "&").Length - 1
+                    afisat += Chr(Split(coduri(i), "&")(j))
                 Next
-                temp += "'"
+                afisat += "'"
             Else
                 ' Code 9 is shown as the {Tab} placeholder because a real tab is invisible in the
                 ' list. SaveOptions compares with UCase, so this "{Tab}" and the "{TAB}" from
                 ' cmdAdd both save back as 9.
-                If da(i) = "9" Then
-                    temp += "{Tab}" & "'"
+                If coduri(i) = "9" Then
+                    afisat += "{Tab}" & "'"
                 Else
-                    temp += Chr(da(i)) & "'"
+                    afisat += Chr(coduri(i)) & "'"
                 End If
             End If
-            lstDelimiters.Items.Add(temp)
+            lstDelimiters.Items.Add(afisat)
         Next
     End Sub
     Public Sub SaveOptions()
         Dim _docnew As XmlDocument = New XmlDocument()
         Dim xmlnode As XmlElement
-        Dim DelimitatoriSiruluString As String
+        Dim strDelimitatori As String
         Dim DelimitatoriSirulSplit() As String
-        Dim asciicode As String
+        Dim delimitator As String
 
         Dim xmldeclaration As XmlDeclaration
         xmldeclaration = _docnew.CreateXmlDeclaration("1.0", "UTF-8", "yes")
@@ -132,46 +132,46 @@ Public Class frmOptions
 
 
         xmlnode = _docnew.CreateElement("Delimitatori")
-        DelimitatoriSiruluString = ""
+        strDelimitatori = ""
         For i As Integer = 0 To lstDelimiters.Items.Count - 1
             ' This removes the quotes added for display. For example "';'" becomes ";" and "' -'"
             ' becomes " -".
-            asciicode = Strings.Left(lstDelimiters.Items(i), lstDelimiters.Items(i).ToString.Length - 1)
-            asciicode = Strings.Right(asciicode, asciicode.Length - 1)
+            delimitator = Strings.Left(lstDelimiters.Items(i), lstDelimiters.Items(i).ToString.Length - 1)
+            delimitator = Strings.Right(delimitator, delimitator.Length - 1)
             ' Several characters are written as their Asc codes joined by "&". A single character
             ' is written as one code, which mirrors the format PopulateDelimitatori reads.
-            If Len(asciicode) > 1 Then
-                If UCase(asciicode) = "{TAB}" Then
-                    DelimitatoriSiruluString = DelimitatoriSiruluString & 9
+            If Len(delimitator) > 1 Then
+                If UCase(delimitator) = "{TAB}" Then
+                    strDelimitatori = strDelimitatori & 9
                 Else
-                    For j As Integer = 0 To asciicode.Length - 1
-                        DelimitatoriSiruluString = DelimitatoriSiruluString & Asc(asciicode(j))
-                        If Not j = asciicode.Length - 1 Then
-                            DelimitatoriSiruluString = DelimitatoriSiruluString & "&"
+                    For j As Integer = 0 To delimitator.Length - 1
+                        strDelimitatori = strDelimitatori & Asc(delimitator(j))
+                        If Not j = delimitator.Length - 1 Then
+                            strDelimitatori = strDelimitatori & "&"
                         End If
                     Next
                 End If
             Else
-                DelimitatoriSiruluString = DelimitatoriSiruluString & Asc(asciicode)
+                strDelimitatori = strDelimitatori & Asc(delimitator)
             End If
 
             ' The comma goes only between entries, so no trailing separator is written.
             If Not i = lstDelimiters.Items.Count - 1 Then
-                DelimitatoriSiruluString = DelimitatoriSiruluString & ","
+                strDelimitatori = strDelimitatori & ","
             End If
         Next
         ReDim DelimitatoriSirulSplit(lstDelimiters.Items.Count - 1)
         For i As Integer = 0 To lstDelimiters.Items.Count - 1
-            asciicode = Strings.Left(lstDelimiters.Items(i), lstDelimiters.Items(i).ToString.Length - 1)
-            asciicode = Strings.Right(asciicode, asciicode.Length - 1)
-            If UCase(asciicode) = "{TAB}" Then
+            delimitator = Strings.Left(lstDelimiters.Items(i), lstDelimiters.Items(i).ToString.Length - 1)
+            delimitator = Strings.Right(delimitator, delimitator.Length - 1)
+            If UCase(delimitator) = "{TAB}" Then
                 DelimitatoriSirulSplit(i) = Chr(9)
             Else
-                DelimitatoriSirulSplit(i) = asciicode
+                DelimitatoriSirulSplit(i) = delimitator
             End If
         Next
 
-        xmlnode.InnerText = DelimitatoriSiruluString
+        xmlnode.InnerText = strDelimitatori
         root.AppendChild(xmlnode)
 
         xmlnode = _docnew.CreateElement("ShowTips")
