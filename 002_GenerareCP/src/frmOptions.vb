@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Xml
 Public Class frmOptions
-    Private _doc As XmlDocument = New XmlDocument()
     Private _numeautorizat As String = ""
     Private _serieautorizat As String = ""
     Private _numarlucrare As String = ""
@@ -101,7 +100,6 @@ Public Class frmOptions
         Dim _docnew As XmlDocument = New XmlDocument()
         Dim xmlnode As XmlElement
         Dim strDelimitatori As String
-        Dim DelimitatoriSirulSplit() As String
         Dim delimitator As String
 
         Dim xmldeclaration As XmlDeclaration
@@ -158,16 +156,6 @@ Public Class frmOptions
             ' The comma goes only between entries, so no trailing separator is written.
             If Not i = lstDelimiters.Items.Count - 1 Then
                 strDelimitatori = strDelimitatori & ","
-            End If
-        Next
-        ReDim DelimitatoriSirulSplit(lstDelimiters.Items.Count - 1)
-        For i As Integer = 0 To lstDelimiters.Items.Count - 1
-            delimitator = Strings.Left(lstDelimiters.Items(i), lstDelimiters.Items(i).ToString.Length - 1)
-            delimitator = Strings.Right(delimitator, delimitator.Length - 1)
-            If UCase(delimitator) = "{TAB}" Then
-                DelimitatoriSirulSplit(i) = Chr(9)
-            Else
-                DelimitatoriSirulSplit(i) = delimitator
             End If
         Next
 
