@@ -197,12 +197,12 @@ Public Class frmOptions
         If Not txtDelimiter.Text = "" Then
             ' Duplicates are matched on the quoted text exactly as it appears in the list, and a
             ' tab is matched against its placeholder.
-            If lstDelimiters.Items.IndexOf("'" & txtDelimiter.Text & "'") >= 0 OrElse (txtDelimiter.Text = Chr(9) AndAlso (lstDelimiters.Items.IndexOf("'{TAB}'") >= 0 OrElse lstDelimiters.Items.IndexOf("'{Tab}'") >= 0)) Then
+            If lstDelimiters.Items.IndexOf("'" & txtDelimiter.Text & "'") >= 0 OrElse (txtDelimiter.Text = vbTab AndAlso (lstDelimiters.Items.IndexOf("'{TAB}'") >= 0 OrElse lstDelimiters.Items.IndexOf("'{Tab}'") >= 0)) Then
                 MsgBox("Delimitatorul exita in lista!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Setari delimitatori")
             Else
                 ' A tab typed into the box, which AcceptsTab allows, is stored as the {TAB}
                 ' placeholder.
-                If txtDelimiter.Text = Chr(9) Then
+                If txtDelimiter.Text = vbTab Then
                     lstDelimiters.Items.Add("'" & "{TAB}" & "'")
                 Else
                     lstDelimiters.Items.Add("'" & txtDelimiter.Text & "'")
