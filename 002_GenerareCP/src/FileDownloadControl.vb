@@ -7,7 +7,7 @@ Public Class FileDownloadControl
     ''' Bytes read since the last timer tick; each tick shows it and resets it to zero, e.g. 250,000
     ''' bytes read in 1000 ms show as 250.00 KB/sec.
     ''' </summary>
-    Private Downloaded As Double
+    Private _bytesSinceTick As Double
 
     Public Sub Download(ByVal SourceURL As String, _
                                ByVal DestinationFileName As String, _
@@ -52,10 +52,10 @@ Public Class FileDownloadControl
                 req.Credentials = New NetworkCredential(FTPUserName, FTPPassword)
             End If
 
-            Dim resp1 As WebResponse = req.GetResponse()
+            Dim resp As WebResponse = req.GetResponse()
 
             ToolStripProgressBar1.Value = 0
-            ToolStripProgressBar1.Maximum = CInt(Math.Min(Math.Abs(resp1.ContentLength), CLng(Integer.MaxValue)))
+            ToolStripProgressBar1.Maximum = CInt(Math.Min(Math.Abs(resp.ContentLength), CLng(Integer.MaxValue)))
 
             DownloadSpeedTimer.Enabled = True
 
@@ -64,7 +64,7 @@ Public Class FileDownloadControl
 
             Do
                 numBytesRead = inStream.Read(buff, 0, 1000)
-                Downloaded += numBytesRead
+                _bytesSinceTick += numBytesRead
 
                 ' Shows the progress before this chunk is added.
                 DownloadProgressLabel.Text = Format(CDbl(ToolStripProgressBar1.Value / 1024.0#), "#,###,###,###0.00") & " KB / " & _
@@ -93,7 +93,7 @@ Public Class FileDownloadControl
             ToolStripProgressBar1.Value = ToolStripProgressBar1.Maximum
 
             KbSecToolStripStatusLabel.Text = "0 KB/s"
-            Downloaded = 0
+            _bytesSinceTick = 0
             DownloadSpeedTimer.Enabled = False
 
             Try
@@ -120,7 +120,7 @@ Public Class FileDownloadControl
     End Function
 
     Private Sub DownloadSpeedTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadSpeedTimer.Tick
-        KbSecToolStripStatusLabel.Text = Format(CDbl(Downloaded / 1000.0#), "#,###,###,###0.00") & " KB/sec"
-        Downloaded = 0
+        KbSecToolStripStatusLabel.Text = Format(CDbl(_bytesSinceTick / 1000.0#), "#,###,###,###0.00") & " KB/sec"
+        _bytesSinceTick = 0
     End Sub
 End Class
