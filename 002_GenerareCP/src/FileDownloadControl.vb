@@ -67,8 +67,8 @@ Public Class FileDownloadControl
                 _bytesSinceTick += numBytesRead
 
                 ' Shows the progress before this chunk is added.
-                DownloadProgressLabel.Text = Format(CDbl(ToolStripProgressBar1.Value / 1024.0#), "#,###,###,###0.00") & " KB / " & _
-                Format(CDbl(ToolStripProgressBar1.Maximum / 1024.0#), "#,###,###,###0.00") & " KB"
+                DownloadProgressLabel.Text = Format(ToolStripProgressBar1.Value / 1024.0#, "#,###,###,###0.00") & " KB / " & _
+                Format(ToolStripProgressBar1.Maximum / 1024.0#, "#,###,###,###0.00") & " KB"
 
 
                 Application.DoEvents()
@@ -120,7 +120,7 @@ Public Class FileDownloadControl
     End Function
 
     Private Sub DownloadSpeedTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadSpeedTimer.Tick
-        KbSecToolStripStatusLabel.Text = Format(CDbl(_bytesSinceTick / 1000.0#), "#,###,###,###0.00") & " KB/sec"
+        KbSecToolStripStatusLabel.Text = Format(_bytesSinceTick / 1000.0#, "#,###,###,###0.00") & " KB/sec"
         _bytesSinceTick = 0
     End Sub
 End Class
