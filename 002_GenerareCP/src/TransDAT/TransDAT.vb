@@ -7,131 +7,131 @@ Public Class Transform
 
     Public Shared Function ETRS89toST70(ByVal lat As Double, ByVal lon As Double, ByRef x70 As Double, ByRef y70 As Double) As String
 
-        Dim tmpStr As String = ""
+        Dim rezultat As String = ""
 
         Try
             Dim phi As Double = lat
             Dim la As Double = lon
             Dim conv As ETRS89Stereo7030HMN = New ETRS89Stereo7030HMN()
             ' Height is passed as 0.0, and the last argument selects the grid, 70 or 30.
-            Dim success As Integer = conv.doCompTrans(phi, la, 0.0, 70)
-            If success = 0 Then
+            Dim status As Integer = conv.doCompTrans(phi, la, 0.0, 70)
+            If status = 0 Then
 
                 ' In Stereo 70, x is North and y is East.
                 x70 = conv.getNorth
                 y70 = conv.getEast
 
-                tmpStr = "Done"
+                rezultat = "Done"
 
             Else
 
-                tmpStr = "Input Data Errors!"
+                rezultat = "Input Data Errors!"
 
             End If
 
-            Return tmpStr
+            Return rezultat
 
         Catch ex As Exception
-            tmpStr = ex.Message
+            rezultat = ex.Message
         End Try
 
-        Return tmpStr
+        Return rezultat
     End Function
 
     Public Shared Function ST70toETRS89(ByVal x70 As Double, ByVal y70 As Double, ByRef lat As Double, ByRef lon As Double) As String
 
-        Dim tmpStr As String = ""
+        Dim rezultat As String = ""
 
         Try
             Dim la As Double
             Dim phi As Double
             Dim conv As Stereo7030HMNETRS89 = New Stereo7030HMNETRS89()
             ' The inverse converter takes East first, so y70 goes before x70.
-            Dim success As Integer = conv.doCompTrans(y70, x70, 0.0, 70)
-            If success = 0 Then
+            Dim status As Integer = conv.doCompTrans(y70, x70, 0.0, 70)
+            If status = 0 Then
 
                 phi = conv.getphi
                 la = conv.getla
                 lat = phi
                 lon = la
-                tmpStr = "Done"
+                rezultat = "Done"
             Else
 
-                tmpStr = "Input Data Errors!"
+                rezultat = "Input Data Errors!"
 
             End If
 
-            Return tmpStr
+            Return rezultat
 
         Catch ex As Exception
-            tmpStr = ex.Message
+            rezultat = ex.Message
         End Try
 
-        Return tmpStr
+        Return rezultat
     End Function
 
     Public Shared Function ETRS89toST30(ByVal lat As Double, ByVal lon As Double, ByRef x30 As Double, ByRef y30 As Double) As String
 
-        Dim tmpStr As String = ""
+        Dim rezultat As String = ""
 
         Try
             Dim phi As Double = lat
             Dim la As Double = lon
             Dim conv As ETRS89Stereo7030HMN = New ETRS89Stereo7030HMN()
-            Dim success As Integer = conv.doCompTrans(phi, la, 0.0, 30)
-            If success = 0 Then
+            Dim status As Integer = conv.doCompTrans(phi, la, 0.0, 30)
+            If status = 0 Then
 
                 ' In Stereo 30, x is East and y is North, the reverse of Stereo 70. Swapping these
                 ' breaks the round trip through ST30toETRS89.
                 x30 = conv.getEast
                 y30 = conv.getNorth
 
-                tmpStr = "Done"
+                rezultat = "Done"
             Else
 
-                tmpStr = "Input Data Errors!"
+                rezultat = "Input Data Errors!"
 
             End If
 
-            Return tmpStr
+            Return rezultat
 
         Catch ex As Exception
-            tmpStr = ex.Message
+            rezultat = ex.Message
         End Try
 
-        Return tmpStr
+        Return rezultat
     End Function
 
     Public Shared Function ST30toETRS89(ByVal x30 As Double, ByVal y30 As Double, ByRef lat As Double, ByRef lon As Double) As String
 
-        Dim tmpStr As String = ""
+        Dim rezultat As String = ""
         Try
             Dim la As Double
             Dim phi As Double
             Dim conv As Stereo7030HMNETRS89 = New Stereo7030HMNETRS89()
             ' x30 is East, so it goes first unchanged.
-            Dim success As Integer = conv.doCompTrans(x30, y30, 0.0, 30)
-            If success = 0 Then
+            Dim status As Integer = conv.doCompTrans(x30, y30, 0.0, 30)
+            If status = 0 Then
                 phi = conv.getphi
                 la = conv.getla
                 lat = phi
                 lon = la
 
-                tmpStr = "Done"
+                rezultat = "Done"
 
             Else
 
-                tmpStr = "Input Data Errors!"
+                rezultat = "Input Data Errors!"
 
             End If
 
-            Return tmpStr
+            Return rezultat
 
         Catch ex As Exception
-            tmpStr = ex.Message
+            rezultat = ex.Message
         End Try
 
-        Return tmpStr
+        Return rezultat
     End Function
 
     ''' <summary>
@@ -142,8 +142,8 @@ Public Class Transform
         Try
             Dim la As Double = 0.0
             Dim phi As Double = 0.0
-            Dim str As String = ST30toETRS89(x30, y30, phi, la)
-            If (str = "Done") Then
+            Dim rezultat As String = ST30toETRS89(x30, y30, phi, la)
+            If (rezultat = "Done") Then
                 Dim degDDMMSS As deg_ddmmss
                 degDDMMSS = New deg_ddmmss()
                 degDDMMSS.degToDMS(la)
@@ -152,7 +152,7 @@ Public Class Transform
                 Return ETRS89toST70(phi, la, x70, y70)
             End If
 
-            Return str
+            Return rezultat
         Catch ex As Exception
             Return ex.Message
 
@@ -163,13 +163,13 @@ Public Class Transform
         Try
             Dim phi As Double = 0.0
             Dim la As Double = 0.0
-            Dim str As String = ST70toETRS89(x70, y70, phi, la)
-            If (str = "Done") Then
+            Dim rezultat As String = ST70toETRS89(x70, y70, phi, la)
+            If (rezultat = "Done") Then
 
                 Return ETRS89toST30(phi, la, x30, y30)
             End If
 
-            Return str
+            Return rezultat
         Catch ex As Exception
             Return ex.Message
 
