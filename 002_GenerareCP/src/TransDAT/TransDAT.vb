@@ -10,11 +10,9 @@ Public Class Transform
         Dim rezultat As String = ""
 
         Try
-            Dim phi As Double = lat
-            Dim la As Double = lon
             Dim conv As ETRS89Stereo7030HMN = New ETRS89Stereo7030HMN()
             ' Height is passed as 0.0, and the last argument selects the grid, 70 or 30.
-            Dim status As Integer = conv.doCompTrans(phi, la, 0.0, 70)
+            Dim status As Integer = conv.doCompTrans(lat, lon, 0.0, 70)
             If status = 0 Then
 
                 ' In Stereo 70, x is North and y is East.
@@ -43,17 +41,13 @@ Public Class Transform
         Dim rezultat As String = ""
 
         Try
-            Dim la As Double
-            Dim phi As Double
             Dim conv As Stereo7030HMNETRS89 = New Stereo7030HMNETRS89()
             ' The inverse converter takes East first, so y70 goes before x70.
             Dim status As Integer = conv.doCompTrans(y70, x70, 0.0, 70)
             If status = 0 Then
 
-                phi = conv.getphi
-                la = conv.getla
-                lat = phi
-                lon = la
+                lat = conv.getphi
+                lon = conv.getla
                 rezultat = "Done"
             Else
 
@@ -75,10 +69,8 @@ Public Class Transform
         Dim rezultat As String = ""
 
         Try
-            Dim phi As Double = lat
-            Dim la As Double = lon
             Dim conv As ETRS89Stereo7030HMN = New ETRS89Stereo7030HMN()
-            Dim status As Integer = conv.doCompTrans(phi, la, 0.0, 30)
+            Dim status As Integer = conv.doCompTrans(lat, lon, 0.0, 30)
             If status = 0 Then
 
                 ' In Stereo 30, x is East and y is North, the reverse of Stereo 70. Swapping these
@@ -106,16 +98,12 @@ Public Class Transform
 
         Dim rezultat As String = ""
         Try
-            Dim la As Double
-            Dim phi As Double
             Dim conv As Stereo7030HMNETRS89 = New Stereo7030HMNETRS89()
             ' x30 is East, so it goes first unchanged.
             Dim status As Integer = conv.doCompTrans(x30, y30, 0.0, 30)
             If status = 0 Then
-                phi = conv.getphi
-                la = conv.getla
-                lat = phi
-                lon = la
+                lat = conv.getphi
+                lon = conv.getla
 
                 rezultat = "Done"
 
