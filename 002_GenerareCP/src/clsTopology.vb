@@ -55,12 +55,12 @@ Public Class clsTopology
         ' Repeats the first point at the end because a LinearRing must end where it starts.
         geomList.Add(New NetTopologySuite.Geometries.CoordinateZ(Math.Round(CType(rows(0), CPXML.PointsRow).X, 3), Math.Round(CType(rows(0), CPXML.PointsRow).Y, 3), 0.0))
 
-        Dim LinearRingX As New NetTopologySuite.Geometries.LinearRing(geomList.ToCoordinateArray)
-        Dim polygonx As New NetTopologySuite.Geometries.Polygon(LinearRingX)
-        Dim simplifier As NetTopologySuite.Simplify.DouglasPeuckerSimplifier = New NetTopologySuite.Simplify.DouglasPeuckerSimplifier(polygonx)
+        Dim ring As New NetTopologySuite.Geometries.LinearRing(geomList.ToCoordinateArray)
+        Dim polygon As New NetTopologySuite.Geometries.Polygon(ring)
+        Dim simplifier As NetTopologySuite.Simplify.DouglasPeuckerSimplifier = New NetTopologySuite.Simplify.DouglasPeuckerSimplifier(polygon)
         simplifier.DistanceTolerance = 0
         Dim newGeom As NetTopologySuite.Geometries.Geometry = simplifier.GetResultGeometry()
-        Return polygonx
+        Return polygon
     End Function
 
     ''' <summary>Verifica daca un poligon a intrat in autointersectie dupa simplificare </summary>
@@ -102,7 +102,7 @@ Public Class clsTopology
             ' it, so the whole child area is reported as outside.
             If result.Area = 0 Then
                 Dim pgdi As New PolygonGDI
-                Dim pointgdi1 As PointGDI
+                Dim punct As PointGDI
                 ' Marker point ids are numbered from 100 upward.
                 Dim i As Integer = 100
                 pgdi.Name = ""
@@ -111,8 +111,8 @@ Public Class clsTopology
                 pgdi.LineWidth = 3
                 pgdi.PointDiameter = 5
                 For Each coord As NetTopologySuite.Geometries.Coordinate In poly.Coordinates
-                    pointgdi1 = New PointGDI(i, Math.Round(coord.X, 3), Math.Round(coord.Y, 3))
-                    pgdi.Points.Add(pointgdi1)
+                    punct = New PointGDI(i, Math.Round(coord.X, 3), Math.Round(coord.Y, 3))
+                    pgdi.Points.Add(punct)
                     i = i + 1
                 Next
                 Dim e As New ErrorGDI
@@ -139,16 +139,16 @@ Public Class clsTopology
             ' Overlaps of 1 square unit or less are ignored, so a sliver of 0.8 gives no error.
             If poly.Area > 1 Then
                 Dim pgdi As New PolygonGDI
-                Dim pointgdi1 As PointGDI
+                Dim punct As PointGDI
                 Dim i As Integer = 100
                 pgdi.Name = ""
                 pgdi.PointColor = Brushes.Red
                 pgdi.LineColor = Color.Red
                 pgdi.LineWidth = 3
                 pgdi.PointDiameter = 5
-                For Each geom As NetTopologySuite.Geometries.Coordinate In result.Coordinates
-                    pointgdi1 = New PointGDI(i, Math.Round(geom.X, 3), Math.Round(geom.Y, 3))
-                    pgdi.Points.Add(pointgdi1)
+                For Each coord As NetTopologySuite.Geometries.Coordinate In result.Coordinates
+                    punct = New PointGDI(i, Math.Round(coord.X, 3), Math.Round(coord.Y, 3))
+                    pgdi.Points.Add(punct)
                     i = i + 1
                 Next
                 Dim e As New ErrorGDI
