@@ -4,18 +4,14 @@ Imports System.Data.OleDb
 
 Public Class clsTopology 
     Private Shared Function CheckDifferencePolygonsNTS(ByVal p1 As NetTopologySuite.Geometries.Polygon, ByVal p2 As NetTopologySuite.Geometries.Polygon) As NetTopologySuite.Geometries.Geometry
-        Dim resultgeom As NetTopologySuite.Geometries.Geometry
         ' Returns the part of p1 not covered by p2, so the argument order matters.
-        resultgeom = NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, NetTopologySuite.Operation.Overlay.SpatialFunction.Difference)
-        Return resultgeom
+        Return NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, NetTopologySuite.Operation.Overlay.SpatialFunction.Difference)
     End Function
 
     Private Shared Function CheckIntersectPolygonsNTS(ByVal p1 As NetTopologySuite.Geometries.Polygon, ByVal p2 As NetTopologySuite.Geometries.Polygon) As NetTopologySuite.Geometries.Geometry
-        Dim resultgeom As NetTopologySuite.Geometries.Geometry
         ' The result may be a single polygon, a multi-part geometry or an empty collection, so
         ' callers test its type before using it.
-        resultgeom = NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, NetTopologySuite.Operation.Overlay.SpatialFunction.Intersection)
-        Return resultgeom
+        Return NetTopologySuite.Operation.Overlay.OverlayOp.Overlay(p1, p2, NetTopologySuite.Operation.Overlay.SpatialFunction.Intersection)
     End Function
 
     ''' <summary> Verifica auto intersectia unui poligon.</summary>
@@ -59,7 +55,7 @@ Public Class clsTopology
         Dim polygon As New NetTopologySuite.Geometries.Polygon(ring)
         Dim simplifier As NetTopologySuite.Simplify.DouglasPeuckerSimplifier = New NetTopologySuite.Simplify.DouglasPeuckerSimplifier(polygon)
         simplifier.DistanceTolerance = 0
-        Dim newGeom As NetTopologySuite.Geometries.Geometry = simplifier.GetResultGeometry()
+        simplifier.GetResultGeometry()
         Return polygon
     End Function
 
