@@ -109,7 +109,6 @@ Public Class PointGDI
     End Property
     Public Function Focused(ByVal p As PointF, ByVal transform As MapControl.Transform, ByVal PointDiameter As Single, ByVal topleft As PointF, ByVal bottomright As PointF) As Boolean
         Dim gp As New GraphicsPath()
-        Dim pen = New Pen(Color.Black, 0.1F)
         Dim ps As PointF = transform.TransformToScreen(New PointF(Me.X, Me.Y), topleft, bottomright)
         ' The hit area is a circle of PointDiameter screen pixels centered on the point. The
         ' cursor p is in world coordinates and is converted below.
@@ -310,11 +309,9 @@ Public Class LabelGDI
 
     Public Function Focused(ByVal p As PointF, ByVal transform As MapControl.Transform, ByVal topleft As PointF, ByVal bottomright As PointF) As Boolean
         Dim gp As New GraphicsPath()
-        Dim pen = New Pen(Color.Black, 0.1F)
         Dim ps As PointF = transform.TransformToScreen(New PointF(Me.X, Me.Y), topleft, bottomright)
-        Dim stringSize As New SizeF
 
-        stringSize = transform.Graphics.MeasureString(Me.Value, New Font(Me.FontStyle.FontFamily, Me.FontStyle.Size, Me.FontStyle.Style), New PointF(ps.X, ps.Y), New StringFormat(StringFormatFlags.NoWrap))
+        Dim stringSize As SizeF = transform.Graphics.MeasureString(Me.Value, New Font(Me.FontStyle.FontFamily, Me.FontStyle.Size, Me.FontStyle.Style), New PointF(ps.X, ps.Y), New StringFormat(StringFormatFlags.NoWrap))
         gp.StartFigure()
         gp.FillMode = FillMode.Alternate
         ' The box is centered on the anchor to match the centered StringFormat in DrawRotatedText.
@@ -339,8 +336,6 @@ Public Class LabelGDI
     End Function
     Public Sub Draw(ByVal transform As MapControl.Transform, ByVal focused As Boolean, ByVal p As PointF, ByVal g As Graphics, ByVal bottomright As PointF, ByVal topleft As PointF)
 
-        Dim _drawaslayer As Boolean = Not focused
-
         Dim p1 As PointF = transform.TransformToScreen(New PointF(Me.X, Me.Y), topleft, bottomright)
         ' Rotation is a Double and is narrowed to Single for the angle.
         DrawRotatedText(g, Me.Value, Me.Rotation, p1.X, p1.Y)
@@ -348,30 +343,26 @@ Public Class LabelGDI
     End Sub
     Private Sub DrawRotatedText(ByVal gr As Graphics, ByVal txt As String, ByVal angle As Single, ByVal cx As Double, ByVal cy As Double)
         Dim sf As New StringFormat
-        Dim cX2 As Double
-        Dim cY2 As Double
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
         Dim gp As GraphicsPath
         Dim m As Matrix
 
         gp = New GraphicsPath(FillMode.Alternate)
-        cX2 = cx
-        cY2 = cy
         ' Centered formatting puts the text center on (cx, cy), so the rotation below turns the
         ' label about its own center.
         If Not Me._isfocused Then
-            gp.AddString(txt.ToString(), _fontstyle.FontFamily, _fontstyle.Style, _fontstyle.Size, New PointF(cX2, cY2), sf)
+            gp.AddString(txt, _fontstyle.FontFamily, _fontstyle.Style, _fontstyle.Size, New PointF(cx, cy), sf)
         Else
             ' A focused label is drawn one size unit larger.
-            gp.AddString(txt.ToString(), _fontstyle.FontFamily, _fontstyle.Style, _fontstyle.Size + 1, New PointF(cX2, cY2), sf)
+            gp.AddString(txt, _fontstyle.FontFamily, _fontstyle.Style, _fontstyle.Size + 1, New PointF(cx, cy), sf)
 
         End If
 
 
         m = New Matrix
         ' The angle is in degrees, about the same anchor used by Focused for its hit box.
-        m.RotateAt(angle, New PointF(cX2, cY2))
+        m.RotateAt(angle, New PointF(cx, cy))
         gp.Transform(m)
 
         If Not _isfocused Then
@@ -581,7 +572,6 @@ Public Class ErrorGDI
 
     Public Function Focused(ByVal p As PointF, ByVal transform As MapControl.Transform, ByVal topleft As PointF, ByVal bottomright As PointF) As Boolean
         Dim gp As New GraphicsPath()
-        Dim pen = New Pen(Color.Black, 0.1F)
         If _Symbol <> ErrorSymbol.Polygon Then
             Dim ps As PointF = transform.TransformToScreen(New PointF(Me.X, Me.Y), topleft, bottomright)
             ' Every symbol except Polygon is hit-tested as a circle of SymbolSize pixels around
@@ -621,13 +611,13 @@ Public Class ErrorGDI
 
             ' Alpha 100 of 255 makes the fill translucent. This brush is used only for the Polygon
             ' symbol.
-            ErrorBrushSolid = New SolidBrush(Color.FromArgb(CInt(100), Color.Orange))
+            ErrorBrushSolid = New SolidBrush(Color.FromArgb(100, Color.Orange))
             _drawaserrorselected = True
         Else
 
             ErrorPen = New Pen(Color.Red, 2)
             ErrorBrush = New HatchBrush(HatchStyle.SolidDiamond, Color.Red, Color.Transparent)
-            ErrorBrushSolid = New SolidBrush(Color.FromArgb(CInt(100), Color.Pink))
+            ErrorBrushSolid = New SolidBrush(Color.FromArgb(100, Color.Pink))
         End If
 
 
@@ -658,8 +648,7 @@ Public Class ErrorGDI
 
         If _drawaserrorselected Then
             Dim s As String = "Eroare: " + Value
-            Dim stringSize As New SizeF
-            stringSize = g.MeasureString(s, New Font("Arial", 9, System.Drawing.FontStyle.Bold), p, New StringFormat())
+            Dim stringSize As SizeF = g.MeasureString(s, New Font("Arial", 9, System.Drawing.FontStyle.Bold), p, New StringFormat())
             ' The tip's right edge sits 3 pixels left of the cursor and its top is at cursor
             ' height, both shifted back by the pan. For example, p (400, 300), pan (50, 20) and
             ' text width 120 give left 227 and top 280.
