@@ -13,7 +13,6 @@ Public Class OldCP
     Private _Points() As PointStructure
     Private _filename As String
 
-    Private conv_cpxml As New CPXML()
     Public Property Filestruct() As FileStructure
         Get
             Return _filestruct
