@@ -29,8 +29,7 @@ Public Class SalvareTemporara
     End Sub
 
     Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
-        Dim serializable As New CPXML()
-        cpfFisier = CType(info.GetValue("date", serializable.GetType), CPXML)
+        cpfFisier = CType(info.GetValue("date", GetType(CPXML)), CPXML)
     End Sub
 #End Region
 End Class
