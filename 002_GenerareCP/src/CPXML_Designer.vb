@@ -516,14 +516,14 @@ Partial Public Class CPXML
                 ' A building with a null LEGALAREA, or a parcel with no recorded building area,
                 ' leaves the parcel's building area unchanged when other buildings remain on it.
                 If Not e.Row.IsLEGALAREANull AndAlso Not _cpfile.Land.FindByLANDID(e.Row.LANDID).IsBUILDINGLEGALAREANull Then
-                    Dim v As Double = _cpfile.Land.FindByLANDID(e.Row.LANDID).BUILDINGLEGALAREA
+                    Dim suprafataConstruita As Double = _cpfile.Land.FindByLANDID(e.Row.LANDID).BUILDINGLEGALAREA
                     ' If the parcel's recorded total equals this building's own area, no other
                     ' building contributed to it, and the total is cleared. For example, a total
                     ' of 120.5 and a LEGALAREA of 120.5 clears it.
-                    If v = e.Row.LEGALAREA Then
+                    If suprafataConstruita = e.Row.LEGALAREA Then
                         _cpfile.Land.FindByLANDID(e.Row.LANDID).SetBUILDINGLEGALAREANull()
                     Else
-                        _cpfile.Land.FindByLANDID(e.Row.LANDID).BUILDINGLEGALAREA = v - e.Row.LEGALAREA
+                        _cpfile.Land.FindByLANDID(e.Row.LANDID).BUILDINGLEGALAREA = suprafataConstruita - e.Row.LEGALAREA
                     End If
                 End If
             End If
