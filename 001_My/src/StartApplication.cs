@@ -27,10 +27,10 @@ internal sealed class StartApplication
 				try
 				{
 					FileInfo[] files = directoryInfo.GetFiles("*.*");
-					int num = default;
-					while (num < files.Length)
+					int i = 0;
+					while (i < files.Length)
 					{
-						FileInfo fileInfo = files[num];
+						FileInfo fileInfo = files[i];
 						if (fileInfo.FullName.ToUpper().Contains("VERSIONS.XML") | fileInfo.FullName.ToUpper().Contains(".EXE"))
 						{
 							File.Copy(fileInfo.FullName, Application.StartupPath + "\\" + fileInfo.Name, true);
@@ -40,7 +40,7 @@ internal sealed class StartApplication
 							File.Copy(fileInfo.FullName, Application.StartupPath + "\\Data\\" + fileInfo.Name, true);
 						}
 						File.Delete(fileInfo.FullName);
-						num++;
+						i++;
 					}
 					Interaction.MsgBox("Aplicatia Generare CP a fost actualizata cu succes\r\nsi va fi repornita automat!");
 					RestartGenerareCP();
@@ -49,8 +49,7 @@ internal sealed class StartApplication
 				catch (Exception ex)
 				{
 					ProjectData.SetProjectError(ex);
-					Exception ex2 = ex;
-					Interaction.MsgBox(ex2.Message);
+					Interaction.MsgBox(ex.Message);
 					ProjectData.ClearProjectError();
 				}
 			}
@@ -59,9 +58,8 @@ internal sealed class StartApplication
 
 	private static void KillGenerareCp()
 	{
-		Process[] processesByName = Process.GetProcessesByName("Generare CP");
-		Process[] array = processesByName;
-		foreach (Process process in array)
+		Process[] processes = Process.GetProcessesByName("Generare CP");
+		foreach (Process process in processes)
 		{
 			process.Kill();
 			process.WaitForExit();
