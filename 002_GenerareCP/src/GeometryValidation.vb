@@ -52,16 +52,16 @@ Public Class GeometryValidation
     End Function
 
     ''' <summary>
-    ''' numnull is only ever set, never cleared, so callers must pass False. For a vertical line,
+    ''' isVertical is only ever set, never cleared, so callers must pass False. For a vertical line,
     ''' slope and intercept are left unchanged. Example: (0,0)-(2,4) gives slope 2, intercept 0.
     ''' </summary>
-    Private Sub GetEquation(ByVal line As Line, ByRef slope As Double, ByRef intercept As Double, ByRef numnull As Boolean)
+    Private Sub GetEquation(ByVal line As Line, ByRef slope As Double, ByRef intercept As Double, ByRef isVertical As Boolean)
         If line.StartPoint.X <> line.EndPoint.X Then
             slope = (line.EndPoint.Y - line.StartPoint.Y) / (line.EndPoint.X - line.StartPoint.X)
         Else
-            numnull = True
+            isVertical = True
         End If
-        If Not numnull Then
+        If Not isVertical Then
             intercept = line.StartPoint.Y - (slope * line.StartPoint.X)
         End If
     End Sub
@@ -94,50 +94,50 @@ Public Class GeometryValidation
     End Class
 
     Private Function Lineintersection(ByVal l1 As Line, ByVal l2 As Line, ByRef _intpoint As PointGDI) As IntersectResult
-        Dim deltaACy As Double
-        Dim deltaDCx As Double
-        Dim deltaBAy As Double
+        Dim intercept1 As Double
+        Dim intercept2 As Double
+        Dim intX As Double
         Dim intY As Double
-        Dim dir1 As Double
-        Dim dir2 As Double
-        Dim flag As Boolean = False
-        Dim num As Boolean = False
-        GetEquation(l1, dir1, deltaACy, num)
-        GetEquation(l2, dir2, deltaDCx, flag)
+        Dim slope1 As Double
+        Dim slope2 As Double
+        Dim vertical2 As Boolean = False
+        Dim vertical1 As Boolean = False
+        GetEquation(l1, slope1, intercept1, vertical1)
+        GetEquation(l2, slope2, intercept2, vertical2)
         ' Two vertical edges are checked for overlap when they share the same X; a single
         ' vertical edge is intersected at its X.
-        If num And flag Then
+        If vertical1 And vertical2 Then
             If l1.StartPoint.X = l2.StartPoint.X AndAlso OverlapCollinear(l1, l2, _intpoint) Then
                 Return IntersectResult.Intersecting
             End If
             Return IntersectResult.Coincident
-        ElseIf num Or flag Then
-            If num Then
-                deltaBAy = Math.Round(l1.StartPoint.X, 3)
-                intY = Math.Round(dir2 * l1.StartPoint.X + deltaDCx, 3)
+        ElseIf vertical1 Or vertical2 Then
+            If vertical1 Then
+                intX = Math.Round(l1.StartPoint.X, 3)
+                intY = Math.Round(slope2 * l1.StartPoint.X + intercept2, 3)
             Else
-                deltaBAy = Math.Round(l2.StartPoint.X, 3)
-                intY = Math.Round(dir1 * l2.StartPoint.X + deltaACy, 3)
+                intX = Math.Round(l2.StartPoint.X, 3)
+                intY = Math.Round(slope1 * l2.StartPoint.X + intercept1, 3)
             End If
-            _intpoint = New PointGDI("1", deltaBAy, intY)
+            _intpoint = New PointGDI("1", intX, intY)
             If OverlapPointLine(_intpoint, l1) And OverlapPointLine(_intpoint, l2) Then
                 Return IntersectResult.Intersecting
             Else
                 Return IntersectResult.Not_Interesting
             End If
-        ElseIf dir1 <> dir2 Then
+        ElseIf slope1 <> slope2 Then
             ' x = (b2 - b1) / (m1 - m2). Example: y = x and y = -x + 2 give x = (2 - 0) / (1 + 1)
             ' = 1, y = 1.
-            deltaBAy = Math.Round((deltaDCx - deltaACy) / (dir1 - dir2), 3)
+            intX = Math.Round((intercept2 - intercept1) / (slope1 - slope2), 3)
 
             ' Y comes from the line with the smaller absolute slope, because an error in x is
             ' multiplied by that slope.
-            If Math.Abs(dir1) < Math.Abs(dir2) Then
-                intY = Math.Round(dir1 * deltaBAy + deltaACy, 3)
+            If Math.Abs(slope1) < Math.Abs(slope2) Then
+                intY = Math.Round(slope1 * intX + intercept1, 3)
             Else
-                intY = Math.Round(dir2 * deltaBAy + deltaDCx, 3)
+                intY = Math.Round(slope2 * intX + intercept2, 3)
             End If
-            _intpoint = New PointGDI("1", deltaBAy, intY)
+            _intpoint = New PointGDI("1", intX, intY)
             If OverlapPointLine(_intpoint, l1) And OverlapPointLine(_intpoint, l2) Then
                 Return IntersectResult.Intersecting
             Else
@@ -146,9 +146,8 @@ Public Class GeometryValidation
         Else
             ' Parallel lines with different intercepts reach the end without a Return, so the enum
             ' default Parallel comes back.
-            If deltaACy = deltaDCx Then
-                flag = OverlapCollinear(l1, l2, _intpoint)
-                If flag Then
+            If intercept1 = intercept2 Then
+                If OverlapCollinear(l1, l2, _intpoint) Then
                     Return IntersectResult.Intersecting
                 End If
                 Return IntersectResult.Coincident
@@ -161,8 +160,7 @@ Public Class GeometryValidation
 
         Try
             Dim _ret As Boolean = False
-            Dim _lines As New ArrayList
-            _lines = SetLines()
+            Dim _lines As ArrayList = SetLines()
             Dim _message As String = ""
             Dim i As Integer
             Dim j As Integer
@@ -272,7 +270,7 @@ Public Class GeometryValidation
 
     Public Function SetLines() As ArrayList
         Dim _lines As New ArrayList
-        Dim _line As New Line
+        Dim _line As Line
         Dim i As Integer
         For i = 0 To _points.Count - 2
             _line = New Line
