@@ -11,7 +11,7 @@ Public Class PolygonGDI
     Private _pointcolor As Brush
     Private _linecolor As Color
     Private _selectedcolor As Color
-    Private _hightlightcolor As Color
+    Private _highlightcolor As Color
     Private _linewidth As Byte
     Private _name As String
     Private _lines As New Lines
@@ -97,8 +97,7 @@ Public Class PolygonGDI
                     0) _
                 )
             r = New LinearRing(cl.ToCoordinateArray())
-            Dim p As New Polygon(r)
-            Return p
+            Return New Polygon(r)
         End Get
     End Property
 
@@ -132,7 +131,7 @@ Public Class PolygonGDI
     ''' </summary>
     Public Sub SetLines()
         If Not IsNothing(_lines) Then _lines.Clear()
-        Dim l As New Lines.Line
+        Dim l As Lines.Line
 
         For i As Integer = 0 To Points.PointsCount - 2
             l = New Lines.Line
@@ -190,10 +189,10 @@ Public Class PolygonGDI
 
     Public Property HighLightColor() As Color
         Get
-            Return _hightlightcolor
+            Return _highlightcolor
         End Get
         Set(ByVal Value As Color)
-            _hightlightcolor = Value
+            _highlightcolor = Value
         End Set
     End Property
 
@@ -238,30 +237,30 @@ Public Class PolygonGDI
                                                 ) As Drawing2D.GraphicsPath
         Get
             Dim g As New Drawing2D.GraphicsPath()
-            Dim prstl As PointF
-            Dim prstr As PointF
+            Dim screenStart As PointF
+            Dim screenEnd As PointF
             For i As Integer = 0 To _points.Count - 2
-                prstl = _transform.TransformToScreen( _
+                screenStart = _transform.TransformToScreen( _
                     New PointF(CType(_points.Item(i), PointGDI).X, CType(_points.Item(i), PointGDI).Y), _
                     topleft, _
                     bottomright)
 
-                prstr = _transform.TransformToScreen( _
+                screenEnd = _transform.TransformToScreen( _
                     New PointF(CType(_points.Item(i + 1), PointGDI).X, CType(_points.Item(i + 1), PointGDI).Y), _
                     topleft, _
                     bottomright)
-                g.AddLine(prstl.X, prstl.Y, prstr.X, prstr.Y)
+                g.AddLine(screenStart.X, screenStart.Y, screenEnd.X, screenEnd.Y)
             Next
-            prstl = _transform.TransformToScreen( _
+            screenStart = _transform.TransformToScreen( _
                 New PointF(CType(_points.Item(_points.Count - 1), PointGDI).X, CType(_points.Item(_points.Count - 1), PointGDI).Y), _
                 topleft, _
                 bottomright)
 
-            prstr = _transform.TransformToScreen( _
+            screenEnd = _transform.TransformToScreen( _
                 New PointF(CType(_points.Item(0), PointGDI).X, CType(_points.Item(0), PointGDI).Y), _
                 topleft, _
                 bottomright)
-            g.AddLine(prstl.X, prstl.Y, prstr.X, prstr.Y)
+            g.AddLine(screenStart.X, screenStart.Y, screenEnd.X, screenEnd.Y)
             g.FillMode = Drawing2D.FillMode.Winding
             Return g
         End Get
@@ -438,7 +437,7 @@ Public Class PolygonGDI
             If (filtered And _Singlevisible) Or Not filtered Then
                 For i As Integer = 0 To Points.PointsCount - 1
                     s = CType(Points.Item(i), PointGDI)
-                    Dim prstl As PointF = transform.TransformToScreen( _
+                    Dim screenp As PointF = transform.TransformToScreen( _
                        New PointF(CType(s.X, Single), CType(s.Y, Single)), _
                        topleft, _
                            bottomright)
@@ -450,12 +449,12 @@ Public Class PolygonGDI
                                                      transform, PointDiameter, topleft, bottomright _
                                                      ) Then
                         g.FillEllipse(PointColor, _
-                                                    prstl.X - PointDiameter / 2, _
-                                                    prstl.Y - PointDiameter / 2, _
+                                                    screenp.X - PointDiameter / 2, _
+                                                    screenp.Y - PointDiameter / 2, _
                                                     PointDiameter, _
                                                     PointDiameter)
                         If transform.ShowPointsNumber Then
-                            DrawHaloText(s.No, "Arial", 12, FontStyle.Regular, Color.Black, Color.LightYellow, prstl, g)
+                            DrawHaloText(s.No, "Arial", 12, FontStyle.Regular, Color.Black, Color.LightYellow, screenp, g)
                         End If
                     End If
                 Next
@@ -465,7 +464,6 @@ Public Class PolygonGDI
         ' Hit collection runs only while focused. Each edge under the cursor is added to flines,
         ' and "Name-InfoLine" is appended to ftextlines on a new line.
         If (filtered And _Singlevisible) Or Not filtered Then
-            Dim textsize As New SizeF
             For Each l As Lines.Line In _lines
                 If notfocus OrElse Not l.Focused(transform.TransformToWorld( _
                                                 p, topleft, bottomright), _
@@ -510,29 +508,29 @@ Public Class PolygonGDI
     ''' for example 12.3456 becomes "12.346", and they sort as text, not as numbers.
     ''' </summary>
     Public Function ReturnCoords() As DataTable
-        Dim ds As New DataTable()
-        Dim dc1, dc2, dc3 As DataColumn
+        Dim dt As New DataTable()
+        Dim colNumar, colX, colY As DataColumn
 
-        dc1 = New DataColumn("Numar")
-        dc2 = New DataColumn("X")
-        dc3 = New DataColumn("Y")
+        colNumar = New DataColumn("Numar")
+        colX = New DataColumn("X")
+        colY = New DataColumn("Y")
 
         'Ads the columns to the datatable
-        ds.Columns.Add(dc1)
-        ds.Columns.Add(dc2)
-        ds.Columns.Add(dc3)
+        dt.Columns.Add(colNumar)
+        dt.Columns.Add(colX)
+        dt.Columns.Add(colY)
 
 
         For i As Integer = 0 To _points.Count - 1
-            Dim dr As DataRow
-            dr = ds.NewRow()
-            dr("Numar") = CType(_points.Item(i), PointGDI).No
-            dr("X") = Format(Math.Round(CType(_points.Item(i), PointGDI).X, 3), "#####0.000")
-            dr("Y") = Format(Math.Round(CType(_points.Item(i), PointGDI).Y, 3), "#####0.000")
-            ds.Rows.Add(dr)
+            Dim row As DataRow
+            row = dt.NewRow()
+            row("Numar") = CType(_points.Item(i), PointGDI).No
+            row("X") = Format(Math.Round(CType(_points.Item(i), PointGDI).X, 3), "#####0.000")
+            row("Y") = Format(Math.Round(CType(_points.Item(i), PointGDI).Y, 3), "#####0.000")
+            dt.Rows.Add(row)
         Next
 
-        Return ds
+        Return dt
     End Function
 
     ''' <summary>
@@ -543,29 +541,27 @@ Public Class PolygonGDI
     Public Function Area() As Double
         Try
 
-            Dim ph As Double
-            Dim temp As Double
-            Dim mA(0, 0) As Double
-            Dim pts As PointsGDI = Points
-            ReDim mA(0 To pts.PointsCount, 0 To 2)
+            Dim suma As Double
+            Dim coordonate(0, 0) As Double
+            Dim puncte As PointsGDI = Points
+            ReDim coordonate(0 To puncte.PointsCount, 0 To 2)
             Dim p As Integer
-            For p = pts.PointsCount - 1 To 0 Step -1
-                mA(p + 1, 1) = pts.Item(p).X
-                mA(p + 1, 2) = pts.Item(p).Y
+            For p = puncte.PointsCount - 1 To 0 Step -1
+                coordonate(p + 1, 1) = puncte.Item(p).X
+                coordonate(p + 1, 2) = puncte.Item(p).Y
             Next
 
-            mA(0, 0) = pts.Item(pts.PointsCount - 1).No
-            mA(0, 1) = pts.Item(pts.PointsCount - 1).X
-            mA(0, 2) = pts.Item(pts.PointsCount - 1).Y
+            coordonate(0, 0) = puncte.Item(puncte.PointsCount - 1).No
+            coordonate(0, 1) = puncte.Item(puncte.PointsCount - 1).X
+            coordonate(0, 2) = puncte.Item(puncte.PointsCount - 1).Y
 
             ' Example: the square (0,0),(2,0),(2,2),(0,2) gives terms 0, 0, 4 and 4. That is 8,
             ' halved to 4.
-            For p = 0 To pts.PointsCount - 1
-                temp = temp + mA(p, 1) * mA(p + 1, 2) - mA(p + 1, 1) * mA(p, 2)
+            For p = 0 To puncte.PointsCount - 1
+                suma = suma + coordonate(p, 1) * coordonate(p + 1, 2) - coordonate(p + 1, 1) * coordonate(p, 2)
             Next
             ' Abs makes the result the same for clockwise and counter-clockwise vertex order.
-            ph = Math.Abs(temp / 2)
-            Return ph
+            Return Math.Abs(suma / 2)
         Catch ex As Exception
             ' Any exception gives 0, so a result of 0 cannot tell a failure from a degenerate
             ' parcel.
@@ -574,32 +570,32 @@ Public Class PolygonGDI
     End Function
 
     ''' <summary>
-    ''' Swaps X and Y of every vertex in place. Row 0 of mA is not used.
+    ''' Swaps X and Y of every vertex in place. Row 0 of coordonate is not used.
     ''' </summary>
     Public Sub XYToYX()
         Try
 
             Dim p As Integer
-            Dim mA(0, 0) As Object
-            Dim point As New PointGDI
-            Dim pts As PointsGDI = Points
-            ReDim mA(pts.PointsCount(), 2)
-            For p = 1 To pts.PointsCount
-                mA(p, 0) = pts.Item(p - 1).no
-                mA(p, 1) = pts.Item(p - 1).X
-                mA(p, 2) = pts.Item(p - 1).Y
+            Dim coordonate(0, 0) As Object
+            Dim point As PointGDI
+            Dim puncte As PointsGDI = Points
+            ReDim coordonate(puncte.PointsCount(), 2)
+            For p = 1 To puncte.PointsCount
+                coordonate(p, 0) = puncte.Item(p - 1).no
+                coordonate(p, 1) = puncte.Item(p - 1).X
+                coordonate(p, 2) = puncte.Item(p - 1).Y
             Next
 
             ' From here on the list is rebuilt with new PointGDI objects. Existing edges still
             ' refer to the old objects until SetLines runs.
-            pts.RemoveAll()
+            puncte.RemoveAll()
 
-            For p = 1 To UBound(mA)
+            For p = 1 To UBound(coordonate)
                 point = New PointGDI
-                point.No = mA(p, 0)
-                point.X = mA(p, 2)
-                point.Y = mA(p, 1)
-                pts.Add(point)
+                point.No = coordonate(p, 0)
+                point.X = coordonate(p, 2)
+                point.Y = coordonate(p, 1)
+                puncte.Add(point)
             Next
 
         Catch ex As Exception
@@ -643,7 +639,6 @@ Public Class PolygonGDI
             lbls.Add(l)
         Next
 
-        l = New LabelGDI
         Return lbls
     End Function
 
@@ -755,8 +750,7 @@ Public Class PolygonGDI
         ' A zero-area ring has no area centroid: NaN, as NTS 1.x CentroidArea gave. NTS 2.6 would
         ' fall back to the centroid of the outline.
         If p.Area = 0 Then c = New Coordinate(Double.NaN, Double.NaN)
-        Dim rez As New PointGDI("1", c.X, c.Y)
-        Return rez
+        Return New PointGDI("1", c.X, c.Y)
 
     End Function
 
@@ -813,7 +807,7 @@ Public Class PolygonGDI
     End Function
 
     ''' <summary>
-    ''' A typed list of the parcel edges. PointsCount returns the number of edges.
+    ''' A typed list of the parcel edges. LinesCount returns the number of edges.
     ''' </summary>
     Public Class Lines
         Inherits System.Collections.CollectionBase
@@ -831,7 +825,7 @@ Public Class PolygonGDI
             End Set
         End Property
 
-        Public Function PointsCount() As Integer
+        Public Function LinesCount() As Integer
             Return List.Count
         End Function
 
@@ -908,16 +902,15 @@ Public Class PolygonGDI
                                     ByVal topleft As PointF, _
                                     ByVal bottomright As PointF _
                                     ) As Boolean
-                Dim pens As New Pen(Color.Black, 2)
+                Dim pen As New Pen(Color.Black, 2)
                 Dim graph As New Drawing2D.GraphicsPath()
-                Dim size As New SizeF()
                 Try
-                Dim prstl As PointF = _transform.TransformToScreen( _
+                Dim screenStart As PointF = _transform.TransformToScreen( _
                New PointF(CType(StartPoint.X, Single), _
                         CType(StartPoint.Y, Single)), _
                topleft, _
                 bottomright)
-                Dim prstr As PointF = _transform.TransformToScreen( _
+                Dim screenEnd As PointF = _transform.TransformToScreen( _
                New PointF(CType(EndPoint.X, Single), _
                         CType(EndPoint.Y, Single)), _
                topleft, _
@@ -925,16 +918,16 @@ Public Class PolygonGDI
 
                 ' When both ends land on the same rounded pixel, the path would have no length, so
                 ' that case is never a hit.
-                If Math.Round(prstl.X) - Math.Round(prstr.X) = 0 And Math.Round(prstl.Y) - Math.Round(prstr.Y) = 0 Then
+                If Math.Round(screenStart.X) - Math.Round(screenEnd.X) = 0 And Math.Round(screenStart.Y) - Math.Round(screenEnd.Y) = 0 Then
                     Return False
                 Else
 
-                    graph.AddLine(prstl.X, prstl.Y, prstr.X, prstr.Y)
+                    graph.AddLine(screenStart.X, screenStart.Y, screenEnd.X, screenEnd.Y)
 
                     ' Only edges that are not axis-parallel, checked in world units to 0.1, are
                     ' widened before the hit test.
                     If Not (Math.Round(_startpoint.X, 1) = Math.Round(_endpoint.X, 1)) And Not (Math.Round(_startpoint.Y, 1) = Math.Round(_endpoint.Y, 1)) Then
-                        graph.Widen(pens)
+                        graph.Widen(pen)
                     End If
 
                     graph.FillMode = Drawing2D.FillMode.Winding
@@ -943,7 +936,7 @@ Public Class PolygonGDI
                         p, _
                         topleft, _
                         bottomright), _
-                        pens _
+                        pen _
                         ) Then
                         Return True
                     Else
@@ -951,7 +944,7 @@ Public Class PolygonGDI
                     End If
                 End If
                 Finally
-                    pens.Dispose()
+                    pen.Dispose()
                     graph.Dispose()
                 End Try
             End Function
