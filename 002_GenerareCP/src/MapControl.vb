@@ -574,8 +574,8 @@ Public Class MapControl
 
     End Sub
     Private Sub MapControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' With no points there is no extent to fit, so the transform keeps its defaults.
-        If _elements.PointsCount = 0 Then
+        ' With no polygons there is no extent to fit, so the transform keeps its defaults.
+        If _elements.PolygonsCount = 0 Then
             Exit Sub
         End If
         _elements.CenterOfEntities()

@@ -44,7 +44,7 @@ Public Class PolygonsGDI : Inherits ArrayList
             _list.Item(index) = Value
         End Set
     End Property
-    Public Function PointsCount() As Integer
+    Public Function PolygonsCount() As Integer
         Return _list.Count
     End Function
     ''' <summary>
@@ -98,8 +98,7 @@ Public Class PolygonsGDI : Inherits ArrayList
         Get
             ' Height is top minus bottom because _TopLeftPoint.Y holds the largest Y, so the
             ' rectangle's Y is the top edge in map terms.
-            Dim recrngle As RectangleF = New RectangleF(_TopLeftPoint.X, _TopLeftPoint.Y, _BottomRightPoint.X - _TopLeftPoint.X, _TopLeftPoint.Y - _BottomRightPoint.Y)
-            Return recrngle
+            Return New RectangleF(_TopLeftPoint.X, _TopLeftPoint.Y, _BottomRightPoint.X - _TopLeftPoint.X, _TopLeftPoint.Y - _BottomRightPoint.Y)
         End Get
     End Property
     Public Sub DrawFocused(transform As MapControl.Transform, points As PointsGDI, lines As PolygonGDI.Lines, _
@@ -132,10 +131,9 @@ Public Class PolygonsGDI : Inherits ArrayList
         Using textFont As New Font("Arial", 8, FontStyle.Regular), textFormat As New StringFormat, borderPen As New Pen(Color.Black, 0.1)
         If pointsText <> "" Then
             pointsText = "Puncte:" + vbNewLine + pointsText
-            Dim pointsTextSizeF As New SizeF
             ' The measure uses the same 8-point Arial that DrawString uses, so the box fits the
             ' text.
-            pointsTextSizeF = g.MeasureString(pointsText, textFont, p, textFormat)
+            Dim pointsTextSizeF As SizeF = g.MeasureString(pointsText, textFont, p, textFormat)
             ' The points box sits to the left of p, with a 3-pixel gap, and its bottom edge is at
             ' p.Y. The pan offset is subtracted so the box follows the cursor position on screen.
             g.FillRectangle(Brushes.LightYellow, New RectangleF(New PointF(p.X - transform.PanPositionX - pointsTextSizeF.Width - 3, _
@@ -146,8 +144,7 @@ Public Class PolygonsGDI : Inherits ArrayList
         End If
         If linestext <> "" Then
             linestext = "Segmente:" + vbNewLine + linestext
-            Dim linesTextSizeF As New SizeF
-            linesTextSizeF = g.MeasureString(linestext, textFont, p, textFormat)
+            Dim linesTextSizeF As SizeF = g.MeasureString(linestext, textFont, p, textFormat)
             ' The segments box starts at p, to the right of the points box, with the same bottom
             ' edge.
             g.FillRectangle(Brushes.LightYellow, New RectangleF(New PointF(p.X - transform.PanPositionX, _
@@ -199,7 +196,7 @@ Public Class PolygonsGDI : Inherits ArrayList
     ''' </summary>
     Public Function GetLabels() As LabelsGDI
         Dim labels As LabelsGDI = New LabelsGDI
-        Dim label As LabelGDI = New LabelGDI
+        Dim label As LabelGDI
         For i As Integer = 0 To _list.Count - 1 'Labeling of polygons' names
             If CType(_list(i), PolygonGDI).Points.Count = 0 Then Continue For
             label = New LabelGDI
@@ -311,9 +308,7 @@ Public Class PolygonsGDI : Inherits ArrayList
             Dim polygon As PolygonGDI = CType(_list(i), PolygonGDI)
             For j As Integer = 0 To polygon.Points.Count - 1
                 label = New LabelGDI
-                Dim point As PointGDI = New PointGDI
-                label = New LabelGDI
-                point = CType(polygon.Points(j), PointGDI)
+                Dim point As PointGDI = CType(polygon.Points(j), PointGDI)
                 ' The vertex label shows the point's own number, not its index in the polygon.
                 label.Value = point.No
                 label.X = point.X
