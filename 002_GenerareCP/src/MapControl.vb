@@ -114,12 +114,12 @@ Public Class MapControl
         Function TransformToScreen(ByVal p As PointF, ByVal topleft As PointF, ByVal bottomright As PointF) As PointF
             'Übergabe der Weltpunktkoordinaten-> Rückgabe
             'PunktkoordinatenAuf dem Bildschirm
-            Dim Cliente As New PointF
+            Dim screenp As New PointF
             ' No pan is added here because Paint applies it once through TranslateTransform. With
             ' topleft (1000, 2000) and zoom 4.1, the point (1010, 1990) maps to (41, 41).
-            Cliente.X = ((p.X - topleft.X) * Me.ZoomValue)
-            Cliente.Y = ((topleft.Y - p.Y) * Me.ZoomValue)
-            Return Cliente
+            screenp.X = ((p.X - topleft.X) * Me.ZoomValue)
+            screenp.Y = ((topleft.Y - p.Y) * Me.ZoomValue)
+            Return screenp
         End Function
         Property ExtentScale() As Single
             Get
@@ -184,7 +184,7 @@ Public Class MapControl
     Public Event AddLabelPoint(ByVal point As PointGDI)
     Public Event EditLabelPoint(ByVal l As LabelGDI, ByVal index As Integer)
     Dim rulerx, rulery As Single
-    Dim rule As Boolean = False
+    Dim measuring As Boolean = False
     Dim movex, movey As Single
     Dim moving As Boolean = False
     Dim rotatex, rotatey As Single
@@ -341,11 +341,11 @@ Public Class MapControl
             Me.Invalidate()
         End If
         If _button = ButtonsType.Ruler And e.Button = Windows.Forms.MouseButtons.Left Then
-            ' Only the first press sets the ruler start. It stays set until MouseUp clears rule.
-            If rule = False Then
+            ' Only the first press sets the ruler start. It stays set until MouseUp clears measuring.
+            If measuring = False Then
                 rulerx = e.X
                 rulery = e.Y
-                rule = True
+                measuring = True
             End If
 
             Me.Invalidate()
@@ -365,10 +365,9 @@ Public Class MapControl
             End If
         End If
         If _button = ButtonsType.AddLabel And e.Button = Windows.Forms.MouseButtons.Left Then
-            Dim pw As New PointF
             ' Requires _elements for the extent corners. The label position is kept in world
             ' coordinates, so it stays in place when the zoom or pan changes.
-            pw = _transform.TransformToWorld(e.Location, _elements.TopLeftPoint, _elements.BottomRightPoint)
+            Dim pw As PointF = _transform.TransformToWorld(e.Location, _elements.TopLeftPoint, _elements.BottomRightPoint)
             RaiseEvent AddLabelPoint(New PointGDI("new label", pw.X, pw.Y))
         End If
         If _button = ButtonsType.EditLabel And e.Button = Windows.Forms.MouseButtons.Left Then
@@ -460,8 +459,7 @@ Public Class MapControl
     End Sub
     Sub Center_Polygon(ByVal index As Integer)
         'Center Polygon
-        Dim rect As New RectangleF
-        rect = Elements(index).ReturnPath(_transform, _elements.TopLeftPoint, _elements.BottomRightPoint).GetBounds()
+        Dim rect As RectangleF = Elements(index).ReturnPath(_transform, _elements.TopLeftPoint, _elements.BottomRightPoint).GetBounds()
         ' Chooses the pan so the centre of the bounds falls on the control centre: pan + X + Width
         ' / 2 = control width / 2. Example: control width 400, bounds X 300 and Width 100 give a
         ' pan of -150.
@@ -481,8 +479,7 @@ Public Class MapControl
         ' setting it, so the centring below uses the new zoom. ExtentScale and ExtentPanX/Y of the
         ' main transform still describe the full extent.
         _transform.ZoomValue = tr.ExtentScale
-        Dim rect As New RectangleF
-        rect = Elements(index).ReturnPath(_transform, _elements.TopLeftPoint, _elements.BottomRightPoint).GetBounds()
+        Dim rect As RectangleF = Elements(index).ReturnPath(_transform, _elements.TopLeftPoint, _elements.BottomRightPoint).GetBounds()
         _transform.PanPositionX = (Me.Width / 2) - (rect.Width / 2) - rect.X
         _transform.PanPositionY = (Me.Height / 2) - (rect.Height / 2) - rect.Y
         Me.Invalidate()
@@ -493,15 +490,15 @@ Public Class MapControl
     ''' world units visible give "1:5000".
     ''' </summary>
     Private Function CalculateStringScale() As String
-        Dim div As Double
-        div = _transform.TransformToWorld(New PointF(Me.Width, 0), _elements.TopLeftPoint, _elements.BottomRightPoint).X - _transform.TransformToWorld(New PointF(0, 0), _elements.TopLeftPoint, _elements.BottomRightPoint).X
+        Dim latimeLume As Double
+        latimeLume = _transform.TransformToWorld(New PointF(Me.Width, 0), _elements.TopLeftPoint, _elements.BottomRightPoint).X - _transform.TransformToWorld(New PointF(0, 0), _elements.TopLeftPoint, _elements.BottomRightPoint).X
 
         'width 27 cm
         'PointsGDI GDI ha 38 punti quadrati per centimetro.
-        Dim divgdi As Double = Me.Width / 38 / 100
-        Dim xx As Double
-        xx = div / divgdi
-        Return "1:" & Math.Round(xx)
+        Dim latimeEcranM As Double = Me.Width / 38 / 100
+        Dim scara As Double
+        scara = latimeLume / latimeEcranM
+        Return "1:" & Math.Round(scara)
     End Function
     Sub ButtonSelect(Optional ByVal valuescale As Double = 0)
         If _button = ButtonsType.ZoomExtent Then
@@ -562,14 +559,6 @@ Public Class MapControl
         If _button = ButtonsType.ZoomSelected Then
         End If
         If _button = ButtonsType.ZoomToScale Then
-            Dim div As Double
-            div = _transform.TransformToWorld(New PointF(Me.Width, 0), _elements.TopLeftPoint, _elements.BottomRightPoint).X - _transform.TransformToWorld(New PointF(0, 0), _elements.TopLeftPoint, _elements.BottomRightPoint).X
-
-            'width 27 cm
-            'PointsGDI GDI ha 38 punti quadrati per centimetro.
-            Dim divgdi As Double = Me.Width / 38 / 100
-            Dim xx As Double
-            xx = div / divgdi
         End If
 
     End Sub
@@ -636,7 +625,7 @@ Public Class MapControl
             _errors.TopLeftPoint = _elements.TopLeftPoint
             _errors.Draw(_transform, _isfocused, New PointF(_oldmousex, _oldmousey), e.Graphics)
         End If
-        If rule Then
+        If measuring Then
             Dim ptm As New PointF
             ' Mouse and ruler points are client coordinates, but the graphics is already
             ' translated by the pan, so the pan is subtracted before drawing.
@@ -702,7 +691,7 @@ Public Class MapControl
         Dim x0 As Integer = cx
         Dim y0 As Integer = cy
         Using ff As New FontFamily("Arial")
-            gr_path.AddString(txt, ff, 0, 10, New PointF(x0, y0), bounds)
+            gr_path.AddString(txt, ff, FontStyle.Regular, 10, New PointF(x0, y0), bounds)
         End Using
         Dim rotate_at As New Drawing2D.Matrix()
         rotate_at.RotateAt(angle, New PointF(x0, y0))
@@ -722,7 +711,7 @@ Public Class MapControl
     Private Sub MapControl_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         ' Releasing any button ends the ruler, move and rotate drags, so the ruler line shows only
         ' while the button is held.
-        rule = False
+        measuring = False
         moving = False
         rotating = False
     End Sub
