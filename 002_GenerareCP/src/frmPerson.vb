@@ -125,9 +125,9 @@ Public Class frmPerson
     Public Function SavePerson() As Boolean
         'validation of input
         Dim booValid As Boolean = True
-        Dim messageID As String = ""
+        Dim mesaj As String = ""
         Dim rowperson As DataRow
-        Dim drNewPerson As CPXML.PersonRow
+        Dim drPersoana As CPXML.PersonRow
         Dim i As Integer
         Dim rows As DataRow()
         If rdPhysicalPerson.Checked Then
@@ -136,7 +136,7 @@ Public Class frmPerson
                 booValid = False
             Else
                 'Check for alfanumeric
-                testalfanumeric(txtFirstName.Text.ToString)
+                testalfanumeric(txtFirstName.Text)
                 If booInputIncorect = True Then
                     MsgBox("Numele  persoanei trebuie sa fie alfanumeric.", MsgBoxStyle.Exclamation, "Validare Persoana")
                     booValid = False
@@ -148,7 +148,7 @@ Public Class frmPerson
                 booValid = False
             Else
                 'Check for alfanumeric
-                testalfanumeric(txtLastName.Text.ToString)
+                testalfanumeric(txtLastName.Text)
                 If booInputIncorect = True Then
                     MsgBox("Prenumele persoanei trebuie sa fie alfanumeric.", MsgBoxStyle.Exclamation, "Validare Persoana")
                     booValid = False
@@ -157,8 +157,8 @@ Public Class frmPerson
             End If
             If Trim(txtIDCODE.Text) <> "" Then
                 If IsNumeric(Trim(txtIDCODE.Text)) Then
-                    If Not VerifyCNP(messageID) Then
-                        MsgBox(messageID, MsgBoxStyle.Exclamation, "Validare Persoana")
+                    If Not VerifyCNP(mesaj) Then
+                        MsgBox(mesaj, MsgBoxStyle.Exclamation, "Validare Persoana")
                         booValid = False
                     End If
                 Else
@@ -183,8 +183,8 @@ Public Class frmPerson
                     ' unchanged does not match itself.
                     rows = _cpfile.Person.Select("NOT PERSONID=" & _currentperson.PERSONID)
                     For i = 0 To rows.Length - 1
-                        drNewPerson = DirectCast(rows(i), CPXML.PersonRow)
-                        If drNewPerson.ISPHYSICAL = True AndAlso Not drNewPerson.IsIDCODENull AndAlso drNewPerson.IDCODE = Trim(txtIDCODE.Text) AndAlso Not drNewPerson.IDCODE = "" Then
+                        drPersoana = DirectCast(rows(i), CPXML.PersonRow)
+                        If drPersoana.ISPHYSICAL = True AndAlso Not drPersoana.IsIDCODENull AndAlso drPersoana.IDCODE = Trim(txtIDCODE.Text) AndAlso Not drPersoana.IDCODE = "" Then
                             MsgBox("CNP-ul introdus a fost folosit pentru alta persoana fizica", MsgBoxStyle.Critical, "Eroare")
                             booValid = False
                             Exit For
@@ -203,8 +203,8 @@ Public Class frmPerson
             End If
             If Trim(txtIDCODE.Text) <> "" Then
                 If IsNumeric(Trim(txtIDCODE.Text)) Then
-                    If Not VerifyCUI(messageID) Then
-                        MsgBox(messageID, MsgBoxStyle.Exclamation, "Validare Persoana")
+                    If Not VerifyCUI(mesaj) Then
+                        MsgBox(mesaj, MsgBoxStyle.Exclamation, "Validare Persoana")
                         booValid = False
                     End If
                 Else
@@ -417,64 +417,60 @@ Public Class frmPerson
 
     End Sub
     Private Function VerifyCNP(ByRef mesaj As String) As Boolean
-        Dim l As String
+        Dim cnp As String
         Dim i As Integer
-        Dim c(12) As String
+        Dim cifre(12) As String
         Dim zi As String
         Dim luna As String
         Dim judet As String
-        Dim s As Double
-        Dim data As String
+        Dim rest As Double
         Dim res As Boolean = True
         mesaj = ""
         If Len(txtIDCODE.Text) = 0 Then
-            l = ""
             res = False
             mesaj = " CNP-ul nu a fost completat."
             Return res
         Else
-            l = txtIDCODE.Text
-            l = Trim(l)
+            cnp = txtIDCODE.Text
+            cnp = Trim(cnp)
 
-            If Len(l) <> 13 Then
+            If Len(cnp) <> 13 Then
                 mesaj = " CNP-ul trebuie sa aiba 13 cifre."
                 res = False
                 Return res
             End If
 
-            data = l & ""
-
             ' se identifica luna ( pozitia 4 si 5 )
-            luna = Mid(data, 4, 2)
+            luna = Mid(cnp, 4, 2)
             ' se identifica ziua ( pozitia 6 si 7 )
-            zi = Mid(data, 6, 2)
+            zi = Mid(cnp, 6, 2)
             ' se identifica judetul ( pozitia 8 si 9 )
-            judet = Mid(data, 8, 2)
+            judet = Mid(cnp, 8, 2)
             ' Only digits 0-9 pass. This catches what IsNumeric let through in SavePerson, such as
             ' a sign, a decimal point or an exponent. The length check above guarantees indexes 0
             ' to 12 exist.
             i = 0
             Do
-                If Asc(data.Chars(i)) < 48 Or Asc(data.Chars(i)) > 57 Then
+                If Asc(cnp.Chars(i)) < 48 Or Asc(cnp.Chars(i)) > 57 Then
                     mesaj = " Caractere nepermise in CNP."
                     res = False
                     Return res
                 End If
-                c(i) = Mid(data, i + 1, 1)
+                cifre(i) = Mid(cnp, i + 1, 1)
                 i = i + 1
             Loop While i <= 12
 
             ' Weighted sum of the first 12 digits with weights 2,7,9,1,4,6,3,5,8,2,7,9, reduced
             ' mod 11 below. Digits 123456789012 give 261, and 261 mod 11 = 8, so the 13th digit
             ' must be 8.
-            s = CDbl(c(0)) * 2 + CDbl(c(1)) * 7 + CDbl(c(2)) * 9 + CDbl(c(3)) * 1
-            s = s + CDbl(c(4)) * 4 + CDbl(c(5)) * 6 + CDbl(c(6)) * 3 + CDbl(c(7)) * 5
-            s = s + CDbl(c(8)) * 8 + CDbl(c(9)) * 2 + CDbl(c(10)) * 7 + CDbl(c(11)) * 9
-            s = s - (Int(s / 11) * 11)
+            rest = CDbl(cifre(0)) * 2 + CDbl(cifre(1)) * 7 + CDbl(cifre(2)) * 9 + CDbl(cifre(3)) * 1
+            rest = rest + CDbl(cifre(4)) * 4 + CDbl(cifre(5)) * 6 + CDbl(cifre(6)) * 3 + CDbl(cifre(7)) * 5
+            rest = rest + CDbl(cifre(8)) * 8 + CDbl(cifre(9)) * 2 + CDbl(cifre(10)) * 7 + CDbl(cifre(11)) * 9
+            rest = rest - (Int(rest / 11) * 11)
 
             ' A remainder of 10 is the one case that cannot be a single digit, so it requires a
             ' control digit of 1.
-            If (s = 10 And CDbl(c(12)) = 1) Or (s < 10 And CStr(s) = c(12)) Then
+            If (rest = 10 And CDbl(cifre(12)) = 1) Or (rest < 10 And CStr(rest) = cifre(12)) Then
                 mesaj = mesaj & " CNP-ul este valid."
             Else
                 mesaj = mesaj & " CNP-ul nu este valid."
@@ -525,13 +521,13 @@ Public Class frmPerson
 
 
         Dim result As Boolean = True
-        Dim cuirest As Integer
-        Dim catritest As Integer
-        Dim ii As Integer
-        Dim intreg As String
+        Dim rest As Integer
+        Dim cifraCalculata As Integer
+        Dim k As Integer
+        Dim cuiCompletat As String
         Dim cui As String
-        Dim last As String
-        Dim lenlast As Integer
+        Dim cifraControl As String
+        Dim nrZerouri As Integer
         Dim lencui As Integer
         Dim sumacui As Integer
         ' Length is taken on the untrimmed text, so surrounding spaces count toward the 2 to 10
@@ -544,22 +540,22 @@ Public Class frmPerson
             ' left-padded with zeros to 9 digits (10 - lencui zeros plus lencui - 1 digits), so
             ' the fixed weights 7,5,3,2,1,7,5,3,2 always line up from the right.
             lencui = (Len(txtIDCODE.Text))
-            last = Mid(txtIDCODE.Text, lencui, 1)
+            cifraControl = Mid(txtIDCODE.Text, lencui, 1)
             cui = Mid(txtIDCODE.Text, 1, lencui - 1)
-            lenlast = 10 - lencui
-            intreg = ""
-            For ii = 1 To lenlast
-                intreg = intreg & "0"
+            nrZerouri = 10 - lencui
+            cuiCompletat = ""
+            For k = 1 To nrZerouri
+                cuiCompletat = cuiCompletat & "0"
             Next
-            intreg = intreg & cui
-            sumacui = Int(Mid(intreg, 1, 1)) * 7 + Int(Mid(intreg, 2, 1)) * 5 + Int(Mid(intreg, 3, 1)) * 3 + Int(Mid(intreg, 4, 1)) * 2 + Int(Mid(intreg, 5, 1)) * 1 + Int(Mid(intreg, 6, 1)) * 7 + Int(Mid(intreg, 7, 1)) * 5 + Int(Mid(intreg, 8, 1)) * 3 + Int(Mid(intreg, 9, 1)) * 2
+            cuiCompletat = cuiCompletat & cui
+            sumacui = Int(Mid(cuiCompletat, 1, 1)) * 7 + Int(Mid(cuiCompletat, 2, 1)) * 5 + Int(Mid(cuiCompletat, 3, 1)) * 3 + Int(Mid(cuiCompletat, 4, 1)) * 2 + Int(Mid(cuiCompletat, 5, 1)) * 1 + Int(Mid(cuiCompletat, 6, 1)) * 7 + Int(Mid(cuiCompletat, 7, 1)) * 5 + Int(Mid(cuiCompletat, 8, 1)) * 3 + Int(Mid(cuiCompletat, 9, 1)) * 2
             ' Sum times 10, mod 11, mod 10 gives the expected control digit. For "124" the body
             ' pads to 000000012, the sum is 1*3 + 2*2 = 7, 70 mod 11 = 4 and 4 mod 10 = 4, which
             ' matches the last digit.
             sumacui = sumacui * 10
-            cuirest = sumacui Mod 11
-            catritest = cuirest Mod 10
-            If catritest = Int(last) Then
+            rest = sumacui Mod 11
+            cifraCalculata = rest Mod 10
+            If cifraCalculata = Int(cifraControl) Then
                 result = True
             Else
                 mesaj = "CUI-ul nu este valid"
