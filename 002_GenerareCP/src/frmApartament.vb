@@ -338,12 +338,12 @@ Public Class frmApartament
 #Region "Events"
 
     Private Sub txtLandIndivisionArea_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        Const dCOMA = 188
+        Const dCOMA = Keys.Oemcomma
         Const dPERIOD = Keys.OemPeriod
 
 
-        If Not (((CInt(e.KeyCode) >= Keys.D0) And (e.Shift = False) And (CInt(e.KeyCode) <= Keys.D9)) Or _
-                ((CInt(e.KeyCode) >= Keys.NumPad0) And (e.Shift = False) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
+        If Not (((e.KeyCode >= Keys.D0) And (e.Shift = False) And (e.KeyCode <= Keys.D9)) Or _
+                ((e.KeyCode >= Keys.NumPad0) And (e.Shift = False) And (e.KeyCode <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back) Or _
                 (e.KeyCode = dPERIOD) Or (e.KeyCode = dCOMA)) Then
             Me.booInputIncorect = True
@@ -360,12 +360,12 @@ Public Class frmApartament
     End Sub
 
     Private Sub txtCommonPartsArea_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        Const dCOMA = 188
+        Const dCOMA = Keys.Oemcomma
         Const dPERIOD = Keys.OemPeriod
 
 
-        If Not (((CInt(e.KeyCode) >= Keys.D0) And (e.Shift = False) And (CInt(e.KeyCode) <= Keys.D9)) Or _
-                ((CInt(e.KeyCode) >= Keys.NumPad0) And (e.Shift = False) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
+        If Not (((e.KeyCode >= Keys.D0) And (e.Shift = False) And (e.KeyCode <= Keys.D9)) Or _
+                ((e.KeyCode >= Keys.NumPad0) And (e.Shift = False) And (e.KeyCode <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back) Or _
                 (e.KeyCode = dPERIOD) Or (e.KeyCode = dCOMA)) Then
             Me.booInputIncorect = True
@@ -388,18 +388,18 @@ Public Class frmApartament
                     txtTopoNo.Text = .TOPONO
                 End If
                 If Not (.IsSECTIONNull) Then
-                    txtSection.Text = .SECTION.ToString
+                    txtSection.Text = .SECTION
                 End If
                 If Not (.IsENTRYNull) Then
-                    txtEntry.Text = .ENTRY.ToString
+                    txtEntry.Text = .ENTRY
                 End If
                 If Not (.IsFLOORNull) Then
-                    txtFloor.Text = .FLOOR.ToString
+                    txtFloor.Text = .FLOOR
                 End If
 
 
                 If Not (.IsAPNONull) Then
-                    txtApNo.Text = .APNO.ToString
+                    txtApNo.Text = .APNO
                 End If
 
                 If Not (.IsLANDINDIVISIONAREANull) Then
@@ -411,7 +411,7 @@ Public Class frmApartament
                         cboCotaPartiComune.SelectedValue = .LANDDIVISIONTYPE
                     End If
 
-                    txtCotaTerenIndiviza.Text = .LANDINDIVISIONAREA.ToString
+                    txtCotaTerenIndiviza.Text = .LANDINDIVISIONAREA
                 End If
 
                 If Not (.IsCOMMONPARTSAREANull) Then
@@ -424,7 +424,7 @@ Public Class frmApartament
                         cboCotaPartiComune.SelectedValue = .COMMONPARTSTYPE
                     End If
 
-                    txtCotaPartiComune.Text = .COMMONPARTSAREA.ToString
+                    txtCotaPartiComune.Text = .COMMONPARTSAREA
                 End If
 
                 If .IsLANDINDIVISIONAREANull AndAlso _
@@ -485,10 +485,8 @@ Public Class frmApartament
         Else
             ' Without QUOTA_TYPE dictionary entries, only the fractional type is offered. No
             ' ValueMember is set on this path.
-            Dim listaItems As New List(Of NameValue)
             Dim listaTranslate As New List(Of NameValue)
 
-            listaItems.Add(New NameValue("FRACTIONAR", "FRACTION_QUOTA"))
             listaTranslate.Add(New NameValue("FRACTIONAR", "FRACTION_QUOTA"))
 
             cboCotaPartiComune.DataSource = listaTranslate
@@ -526,8 +524,8 @@ Public Class frmApartament
 
     Private Sub txtProvenientaNoua_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtProvenientaNoua.KeyDown
         booInputIncorect = False
-        If Not (((CInt(e.KeyCode) >= 44) And (CInt(e.KeyCode) <= Keys.D9)) Or _
-                ((CInt(e.KeyCode) >= Keys.NumPad0) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
+        If Not (((e.KeyCode >= Keys.PrintScreen) And (e.KeyCode <= Keys.D9)) Or _
+                ((e.KeyCode >= Keys.NumPad0) And (e.KeyCode <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back)) Or e.Shift Then
             booInputIncorect = True
         End If
@@ -542,8 +540,8 @@ Public Class frmApartament
 
     Private Sub txtCotaPartiComune_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCotaPartiComune.KeyDown
         booInputIncorect = False
-        If Not (((CInt(e.KeyCode) >= 44) And (CInt(e.KeyCode) <= Keys.D9)) Or _
-                ((CInt(e.KeyCode) >= Keys.NumPad0) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
+        If Not (((e.KeyCode >= Keys.PrintScreen) And (e.KeyCode <= Keys.D9)) Or _
+                ((e.KeyCode >= Keys.NumPad0) And (e.KeyCode <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back) Or _
                 (e.KeyCode = Keys.Decimal) Or (e.KeyCode = Keys.OemPeriod)) Or e.Shift Then
             booInputIncorect = True
@@ -592,8 +590,8 @@ Public Class frmApartament
 
     Private Sub txtCotaTerenIndiviza_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCotaTerenIndiviza.KeyDown
         booInputIncorect = False
-        If Not (((CInt(e.KeyCode) >= 44) And (CInt(e.KeyCode) <= Keys.D9)) Or _
-                ((CInt(e.KeyCode) >= Keys.NumPad0) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
+        If Not (((e.KeyCode >= Keys.PrintScreen) And (e.KeyCode <= Keys.D9)) Or _
+                ((e.KeyCode >= Keys.NumPad0) And (e.KeyCode <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back) Or _
                 (e.KeyCode = Keys.Decimal) Or (e.KeyCode = Keys.OemPeriod)) Or e.Shift Then
             booInputIncorect = True
@@ -637,8 +635,8 @@ Public Class frmApartament
     ''' </summary>
     Private Sub txtSupMasurataSol_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSupMasurataSol.KeyDown
         booInputIncorect = False
-        If Not (((CInt(e.KeyCode) >= 44) And (CInt(e.KeyCode) <= Keys.D9)) Or _
-                ((CInt(e.KeyCode) >= Keys.NumPad0) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
+        If Not (((e.KeyCode >= Keys.PrintScreen) And (e.KeyCode <= Keys.D9)) Or _
+                ((e.KeyCode >= Keys.NumPad0) And (e.KeyCode <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back)) Or e.Shift Then
             booInputIncorect = True
         End If
@@ -656,8 +654,8 @@ Public Class frmApartament
     ''' </summary>
     Private Sub txtSupUtila_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSupUtila.KeyDown
         booInputIncorect = False
-        If Not (((CInt(e.KeyCode) >= 44) And (CInt(e.KeyCode) <= Keys.D9)) Or _
-                ((CInt(e.KeyCode) >= Keys.NumPad0) And (CInt(e.KeyCode) <= Keys.NumPad9)) Or _
+        If Not (((e.KeyCode >= Keys.PrintScreen) And (e.KeyCode <= Keys.D9)) Or _
+                ((e.KeyCode >= Keys.NumPad0) And (e.KeyCode <= Keys.NumPad9)) Or _
                 (e.KeyCode = Keys.Delete) Or (e.KeyCode = Keys.Back) Or _
                 (e.KeyCode = Keys.Decimal) Or (e.KeyCode = Keys.OemPeriod)) Or e.Shift Then
             booInputIncorect = True
