@@ -125,7 +125,7 @@ Public Class frmActe
             MsgBox("Nu ati completat autoritatea emitenta a documentului.", vbExclamation + vbOKOnly, "Validare Document")
             booRetVal = False
         Else
-            testalfanumeric(txtDeedAuthority.Text.ToString)
+            testalfanumeric(txtDeedAuthority.Text)
             If booInputIncorect Then
                 MsgBox("Numele autoritatii emitente a documentului trebuie sa fie alfanumeric.", vbExclamation + vbOKOnly, "Validare Document")
                 booRetVal = False

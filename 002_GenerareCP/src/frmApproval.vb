@@ -44,7 +44,7 @@ Public Class frmApproval
 		Me.txtTechName.Text = Me._currentapproval.NAME
 		Me.txtTechPurpose.Text = Me._currentapproval.PURPOSE
 		Me.txtTechApprovalNo.Text = Me._currentapproval.APPROVALNO
-		If Not (Me._currentapproval.IsAPPROVALISSUEDBYNull OrElse Me._currentapproval.APPROVALISSUEDBY.ToString = "") Then
+		If Not (Me._currentapproval.IsAPPROVALISSUEDBYNull OrElse Me._currentapproval.APPROVALISSUEDBY = "") Then
 			Me.cmbTechIssuedBy.SelectedValue = Me._currentapproval.APPROVALISSUEDBY
 		Else
 			cmbTechIssuedBy.SelectedIndex = -1

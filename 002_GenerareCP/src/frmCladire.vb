@@ -433,7 +433,7 @@ Public Class frmCladire
                 End If
 
                 If Not .IsNOTESNull Then
-                    txtNotes.Text = .NOTES.ToString
+                    txtNotes.Text = .NOTES
                 End If
 
                 If .IUWITHLANDBOOK <> 0 Then

@@ -57,9 +57,9 @@ Public Class frmImobil
     End Sub
 
     Private Sub PopulateControls()
-        If Not _currentland.IsTOPONONull Then txtTopoNo.Text = _currentland.TOPONO.ToString
-        If Not _currentland.IsPAPERCADNONull Then txtCadastralNumber.Text = _currentland.PAPERCADNO.ToString
-        If Not _currentland.IsPAPERLANDBOOKNONull Then txtLandbookNumber.Text = _currentland.PAPERLANDBOOKNO.ToString
+        If Not _currentland.IsTOPONONull Then txtTopoNo.Text = _currentland.TOPONO
+        If Not _currentland.IsPAPERCADNONull Then txtCadastralNumber.Text = _currentland.PAPERCADNO
+        If Not _currentland.IsPAPERLANDBOOKNONull Then txtLandbookNumber.Text = _currentland.PAPERLANDBOOKNO
         If Not IsNothing(_currentland.ISNEW) Then
             cmbImmovabletype.SelectedValue = _currentland.ISNEW
         Else
