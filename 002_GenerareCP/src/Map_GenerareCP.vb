@@ -399,7 +399,7 @@ Public Class ErrorsGDI
             _list(index) = Value
         End Set
     End Property
-    Public Function LabelsCount() As Integer
+    Public Function ErrorsCount() As Integer
         Return _list.Count
     End Function
     Public Property BottomRightPoint() As PointF
