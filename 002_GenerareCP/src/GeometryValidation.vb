@@ -26,10 +26,10 @@ Public Class GeometryValidation
         ' extent, and the bounds are rounded to 3 decimals, so a point on a segment's endpoint
         ' does not count, nor any point of a zero-length segment. This includes the corner shared
         ' by consecutive edges.
-        If ((p.X > Math.Round(Math.Min(line.StartPoint.X, line.EndPoint.X), 3) And p.X < Math.Round(Math.Max(line.StartPoint.X, line.EndPoint.X), 3)) Or _
-            (line.StartPoint.X = line.EndPoint.X And line.StartPoint.Y <> line.EndPoint.Y And p.X = Math.Round(line.StartPoint.X, 3))) And _
-            ((p.Y > Math.Round(Math.Min(line.StartPoint.Y, line.EndPoint.Y), 3) And p.Y < Math.Round(Math.Max(line.StartPoint.Y, line.EndPoint.Y), 3)) Or _
-            (line.StartPoint.Y = line.EndPoint.Y And line.StartPoint.X <> line.EndPoint.X And p.Y = Math.Round(line.StartPoint.Y, 3))) Then
+        If ((p.X > Math.Round(Math.Min(line.StartPoint.X, line.EndPoint.X), coorddecimals) And p.X < Math.Round(Math.Max(line.StartPoint.X, line.EndPoint.X), coorddecimals)) Or _
+            (line.StartPoint.X = line.EndPoint.X And line.StartPoint.Y <> line.EndPoint.Y And p.X = Math.Round(line.StartPoint.X, coorddecimals))) And _
+            ((p.Y > Math.Round(Math.Min(line.StartPoint.Y, line.EndPoint.Y), coorddecimals) And p.Y < Math.Round(Math.Max(line.StartPoint.Y, line.EndPoint.Y), coorddecimals)) Or _
+            (line.StartPoint.Y = line.EndPoint.Y And line.StartPoint.X <> line.EndPoint.X And p.Y = Math.Round(line.StartPoint.Y, coorddecimals))) Then
             Return True
         Else
             Return False
@@ -42,7 +42,7 @@ Public Class GeometryValidation
         Dim others() As Line = {l1, l1, l2, l2}
         Dim k As Integer
         For k = 0 To 3
-            Dim p As New PointGDI("1", Math.Round(candidates(k).X, 3), Math.Round(candidates(k).Y, 3))
+            Dim p As New PointGDI("1", Math.Round(candidates(k).X, coorddecimals), Math.Round(candidates(k).Y, coorddecimals))
             If OverlapPointLine(p, others(k)) Then
                 _intpoint = p
                 Return True
@@ -113,11 +113,11 @@ Public Class GeometryValidation
             Return IntersectResult.Coincident
         ElseIf vertical1 Or vertical2 Then
             If vertical1 Then
-                intX = Math.Round(l1.StartPoint.X, 3)
-                intY = Math.Round(slope2 * l1.StartPoint.X + intercept2, 3)
+                intX = Math.Round(l1.StartPoint.X, coorddecimals)
+                intY = Math.Round(slope2 * l1.StartPoint.X + intercept2, coorddecimals)
             Else
-                intX = Math.Round(l2.StartPoint.X, 3)
-                intY = Math.Round(slope1 * l2.StartPoint.X + intercept1, 3)
+                intX = Math.Round(l2.StartPoint.X, coorddecimals)
+                intY = Math.Round(slope1 * l2.StartPoint.X + intercept1, coorddecimals)
             End If
             _intpoint = New PointGDI("1", intX, intY)
             If OverlapPointLine(_intpoint, l1) And OverlapPointLine(_intpoint, l2) Then
@@ -128,14 +128,14 @@ Public Class GeometryValidation
         ElseIf slope1 <> slope2 Then
             ' x = (b2 - b1) / (m1 - m2). Example: y = x and y = -x + 2 give x = (2 - 0) / (1 + 1)
             ' = 1, y = 1.
-            intX = Math.Round((intercept2 - intercept1) / (slope1 - slope2), 3)
+            intX = Math.Round((intercept2 - intercept1) / (slope1 - slope2), coorddecimals)
 
             ' Y comes from the line with the smaller absolute slope, because an error in x is
             ' multiplied by that slope.
             If Math.Abs(slope1) < Math.Abs(slope2) Then
-                intY = Math.Round(slope1 * intX + intercept1, 3)
+                intY = Math.Round(slope1 * intX + intercept1, coorddecimals)
             Else
-                intY = Math.Round(slope2 * intX + intercept2, 3)
+                intY = Math.Round(slope2 * intX + intercept2, coorddecimals)
             End If
             _intpoint = New PointGDI("1", intX, intY)
             If OverlapPointLine(_intpoint, l1) And OverlapPointLine(_intpoint, l2) Then
@@ -177,7 +177,7 @@ Public Class GeometryValidation
                         End If
                         _message += "Segmentul de linie format din punctul " & CType(_lines(i), Line).StartPoint.No & " si punctul " & CType(_lines(i), Line).EndPoint.No & _
                                     " se intersecteaza cu segmentul de linie format din punctul " & CType(_lines(j), Line).StartPoint.No & " si punctul " & CType(_lines(j), Line).EndPoint.No & _
-                                    " in pozitia x=" & Math.Round(current.X, 3) & ", y=" & Math.Round(current.Y, 3) & ". " & vbCrLf
+                                    " in pozitia x=" & Math.Round(current.X, coorddecimals) & ", y=" & Math.Round(current.Y, coorddecimals) & ". " & vbCrLf
                         _ret = True
                     End If
                 Next

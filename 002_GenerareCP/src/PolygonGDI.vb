@@ -79,8 +79,8 @@ Public Class PolygonGDI
             Dim cl As New CoordinateList()
             For i As Integer = 0 To Points.Count - 1
                 Dim c As New CoordinateZ( _
-                   Math.Round(CType(Points.Item(i), PointGDI).X, 3), _
-                   Math.Round(CType(Points.Item(i), PointGDI).Y, 3), _
+                   Math.Round(CType(Points.Item(i), PointGDI).X, coorddecimals), _
+                   Math.Round(CType(Points.Item(i), PointGDI).Y, coorddecimals), _
                     0 _
                     )
                 ' With allowRepeated False, a vertex that rounds to the same coordinate as the one
@@ -92,8 +92,8 @@ Public Class PolygonGDI
             ' and last coordinates equal.
             cl.Add( _
                 New CoordinateZ( _
-                    Math.Round(CType(Points.Item(0), PointGDI).X, 3), _
-                    Math.Round(CType(Points.Item(0), PointGDI).Y, 3), _
+                    Math.Round(CType(Points.Item(0), PointGDI).X, coorddecimals), _
+                    Math.Round(CType(Points.Item(0), PointGDI).Y, coorddecimals), _
                     0) _
                 )
             r = New LinearRing(cl.ToCoordinateArray())
@@ -525,8 +525,8 @@ Public Class PolygonGDI
             Dim row As DataRow
             row = dt.NewRow()
             row("Numar") = CType(_points.Item(i), PointGDI).No
-            row("X") = Format(Math.Round(CType(_points.Item(i), PointGDI).X, 3), "#####0.000")
-            row("Y") = Format(Math.Round(CType(_points.Item(i), PointGDI).Y, 3), "#####0.000")
+            row("X") = Format(Math.Round(CType(_points.Item(i), PointGDI).X, coorddecimals), "#####0.000")
+            row("Y") = Format(Math.Round(CType(_points.Item(i), PointGDI).Y, coorddecimals), "#####0.000")
             dt.Rows.Add(row)
         Next
 

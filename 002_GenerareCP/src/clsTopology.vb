@@ -23,8 +23,8 @@ Public Class clsTopology
         If Not (err Is Nothing) Then
             ' Coordinates are rounded to 3 decimals, so 512.34567 is shown as 512.346. When the
             ' polygon is valid, message and coord are left as the caller passed them.
-            message = " se intersecteaza cu el insusi in punctul " & Math.Round(validOp.ValidationError.Coordinate.X, 3) & " ," & Math.Round(validOp.ValidationError.Coordinate.Y, 3)
-            coord = New NetTopologySuite.Geometries.CoordinateZ(Math.Round(validOp.ValidationError.Coordinate.X, 3), Math.Round(validOp.ValidationError.Coordinate.Y, 3), 0.0)
+            message = " se intersecteaza cu el insusi in punctul " & Math.Round(validOp.ValidationError.Coordinate.X, coorddecimals) & " ," & Math.Round(validOp.ValidationError.Coordinate.Y, coorddecimals)
+            coord = New NetTopologySuite.Geometries.CoordinateZ(Math.Round(validOp.ValidationError.Coordinate.X, coorddecimals), Math.Round(validOp.ValidationError.Coordinate.Y, coorddecimals), 0.0)
             Return False
         End If
         Return True
@@ -45,11 +45,11 @@ Public Class clsTopology
         ' Returns Nothing when the entity has no points, so callers must check for Nothing.
         If rows.Length = 0 Then Return Nothing
         For i As Integer = 0 To rows.Length - 1
-            Dim coord As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(CType(rows(i), CPXML.PointsRow).X, 3), Math.Round(CType(rows(i), CPXML.PointsRow).Y, 3), 0.0)
+            Dim coord As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(CType(rows(i), CPXML.PointsRow).X, coorddecimals), Math.Round(CType(rows(i), CPXML.PointsRow).Y, coorddecimals), 0.0)
             geomList.Add(coord, True)
         Next
         ' Repeats the first point at the end because a LinearRing must end where it starts.
-        geomList.Add(New NetTopologySuite.Geometries.CoordinateZ(Math.Round(CType(rows(0), CPXML.PointsRow).X, 3), Math.Round(CType(rows(0), CPXML.PointsRow).Y, 3), 0.0))
+        geomList.Add(New NetTopologySuite.Geometries.CoordinateZ(Math.Round(CType(rows(0), CPXML.PointsRow).X, coorddecimals), Math.Round(CType(rows(0), CPXML.PointsRow).Y, coorddecimals), 0.0))
 
         Dim ring As New NetTopologySuite.Geometries.LinearRing(geomList.ToCoordinateArray)
         Dim polygon As New NetTopologySuite.Geometries.Polygon(ring)
@@ -107,7 +107,7 @@ Public Class clsTopology
                 pgdi.LineWidth = 3
                 pgdi.PointDiameter = 5
                 For Each coord As NetTopologySuite.Geometries.Coordinate In poly.Coordinates
-                    punct = New PointGDI(i, Math.Round(coord.X, 3), Math.Round(coord.Y, 3))
+                    punct = New PointGDI(i, Math.Round(coord.X, coorddecimals), Math.Round(coord.Y, coorddecimals))
                     pgdi.Points.Add(punct)
                     i = i + 1
                 Next
@@ -143,7 +143,7 @@ Public Class clsTopology
                 pgdi.LineWidth = 3
                 pgdi.PointDiameter = 5
                 For Each coord As NetTopologySuite.Geometries.Coordinate In result.Coordinates
-                    punct = New PointGDI(i, Math.Round(coord.X, 3), Math.Round(coord.Y, 3))
+                    punct = New PointGDI(i, Math.Round(coord.X, coorddecimals), Math.Round(coord.Y, coorddecimals))
                     pgdi.Points.Add(punct)
                     i = i + 1
                 Next

@@ -528,8 +528,8 @@ Public Class frmImportDXF
                     pointRow.NO = _cpfile.Points.Select("IMMOVABLEID=" & landRow.LANDID).Length + 1
                     ' Coordinates are rounded to three decimals, so 412345.67891 is stored as
                     ' 412345.679.
-                    pointRow.X = Math.Round(CType(m_DXFEntities(0).Polygon.Points.Item(j).X, Double), 3)
-                    pointRow.Y = Math.Round(CType(m_DXFEntities(0).Polygon.Points.Item(j).Y, Double), 3)
+                    pointRow.X = Math.Round(CType(m_DXFEntities(0).Polygon.Points.Item(j).X, Double), coorddecimals)
+                    pointRow.Y = Math.Round(CType(m_DXFEntities(0).Polygon.Points.Item(j).Y, Double), coorddecimals)
                     pointRow.IMMOVABLEID = landRow.LANDID
                     _cpfile.Points.AddPointsRow(pointRow)
 

@@ -298,8 +298,8 @@ Public Class frmImportDXFApproval
                     point.NO = _cpfile.Points.Select("IMMOVABLEID=" & land.LANDID).Length + 1
                     ' Land vertices are rounded to 3 decimals and renumbered. Building vertices
                     ' below keep their own No and are not rounded.
-                    point.X = Math.Round(CType(m_DXFEntities(0).Polygon.Points(i), PointGDI).X, 3)
-                    point.Y = Math.Round(CType(m_DXFEntities(0).Polygon.Points(i), PointGDI).Y, 3)
+                    point.X = Math.Round(CType(m_DXFEntities(0).Polygon.Points(i), PointGDI).X, coorddecimals)
+                    point.Y = Math.Round(CType(m_DXFEntities(0).Polygon.Points(i), PointGDI).Y, coorddecimals)
                     point.IMMOVABLEID = land.LANDID
                     _cpfile.Points.AddPointsRow(point)
                 End If

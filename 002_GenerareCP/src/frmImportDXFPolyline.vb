@@ -269,8 +269,8 @@ Public Class frmImportDXFPolyline
                         drNewPoint.NO = _cpfile.Points.Select("BUILDINGID=" & id).Length + 1
                     End If
                     ' Coordinates are kept to three decimals, so 512345.67891 becomes 512345.679.
-                    drNewPoint.X = Math.Round(m_DXFEntities(0).Polygon.Points(i).X, 3)
-                    drNewPoint.Y = Math.Round(m_DXFEntities(0).Polygon.Points(i).Y, 3)
+                    drNewPoint.X = Math.Round(m_DXFEntities(0).Polygon.Points(i).X, coorddecimals)
+                    drNewPoint.Y = Math.Round(m_DXFEntities(0).Polygon.Points(i).Y, coorddecimals)
 
                     If island = True Then
                         drNewPoint.IMMOVABLEID = id

@@ -37,8 +37,8 @@ Partial Public Class frmMain
                     point.No = landpoint(k).Item("NO").ToString
                     ' Coordinates are rounded to 3 decimals before drawing. For example, 123.45678
                     ' becomes 123.457.
-                    point.X = Math.Round(landpoint(k).Item("X"), 3)
-                    point.Y = Math.Round(landpoint(k).Item("Y"), 3)
+                    point.X = Math.Round(landpoint(k).Item("X"), coorddecimals)
+                    point.Y = Math.Round(landpoint(k).Item("Y"), coorddecimals)
                     points.Add(point)
                 Next
                 poly.Points = points
@@ -96,8 +96,8 @@ Partial Public Class frmMain
                     For k = 0 To buildingspoint.Length - 1
                         point = New PointGDI
                         point.No = buildingspoint(k).Item("NO").ToString
-                        point.X = Math.Round(buildingspoint(k).Item("X"), 3)
-                        point.Y = Math.Round(buildingspoint(k).Item("Y"), 3)
+                        point.X = Math.Round(buildingspoint(k).Item("X"), coorddecimals)
+                        point.Y = Math.Round(buildingspoint(k).Item("Y"), coorddecimals)
                         points.Add(point)
                     Next
                     poly.Points = points

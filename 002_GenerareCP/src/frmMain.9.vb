@@ -17,13 +17,13 @@ Partial Public Class frmMain
 
         If landid > 0 Then
             For Each row As CPXML.PointsRow In _cpfile.Points.Select("IMMOVABLEID=" & landid)
-                x.Add(Math.Round(row.X, 3))
-                y.Add(Math.Round(row.Y, 3))
+                x.Add(Math.Round(row.X, coorddecimals))
+                y.Add(Math.Round(row.Y, coorddecimals))
             Next
         Else
             For Each row As CPXML.PointsRow In _cpfile.Points.Select("BUILDINGID=" & buildingid)
-                x.Add(Math.Round(row.X, 3))
-                y.Add(Math.Round(row.Y, 3))
+                x.Add(Math.Round(row.X, coorddecimals))
+                y.Add(Math.Round(row.Y, coorddecimals))
             Next
         End If
 

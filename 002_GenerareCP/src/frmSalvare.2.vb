@@ -191,10 +191,10 @@ Partial Public Class frmSalvare
 
         ' All endpoints are rounded to 3 decimals before intersecting, so points that differ by
         ' less than that step become the same coordinate.
-        Dim l1P1 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l1x1, 3), Math.Round(l1y1, 3), 0)
-        Dim l1P2 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l1x2, 3), Math.Round(l1y2, 3), 0)
-        Dim l2P1 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l2x1, 3), Math.Round(l2y1, 3), 0)
-        Dim l2P2 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l2x2, 3), Math.Round(l2y2, 3), 0)
+        Dim l1P1 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l1x1, coorddecimals), Math.Round(l1y1, coorddecimals), 0)
+        Dim l1P2 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l1x2, coorddecimals), Math.Round(l1y2, coorddecimals), 0)
+        Dim l2P1 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l2x1, coorddecimals), Math.Round(l2y1, coorddecimals), 0)
+        Dim l2P2 As New NetTopologySuite.Geometries.CoordinateZ(Math.Round(l2x2, coorddecimals), Math.Round(l2y2, coorddecimals), 0)
 
         li.ComputeIntersection(l1P1, l1P2, l2P1, l2P2)
 
@@ -202,8 +202,8 @@ Partial Public Class frmSalvare
         ' edges of one outline must leave out pairs that share a vertex.
         If li.HasIntersection Then
             ' The text starts with a space so it can be appended directly after other text.
-            message = " se intersecteaza in punctul " & Math.Round(li.GetIntersection(0).CoordinateValue.X, 3) & " ," & Math.Round(li.GetIntersection(0).CoordinateValue.Y, 3)
-            coord = New NetTopologySuite.Geometries.CoordinateZ(Math.Round(li.GetIntersection(0).CoordinateValue.X, 3), Math.Round(li.GetIntersection(0).CoordinateValue.Y, 3), 0)
+            message = " se intersecteaza in punctul " & Math.Round(li.GetIntersection(0).CoordinateValue.X, coorddecimals) & " ," & Math.Round(li.GetIntersection(0).CoordinateValue.Y, coorddecimals)
+            coord = New NetTopologySuite.Geometries.CoordinateZ(Math.Round(li.GetIntersection(0).CoordinateValue.X, coorddecimals), Math.Round(li.GetIntersection(0).CoordinateValue.Y, coorddecimals), 0)
             Return False
         Else
             Return True

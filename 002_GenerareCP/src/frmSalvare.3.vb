@@ -44,7 +44,7 @@ Partial Public Class frmSalvare
                             ' Coordinates are rounded to three decimals before locating. Only
                             ' Exterior is reported, so a vertex lying exactly on the land boundary
                             ' passes.
-                            locationStatus = locator.Locate(New NetTopologySuite.Geometries.CoordinateZ(Math.Round(punct.X, 3), Math.Round(punct.Y, 3), 0), landGeometry)
+                            locationStatus = locator.Locate(New NetTopologySuite.Geometries.CoordinateZ(Math.Round(punct.X, coorddecimals), Math.Round(punct.Y, coorddecimals), 0), landGeometry)
                             If locationStatus = NetTopologySuite.Geometries.Location.Exterior Then
                                 If land.ISNEW Then
                                     ' (i + 1) is the 1-based position of the land in the Land
