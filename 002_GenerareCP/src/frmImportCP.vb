@@ -165,7 +165,7 @@ Public Class frmImportCP
                 imobil.BUILDINGLEGALAREA = CDbl(.TotalBuildingsLarea)
                 ' The measured area is rounded to a whole number with banker's rounding, e.g.
                 ' 123.6 gives 124 and 122.5 gives 122.
-                imobil.MEASUREDAREA = Math.Round(Convert.ToDouble(.TotalParcelsMarea), 0)
+                imobil.MEASUREDAREA = Math.Round(Convert.ToDouble(.TotalParcelsMarea), areadecimals)
             End With
             imobil.ADDRESSID = adr.ADDRESSID
             ' The land is tied to the first FileDescription row, so at least one must exist.

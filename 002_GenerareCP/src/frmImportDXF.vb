@@ -507,7 +507,7 @@ Public Class frmImportDXF
 
         ' Math.Round rounds half to even by default, so 1234.6 becomes 1235 and 1234.5 becomes
         ' 1234.
-        landRow.MEASUREDAREA = Math.Round(m_DXFEntities(0).Polygon.Area, 0)
+        landRow.MEASUREDAREA = Math.Round(m_DXFEntities(0).Polygon.Area, areadecimals)
         landRow.FILEID = CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILEID
         _cpfile.Land.AddLandRow(landRow)
 

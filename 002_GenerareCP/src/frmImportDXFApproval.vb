@@ -277,7 +277,7 @@ Public Class frmImportDXFApproval
 
         ' Math.Round with no mode rounds halves to even, so 1234.5 becomes 1234 and 1235.5 becomes
         ' 1236.
-        land.MEASUREDAREA = Math.Round(m_DXFEntities(0).Polygon.Area, 0)
+        land.MEASUREDAREA = Math.Round(m_DXFEntities(0).Polygon.Area, areadecimals)
 
         ' Requires at least one FileDescription row; the first one supplies FILEID.
         land.FILEID = CType(_cpfile.FileDescription.Rows(0), CPXML.FileDescriptionRow).FILEID

@@ -276,10 +276,10 @@ Public Class frmImportDXFPolyline
                         drNewPoint.IMMOVABLEID = id
                         ' The area is rounded to a whole number and written again for every stored
                         ' vertex; if no vertex is stored, the area keeps its old value.
-                        _cpfile.Land.FindByLANDID(id).MEASUREDAREA = Math.Round(m_DXFEntities(0).Polygon.Area, 0)
+                        _cpfile.Land.FindByLANDID(id).MEASUREDAREA = Math.Round(m_DXFEntities(0).Polygon.Area, areadecimals)
                     Else
                         drNewPoint.BUILDINGID = id
-                        _cpfile.Building.FindByBUILDINGID(id).MEASUREDAREA = Math.Round(m_DXFEntities(0).Polygon.Area, 0)
+                        _cpfile.Building.FindByBUILDINGID(id).MEASUREDAREA = Math.Round(m_DXFEntities(0).Polygon.Area, areadecimals)
                     End If
                     _cpfile.Points.AddPointsRow(drNewPoint)
                 End If

@@ -209,7 +209,7 @@ Partial Public Class frmMain
                     End If
                     ' The stored area is rounded to a whole number with halves going to even:
                     ' 250.5 becomes 250 and 251.5 becomes 252.
-                    _cpfile.Land.FindByLANDID(currentlandid).MEASUREDAREA = Math.Round(polyg.Area, 0)
+                    _cpfile.Land.FindByLANDID(currentlandid).MEASUREDAREA = Math.Round(polyg.Area, areadecimals)
 
                     VIEWMAP.SetTransform()
                 Else

@@ -462,7 +462,7 @@ Partial Public Class frmMain
 
         Next
         If Xarray.Count > 0 Then
-            BuildingArea = Math.Round(Area(Xarray, Yarray), 0)
+            BuildingArea = Math.Round(Area(Xarray, Yarray), areadecimals)
         Else
             BuildingArea = 0
         End If
@@ -483,7 +483,7 @@ Partial Public Class frmMain
 
         Next
         If Xarray.Count > 0 Then
-            LandArea = Math.Round(Area(Xarray, Yarray), 0)
+            LandArea = Math.Round(Area(Xarray, Yarray), areadecimals)
         Else
             LandArea = 0
         End If
@@ -516,7 +516,7 @@ Partial Public Class frmMain
             For iCounter = 0 To x.Count - 1
                 suma = suma + (coordonate(iCounter, 1) * coordonate(iCounter + 1, 2) - coordonate(iCounter + 1, 1) * coordonate(iCounter, 2))
             Next
-            dblArea = Math.Round(Math.Abs((suma / 2)), 0)
+            dblArea = Math.Round(Math.Abs((suma / 2)), areadecimals)
         Catch ex As Exception
             dblArea = 0
         End Try
@@ -536,7 +536,7 @@ Partial Public Class frmMain
         For i = 0 To mybuildings.Length - 1
             mybuilding = mybuildings(i)
             If _cpfile.Points.Select("BUILDINGID=" & mybuilding.Item("BUILDINGID")).Length > 2 Then
-                CType(mybuilding, CPXML.BuildingRow).MEASUREDAREA = Math.Round(BuildingArea(CType(mybuilding, CPXML.BuildingRow).BUILDINGID), 0)
+                CType(mybuilding, CPXML.BuildingRow).MEASUREDAREA = Math.Round(BuildingArea(CType(mybuilding, CPXML.BuildingRow).BUILDINGID), areadecimals)
                 total = total + (CType(mybuilding, CPXML.BuildingRow).MEASUREDAREA)
             End If
         Next

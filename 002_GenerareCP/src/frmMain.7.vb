@@ -9,10 +9,10 @@ Partial Public Class frmMain
 
         lstEntities.Items.Clear()
 
-        If Math.Round(LandArea(currentlandid), 0) = 0 Then
+        If Math.Round(LandArea(currentlandid), areadecimals) = 0 Then
             lstEntities.Items.Add("Teren")
         Else
-            lstEntities.Items.Add("Teren" + Space(4) + "- " + Math.Round(LandArea(currentlandid), 0).ToString + " mp")
+            lstEntities.Items.Add("Teren" + Space(4) + "- " + Math.Round(LandArea(currentlandid), areadecimals).ToString + " mp")
         End If
         TotalBuildingArea = CalculateBuildingTotalArea()
         TotalParcelArea = CalculateParcelTotalArea()
@@ -31,7 +31,7 @@ Partial Public Class frmMain
                 ' than three land points. New properties and those with three or more points keep
                 ' their own value.
                 If _cpfile.Points.Select("IMMOVABLEID=" + currentlandid.ToString).Length < 3 And _cpfile.Land.FindByLANDID(currentlandid).ISNEW = False Then
-                    _cpfile.Land.FindByLANDID(currentlandid).MEASUREDAREA = Math.Round(TotalParcelArea, 0)
+                    _cpfile.Land.FindByLANDID(currentlandid).MEASUREDAREA = Math.Round(TotalParcelArea, areadecimals)
                 End If
             End If
         Else
@@ -51,12 +51,12 @@ Partial Public Class frmMain
         bd.DefaultView.Sort = "BUILDNO"
 
         For count = 0 To bd.DefaultView.Count - 1
-            If Math.Round(BuildingArea(bd.DefaultView(count).Item("BUILDINGID")), 0) = 0 Then
+            If Math.Round(BuildingArea(bd.DefaultView(count).Item("BUILDINGID")), areadecimals) = 0 Then
                 lstEntities.Items.Add("C" & bd.DefaultView(count).Item("BUILDNO") & " ")
             Else
                 ' Pads so the area column lines up. For example, BUILDNO "12" gets 8 - 2 = 6
                 ' spaces before "- ".
-                lstEntities.Items.Add("C" & bd.DefaultView(count).Item("BUILDNO") & Space((8 - Len(bd.DefaultView(count).Item("BUILDNO").ToString))) & "- " & Math.Round(BuildingArea(bd.DefaultView(count).Item("BUILDINGID")), 0) & " mp")
+                lstEntities.Items.Add("C" & bd.DefaultView(count).Item("BUILDNO") & Space((8 - Len(bd.DefaultView(count).Item("BUILDNO").ToString))) & "- " & Math.Round(BuildingArea(bd.DefaultView(count).Item("BUILDINGID")), areadecimals) & " mp")
             End If
         Next
         dgCoords.Rows.Clear()
@@ -146,12 +146,12 @@ Partial Public Class frmMain
             areas += Val(par.DefaultView(i).Item("MEASUREDAREA").ToString)
         Next
 
-        If Math.Round(areas, 0) <> 0 Then
-            txtTotalParcelsArea.Text = Math.Round(areas, 0)
+        If Math.Round(areas, areadecimals) <> 0 Then
+            txtTotalParcelsArea.Text = Math.Round(areas, areadecimals)
             ' Same write-back rule as in PopulateElementsList: fewer than three land points and an
             ' existing property.
             If _cpfile.Points.Select("IMMOVABLEID=" + currentlandid.ToString).Length < 3 And _cpfile.Land.FindByLANDID(currentlandid).ISNEW = False Then
-                _cpfile.Land.FindByLANDID(currentlandid).MEASUREDAREA = Math.Round(areas, 0)
+                _cpfile.Land.FindByLANDID(currentlandid).MEASUREDAREA = Math.Round(areas, areadecimals)
             End If
         Else
             txtTotalParcelsArea.Text = ""
@@ -187,8 +187,8 @@ Partial Public Class frmMain
             areas += Val(bd.DefaultView(i).Item("MEASUREDAREA").ToString)
         Next
 
-        If Math.Round(areas, 0) <> 0 Then
-            txtTotalBuildingsArea.Text = Math.Round(areas, 0)
+        If Math.Round(areas, areadecimals) <> 0 Then
+            txtTotalBuildingsArea.Text = Math.Round(areas, areadecimals)
         Else
             txtTotalBuildingsArea.Text = ""
         End If
