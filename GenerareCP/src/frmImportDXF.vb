@@ -406,7 +406,7 @@ Public Class frmImportDXF
 
                 ' DeleteLand runs only when the land coordinates pass the same range check that
                 ' ConvertDXFToCPXML applies, so a refused import leaves the selected land in place.
-                If LandExtentOK() Then CType(Owner, frmMain).DeleteLand(CInt(lstImmovables.SelectedValue))
+                If LandInExtent() Then CType(Owner, frmMain).DeleteLand(CInt(lstImmovables.SelectedValue))
 
                 ConvertDXFToCPXML(landID, isnew, oldcadno, oldcf, oldtopo)
 
@@ -470,18 +470,12 @@ Public Class frmImportDXF
         Dim pointRowBuild As CPXML.PointsRow
         booExtentOK = True
         ' Verificare daca coordonatele sunt introduse in limitele legale
-        For i = 0 To m_DXFEntities(0).Polygon.Points.Count - 1
-
-            ' Only the land polygon (entity 0) is checked. X must lie in 100000..1000000 and Y in
-            ' 200000..1100000. A vertex with X = 99999.9 stops the import before any row is added.
-            ' Building vertices are not checked.
-            If m_DXFEntities(0).Polygon.Points.Item(i).X < 100000 Or m_DXFEntities(0).Polygon.Points.Item(i).X > 1000000 Or _
-                m_DXFEntities(0).Polygon.Points.Item(i).Y < 200000 Or m_DXFEntities(0).Polygon.Points.Item(i).Y > 1100000 Then
-                MsgBox("Coordonatele introduse pentru aceasta entitate grafica sunt in afara domeniului de definire al Romaniei", MsgBoxStyle.Critical, "Input incorect")
-                booExtentOK = False
-                Exit Sub
-            End If
-        Next
+        ' A vertex out of range stops the import before any row is added.
+        If Not LandInExtent() Then
+            MsgBox("Coordonatele introduse pentru aceasta entitate grafica sunt in afara domeniului de definire al Romaniei", MsgBoxStyle.Critical, "Input incorect")
+            booExtentOK = False
+            Exit Sub
+        End If
 
 
         ' adaugare land
@@ -980,7 +974,11 @@ Public Class frmImportDXF
         Return entityIndex
     End Function
 
-    Private Function LandExtentOK() As Boolean
+    ''' <summary>
+    ''' Only the land polygon (entity 0) is checked. X must lie in 100000..1000000 and Y in
+    ''' 200000..1100000; a vertex with X = 99999.9 fails. Building vertices are not checked.
+    ''' </summary>
+    Private Function LandInExtent() As Boolean
         For i As Integer = 0 To m_DXFEntities(0).Polygon.Points.Count - 1
             If m_DXFEntities(0).Polygon.Points.Item(i).X < 100000 Or m_DXFEntities(0).Polygon.Points.Item(i).X > 1000000 Or _
                 m_DXFEntities(0).Polygon.Points.Item(i).Y < 200000 Or m_DXFEntities(0).Polygon.Points.Item(i).Y > 1100000 Then

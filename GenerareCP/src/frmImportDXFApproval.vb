@@ -252,17 +252,13 @@ Public Class frmImportDXFApproval
         Dim buildingRow As CPXML.BuildingRow
         Dim pointRowBuild As CPXML.PointsRow
         booExtentOK = True
-        ' Every vertex must have X within 100000..1000000 and Y within 200000..1100000, the range
-        ' the message calls Romania's domain. The first vertex outside it aborts before any row is
-        ' written, and booExtentOK stays False for the finish page.
-        For i = 0 To m_DXFEntities(0).Polygon.Points.Count - 1
-            If (CType(m_DXFEntities(0).Polygon.Points(i), PointGDI).X < 100000 Or CType(m_DXFEntities(0).Polygon.Points(i), PointGDI).X > 1000000) Or _
-            (CType(m_DXFEntities(0).Polygon.Points(i), PointGDI).Y < 200000 Or CType(m_DXFEntities(0).Polygon.Points(i), PointGDI).Y > 1100000) Then
-                MsgBox("Coordonatele introduse pentru aceasta entitate grafica sunt in afara domeniului de definire al Romaniei", MsgBoxStyle.Critical, "Input incorect")
-                booExtentOK = False
-                Exit Sub
-            End If
-        Next
+        ' A vertex out of range aborts before any row is written, and booExtentOK stays False
+        ' for the finish page.
+        If Not LandInExtent() Then
+            MsgBox("Coordonatele introduse pentru aceasta entitate grafica sunt in afara domeniului de definire al Romaniei", MsgBoxStyle.Critical, "Input incorect")
+            booExtentOK = False
+            Exit Sub
+        End If
         land = _cpfile.Land.NewLandRow
         If Not oldLandID = 0 Then
             land.LANDID = oldLandID
@@ -334,6 +330,10 @@ Public Class frmImportDXFApproval
     End Sub
 
 
+    ''' <summary>
+    ''' Every vertex must have X within 100000..1000000 and Y within 200000..1100000, the range
+    ''' the message calls Romania's domain.
+    ''' </summary>
     Private Function LandInExtent() As Boolean
         For i As Integer = 0 To m_DXFEntities(0).Polygon.Points.Count - 1
             Dim p As PointGDI = CType(m_DXFEntities(0).Polygon.Points(i), PointGDI)
