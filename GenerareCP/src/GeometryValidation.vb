@@ -111,31 +111,25 @@ Public Class GeometryValidation
                 Return IntersectResult.Intersecting
             End If
             Return IntersectResult.Coincident
-        ElseIf vertical1 Or vertical2 Then
+        ElseIf vertical1 Or vertical2 Or slope1 <> slope2 Then
             If vertical1 Then
                 intX = Math.Round(l1.StartPoint.X, coorddecimals)
                 intY = Math.Round(slope2 * l1.StartPoint.X + intercept2, coorddecimals)
-            Else
+            ElseIf vertical2 Then
                 intX = Math.Round(l2.StartPoint.X, coorddecimals)
                 intY = Math.Round(slope1 * l2.StartPoint.X + intercept1, coorddecimals)
-            End If
-            _intpoint = New PointGDI("1", intX, intY)
-            If OverlapPointLine(_intpoint, l1) And OverlapPointLine(_intpoint, l2) Then
-                Return IntersectResult.Intersecting
             Else
-                Return IntersectResult.Not_Interesting
-            End If
-        ElseIf slope1 <> slope2 Then
-            ' x = (b2 - b1) / (m1 - m2). Example: y = x and y = -x + 2 give x = (2 - 0) / (1 + 1)
-            ' = 1, y = 1.
-            intX = Math.Round((intercept2 - intercept1) / (slope1 - slope2), coorddecimals)
+                ' x = (b2 - b1) / (m1 - m2). Example: y = x and y = -x + 2 give x = (2 - 0) / (1 + 1)
+                ' = 1, y = 1.
+                intX = Math.Round((intercept2 - intercept1) / (slope1 - slope2), coorddecimals)
 
-            ' Y comes from the line with the smaller absolute slope, because an error in x is
-            ' multiplied by that slope.
-            If Math.Abs(slope1) < Math.Abs(slope2) Then
-                intY = Math.Round(slope1 * intX + intercept1, coorddecimals)
-            Else
-                intY = Math.Round(slope2 * intX + intercept2, coorddecimals)
+                ' Y comes from the line with the smaller absolute slope, because an error in x is
+                ' multiplied by that slope.
+                If Math.Abs(slope1) < Math.Abs(slope2) Then
+                    intY = Math.Round(slope1 * intX + intercept1, coorddecimals)
+                Else
+                    intY = Math.Round(slope2 * intX + intercept2, coorddecimals)
+                End If
             End If
             _intpoint = New PointGDI("1", intX, intY)
             If OverlapPointLine(_intpoint, l1) And OverlapPointLine(_intpoint, l2) Then
