@@ -249,10 +249,10 @@ Public Class DXFImport
                                 points.Add(polypoint)
                             End If
                         Case "70"
-                            ' open or closed
-                            If inLwPolyline And codes(1) = 1 Then
+                            ' open or closed: bit 1, whatever other bits (e.g. 128) are set with it
+                            If inLwPolyline And codes(1) Mod 2 = 1 Then
                                 isClosed = True
-                            ElseIf inLwPolyline And codes(1) = 0 Then
+                            ElseIf inLwPolyline And codes(1) Mod 2 = 0 Then
                                 isClosed = False
                             End If
                             ' For a classic POLYLINE an odd flag value means closed; vertex flags

@@ -272,7 +272,7 @@ Public Class ImportWizardTests
     ''' <summary>
     ''' Writes a DXF, shifted by (x0, y0): a 40 x 30 land on layer TEREN (an LWPOLYLINE not flagged
     ''' closed that returns to its start); on layer CLADIRI two 10 x 10 buildings flagged closed, an
-    ''' LWPOLYLINE and a POLYLINE of VERTEX entities, then an open POLYLINE of two vertices.
+    ''' LWPOLYLINE (with linetype generation too) and a POLYLINE of VERTEX entities, then an open POLYLINE of two vertices.
     ''' </summary>
     Private Shared Function WriteDxf(ByVal x0 As Double, ByVal y0 As Double) As String
         Dim dxf As New Text.StringBuilder("0|SECTION|2|ENTITIES")
@@ -285,7 +285,7 @@ Public Class ImportWizardTests
                        If kind = "POLYLINE" Then dxf.Append("|0|SEQEND")
                    End Sub
         ring("LWPOLYLINE", "TEREN", 0, {0, 0, 40, 0, 40, 30, 0, 30, 0, 0})
-        ring("LWPOLYLINE", "CLADIRI", 1, {5, 5, 15, 5, 15, 15, 5, 15})
+        ring("LWPOLYLINE", "CLADIRI", 129, {5, 5, 15, 5, 15, 15, 5, 15})
         ring("POLYLINE", "CLADIRI", 1, {20, 5, 30, 5, 30, 15, 20, 15})
         ring("POLYLINE", "CLADIRI", 0, {0, 0, 0, 0})
         Dim path = IO.Path.GetTempFileName()
