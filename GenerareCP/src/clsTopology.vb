@@ -83,20 +83,20 @@ Public Class clsTopology
         ' self-intersection check instead.
         If Not child.IsValid Or Not container.IsValid Then Exit Function
         Dim result As NetTopologySuite.Geometries.Geometry = CheckIntersectPolygonsNTS(child, container)
-        ' Only multi-part or empty intersection results are examined here. A single-polygon result
-        ' is never reported.
-        If TypeOf (result) Is NetTopologySuite.Geometries.GeometryCollection OrElse result.IsEmpty Then
+        ' Multi-part or empty intersection results, and a shared part smaller than the child, are
+        ' examined here.
+        If TypeOf (result) Is NetTopologySuite.Geometries.GeometryCollection OrElse result.IsEmpty OrElse result.Area < child.Area Then
             'Din motive tehnice nu pot elimina aceste puncte in metoda de export 
-            Dim poly As NetTopologySuite.Geometries.Polygon = child
-            ' poly refers to the caller's child polygon, so this rounding changes the caller's
-            ' coordinates (for example 312.46 becomes 312.5).
+            Dim poly As NetTopologySuite.Geometries.Polygon = child.Copy
+            ' poly is a copy, so this rounding (for example 312.46 becomes 312.5) leaves the
+            ' caller's coordinates as they are.
             For Each coord As NetTopologySuite.Geometries.Coordinate In poly.Coordinates
                 coord.X = Math.Round(coord.X, 1)
                 coord.Y = Math.Round(coord.Y, 1)
             Next
-            ' A zero area means the child shares no surface with its container and at most touches
-            ' it, so the whole child area is reported as outside.
-            If result.Area = 0 Then
+            ' The child's area less the shared area is outside its container: all of it when the
+            ' child at most touches the container. At least 0.01 mp outside is reported.
+            If Math.Round(child.Area - result.Area, 2) > 0 Then
                 Dim pgdi As New PolygonGDI
                 Dim punct As PointGDI
                 ' Marker point ids are numbered from 100 upward.
@@ -114,7 +114,7 @@ Public Class clsTopology
                 Dim e As New ErrorGDI
                 e.Symbol = ErrorGDI.ErrorSymbol.Polygon
                 e.Polygon = pgdi
-                e.Value = "Geometria " & p2text & " este in afara " & p1text & " cu " & Math.Round(poly.Area, 2) & "mp"
+                e.Value = "Geometria " & p2text & " este in afara " & p1text & " cu " & Math.Round(child.Area - result.Area, 2) & "mp"
                 Return e
             End If
         End If

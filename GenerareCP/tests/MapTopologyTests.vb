@@ -180,14 +180,17 @@ Public Class MapTopologyTests
         AddPoints("BUILDINGID", _cpfile.Building.AddBuildingRow(second, Nothing, 1, 0, 0, "CL", 1, 0, 0, "", True, 0, "", 0).BUILDINGID, Square(200, 0, 10))
         Assert.Equal("I2- C1", CType(Repopulate(errors)(2), PolygonGDI).Name)
         Assert.Equal(0, errors.Count)
-        ' C2 overlaps C1 by 100 mp, C3 lies wholly outside the land, C4 crosses itself at (55, 55).
-        OpenFile(Square(0, 0, 100), Square(10, 10, 20), Square(20, 20, 20), Square(200, 0, 10), New Double() {50, 50, 60, 60, 60, 50, 50, 60})
+        ' C2 overlaps C1 by 100 mp, C3 lies wholly outside the land, C4 crosses itself at (55, 55),
+        ' C5 lies half outside, C6 lies outside and overlaps C3 by 26.3 mp, its own unrounded outline.
+        OpenFile(Square(0, 0, 100), Square(10, 10, 20), Square(20, 20, 20), Square(200, 0, 10), New Double() {50, 50, 60, 60, 60, 50, 50, 60}, Square(95, 50, 10), Square(204.74, 5, 10))
         Dim map As TestMap = NewMap()
         errors = map.Errors
-        Assert.Equal(3, errors.Count)
+        Assert.Equal(6, errors.Count)
         Assert.Equal("Geometria constructiei C2 se suprapune " & vbCrLf & "  cu geometria constructiei C1 cu 100mp", errors(0).Value)
         Assert.Equal("Geometria constructiei C3 este in afara imobilului teren 1 - nou cu 100mp", errors(1).Value)
         Assert.Equal("Imobilul 1 - nou." & vbCrLf & "Poligonul constructiei C4" & vbCrLf & " se intersecteaza cu el insusi in punctul 55 ,55", errors(2).Value)
+        Assert.Equal("Geometria constructiei C5 este in afara imobilului teren 1 - nou cu 50mp", errors(3).Value)
+        Assert.Equal("Geometria constructiei C6 se suprapune " & vbCrLf & "  cu geometria constructiei C3 cu 26.3mp", errors(5).Value)
         map.ShowErrors = False
         Dim clean As Integer = Ink(map)
         map.ShowErrors = True
