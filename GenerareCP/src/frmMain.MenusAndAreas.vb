@@ -41,10 +41,13 @@ Partial Public Class frmMain
         opDialog.CheckFileExists() = True
         opDialog.Multiselect() = False
         If opDialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+            ' A file the schema refuses leaves the file already open in place.
+            Dim cpDeschis As CPXML = _cpfile
             _cpfile = New CPXML()
             Try
                 _cpfile.ReadXml(opDialog.FileName)
             Catch ex As ConstraintException
+                _cpfile = cpDeschis
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Validare schema CP")
                 Exit Sub
             End Try
@@ -362,8 +365,8 @@ Partial Public Class frmMain
             .ValueMember = "DICTIONARYITEMCODE"
         End With
 
-        ' This combo and cboCommonPartsType are bound to the same DataTable. Under the form's
-        ' BindingContext they share one position, so selecting in one moves the other.
+        ' This combo column and cboCommonPartsType look up the same DataTable; each cell shows
+        ' its own row's value, so a choice in one does not move the other.
         With cboLANDDIVISIONTYPE
             .DataSource = QuotaTypeDV
             .DisplayMember = "DICTIONARYITEMNAME"

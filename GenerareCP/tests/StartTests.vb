@@ -394,6 +394,11 @@ Public Class StartTests
         Assert.Equal("Imobil 1 - vechi", f.lstImmovables.Text)
         Assert.Equal(1, f.dgPersons.Rows.Count)
         Assert.Equal("Teren    - 1200 mp|C1       - 100 mp", Entities(f))
+        ' A file the schema refuses (the person twice) leaves the open file's data in place.
+        FileToChoose = Path.Combine(Tmp, "refuzat.cpxml")
+        File.WriteAllText(FileToChoose, Replace(File.ReadAllText(opened), "</Person>", "</Person><Person><PERSONID>1</PERSONID></Person>"))
+        Assert.StartsWith("Validare schema CP: ", Click(f.DeschideFisierToolStripMenuItem)(1))
+        Assert.Equal(1, _cpfile.Person.Count)
 
         FileToChoose = Path.Combine(Tmp, "copie.cpxml")
         File.Delete(FileToChoose)
