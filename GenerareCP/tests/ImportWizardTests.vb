@@ -272,7 +272,8 @@ Public Class ImportWizardTests
     ''' <summary>
     ''' Writes a DXF, shifted by (x0, y0): a 40 x 30 land on layer TEREN (an LWPOLYLINE not flagged
     ''' closed that returns to its start); on layer CLADIRI two 10 x 10 buildings flagged closed, an
-    ''' LWPOLYLINE (with linetype generation too) and a POLYLINE of VERTEX entities, then an open POLYLINE of two vertices.
+    ''' LWPOLYLINE (with linetype generation too) and a POLYLINE of VERTEX entities, then an open
+    ''' POLYLINE of two vertices.
     ''' </summary>
     Private Shared Function WriteDxf(ByVal x0 As Double, ByVal y0 As Double) As String
         Dim dxf As New Text.StringBuilder("0|SECTION|2|ENTITIES")
